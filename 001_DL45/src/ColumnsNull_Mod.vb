@@ -11,8 +11,8 @@ Module ColumnsNull_Mod
 
         ' With these sources or targets the method returns before opening anything, and SDCols
         ' keeps whatever NullAttr and DefAttr it already had.
-        If DDB = "FOXPRO" And VFPDirDBC = "DIR" Then Exit Sub
-        If SDB = "TEXT" Or SDB = "TEXTPOLL" Or SDB = "EXCEL" Or DDB = "TEXT" Then Exit Sub
+        If DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR" Then Exit Sub
+        If SDB = "TEXT" Or SDB = "TEXTPOLL" Or SDB = "EXCEL" Or DDB_Renamed = "TEXT" Then Exit Sub
 
         Dim Conn As System.Data.Common.DbConnection
         Dim DT As DataTable
@@ -113,7 +113,7 @@ Module ColumnsNull_Mod
         Rdr = Nothing
         ' This must run after the defaults are set. Get_MSSQL_Identity_Cols only fills columns
         ' whose DefAttr is still empty, so a column with a default keeps it.
-        If SDB = "MSSQL" And DDB = "MSSQL" Then 'Retrieve Identity Columns
+        If SDB = "MSSQL" And DDB_Renamed = "MSSQL" Then 'Retrieve Identity Columns
             Get_MSSQL_Identity_Cols(STabs(Pos).TabId, Pos)
         End If
         If Conn IsNot Nothing Then Conn.Close()
@@ -144,7 +144,7 @@ L0:
                 ' Defaults are translated only when ImpDefVal is "Y" and the target is not Access.
                 ' Otherwise DefAttr is cleared, except that a MySQL auto_increment column becomes
                 ' IDENTITY on MSSQL.
-                If STabs(Pos).ImpDefVal = "Y" And DDB <> "ACCESS" Then
+                If STabs(Pos).ImpDefVal = "Y" And DDB_Renamed <> "ACCESS" Then
                     If Len(DefAttr) > 0 Then
                         If SDB = "MySQL" Then
                             If DefAttr = "00:00:00" Or DefAttr = "N''" Then
@@ -156,10 +156,10 @@ L0:
                                     ' For targets other than MSSQL, MySQL and ORACLE, DefAttr is
                                     ' left as it was.
                                     If UCase(DefAttr) = "CURRENT_TIMESTAMP" Then
-                                        If DDB = "MSSQL" Or DDB = "MySQL" Then
+                                        If DDB_Renamed = "MSSQL" Or DDB_Renamed = "MySQL" Then
                                             SDCols(Count).DefAttr = " DEFAULT CURRENT_TIMESTAMP"
                                         Else
-                                            If DDB = "ORACLE" Then
+                                            If DDB_Renamed = "ORACLE" Then
                                                 SDCols(Count).DefAttr = " DEFAULT SYSDATE"
                                             End If
                                         End If
@@ -184,7 +184,7 @@ L0:
 
                                 ' TargetMySQLVer is called for each such column, and each call
                                 ' outside dump mode opens its own target connection.
-                                If DDB = "MySQL" Then
+                                If DDB_Renamed = "MySQL" Then
                                     'MySQL 5.5 doesn't like nondeterministic default value. Nested functions causing a problem
                                     If TargetMySQLVer() >= 5.6 Then
                                         If UCase(SDCols(Count).DDType) = "TIMESTAMP" Or UCase(SDCols(Count).DDType) = "DATETIME" Then
@@ -199,22 +199,22 @@ L0:
                                             SDCols(Count).DefAttr = ""
                                         End If
                                     End If
-                                ElseIf DDB = "ORACLE" Then
+                                ElseIf DDB_Renamed = "ORACLE" Then
                                     SDCols(Count).DefAttr = " DEFAULT SYSDATE"
-                                ElseIf DDB = "MSSQL" Then
+                                ElseIf DDB_Renamed = "MSSQL" Then
                                     SDCols(Count).DefAttr = " DEFAULT GETDATE()"
                                 End If
                             ElseIf UCase(DefAttr) = "CURRENT_TIMESTAMP" Then
                                 ' A CURRENT_TIMESTAMP default is dropped when the target is MySQL.
-                                If DDB = "MySQL" Then
+                                If DDB_Renamed = "MySQL" Then
                                     SDCols(Count).DefAttr = ""
-                                ElseIf DDB = "ORACLE" Then
+                                ElseIf DDB_Renamed = "ORACLE" Then
                                     SDCols(Count).DefAttr = " DEFAULT SYSDATE"
-                                ElseIf DDB = "MSSQL" Then
+                                ElseIf DDB_Renamed = "MSSQL" Then
                                     SDCols(Count).DefAttr = " DEFAULT CURRENT_TIMESTAMP"
                                 End If
                             ElseIf UCase(DefAttr) = "NEWID" Then
-                                If DDB = "MSSQL" Then
+                                If DDB_Renamed = "MSSQL" Then
                                     SDCols(Count).DefAttr = " DEFAULT NewID()"
                                 Else
                                     SDCols(Count).DefAttr = ""
@@ -277,7 +277,7 @@ L0:
                                     ' Only NOW() is translated for date columns. Any other date
                                     ' default leaves DefAttr as it was.
                                     If UCase(DefAttr) = "NOW()" Then
-                                        If DDB = "MySQL" Then
+                                        If DDB_Renamed = "MySQL" Then
                                             If TargetMySQLVer() > 5.6 Then
                                                 SDCols(Count).DefAttr = " DEFAULT CURRENT_TIMESTAMP"
                                             Else
@@ -287,9 +287,9 @@ L0:
                                                     SDCols(Count).DefAttr = ""
                                                 End If
                                             End If
-                                        ElseIf DDB = "ORACLE" Then
+                                        ElseIf DDB_Renamed = "ORACLE" Then
                                             SDCols(Count).DefAttr = " DEFAULT SYSDATE"
-                                        ElseIf DDB = "MSSQL" Then
+                                        ElseIf DDB_Renamed = "MSSQL" Then
                                             SDCols(Count).DefAttr = " DEFAULT CURRENT_TIMESTAMP"
                                         End If
                                     End If
@@ -302,7 +302,7 @@ L0:
 
                         ElseIf SDB = "ORACLE" Then
                             If UCase(DefAttr) = "SYSDATE" Then
-                                If DDB = "MySQL" Then
+                                If DDB_Renamed = "MySQL" Then
                                     If TargetMySQLVer() >= 5.6 Then
                                         SDCols(Count).DefAttr = " DEFAULT CURRENT_TIMESTAMP"
                                     Else
@@ -312,9 +312,9 @@ L0:
                                             SDCols(Count).DefAttr = ""
                                         End If
                                     End If
-                                ElseIf DDB = "ORACLE" Then
+                                ElseIf DDB_Renamed = "ORACLE" Then
                                     SDCols(Count).DefAttr = " DEFAULT SYSDATE"
-                                ElseIf DDB = "MSSQL" Then
+                                ElseIf DDB_Renamed = "MSSQL" Then
                                     SDCols(Count).DefAttr = " DEFAULT CURRENT_TIMESTAMP"
                                 End If
                             Else
@@ -326,7 +326,7 @@ L0:
                                     ' A BLOB target on MySQL gets no new default. Only the local
                                     ' DefAttr is cleared, so SDCols(Count).DefAttr keeps its
                                     ' previous value.
-                                    If DDB = "MySQL" And InStr(UCase(SDCols(Count).DDType), "BLOB") > 0 Then
+                                    If DDB_Renamed = "MySQL" And InStr(UCase(SDCols(Count).DDType), "BLOB") > 0 Then
                                         DefAttr = ""
                                     Else
                                         ' Oracle default text goes through unchanged apart from
@@ -348,7 +348,7 @@ L0:
                     Else
                         ' The IDENTITY written here has no seed or increment.
                         If SDB = "MySQL" And UCase(AutoInc) = "AUTO_INCREMENT" Then
-                            If DDB = "MSSQL" Then
+                            If DDB_Renamed = "MSSQL" Then
                                 SDCols(Count).DefAttr = " IDENTITY"
                             Else
                                 SDCols(Count).DefAttr = ""
@@ -411,7 +411,7 @@ L0:
             Dim s As String
             TargetMySQLVer = 0.0
             Try
-                NMLog.OpenConnection(DConn, DConnType, DDB)
+                NMLog.OpenConnection(DConn, DConnType, DDB_Renamed)
                 MyReader = NMLog.GetReader("SELECT VERSION()")
                 MyReader.Read()
                 s = MyReader.Item(0)

@@ -128,7 +128,7 @@ Module DBToText
             rdr.Read()
             RowCount = rdr(0)
             If Not rdr.IsClosed Then rdr.Close() 'cr
-            Form14.RowPro.Minimum = 1
+            Frm14.RowPro.Minimum = 1
             ' Maximum is set only for more than one row, since Minimum is 1.
             If RowCount > 1 Then Frm14.RowPro.Maximum = RowCount
             '*************none text

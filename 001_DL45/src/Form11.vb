@@ -468,6 +468,7 @@ LError:
         ' For the Jet text provider the folder is the database and each file is a table. It reads
         ' the per-file settings from the Schema.ini written above.
         SConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderName.Text & ";Extended Properties=""text;FMT=Delimited"""
+        SConnType = "OLEDB"
         ' c counts the sections just written. STabs gets one slot per checked file and is filled
         ' below in the same TxtTabs order.
         ReDim STabs(c - 1)

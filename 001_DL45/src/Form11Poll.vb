@@ -338,6 +338,7 @@ Err1:
         ' Data Source is the folder, not the file. The driver finds the table by the file name
         ' given as the [section] header above.
         SConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pth & ";Extended Properties=""text;FMT=Delimited"""
+        SConnType = "OLEDB"
         ' The source is reset to exactly one table entry, index 0.
         ReDim STabs(0)
 

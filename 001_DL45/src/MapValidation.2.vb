@@ -15,7 +15,7 @@ Partial Module MapValidation
         Dim DestDT As String = UCase(Trim(DDT))
         ' DDB itself is not upper-cased here, so it has to match these labels as written,
         ' including the mixed-case "MySQL".
-        Select Case DDB
+        Select Case DDB_Renamed
             Case "FOXPRO"
                 ' The name and width rules form one ElseIf chain, so at most one of them is
                 ' reported per call. The 10-character limit applies only when VFPDirDBC is "DIR";

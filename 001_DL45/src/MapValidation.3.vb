@@ -14,7 +14,7 @@ Partial Module MapValidation
         DestDT = UCase(Trim(DDT))
         ' DDB is not trimmed or upper-cased, unlike the type names, so surrounding whitespace
         ' stops every Case from matching. A DDB that matches no Case returns "".
-        Select Case DDB
+        Select Case DDB_Renamed
             ' The name and width rules form one If/ElseIf chain, so at most one of them is
             ' reported. A 13-character free-table name with a space gets only the length message.
             Case "FOXPRO"

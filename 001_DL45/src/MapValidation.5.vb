@@ -11,7 +11,7 @@ Partial Module MapValidation
         Dim uddt As String = UCase(Trim(DDT))
         ' DDB is compared against these labels as written, and "MySQL" is the only mixed-case one.
         ' A DDB value that matches no label returns "" and so passes.
-        Select Case DDB
+        Select Case DDB_Renamed
             Case "FOXPRO"
                 ' The name, width and space checks form one ElseIf chain, so at most one of them
                 ' is reported. For example, a column "A B" with a 300-wide CHARACTER type yields

@@ -1,5 +1,12 @@
 Partial Module MapValidation
 
+    ' One mapping error: the table and column it was found on and the message reported for it.
+    Public Structure MappErr
+        Dim TabName As String
+        Dim ColName As String
+        Dim ErrMsg As String
+    End Structure
+
     Public MapV(0) As MapValidation.MappErr
 
     Public Function ValidateMapping(ByVal SCN As String, ByVal DCN As String, ByVal SDT As String, ByVal DDT As String, _

@@ -10,6 +10,8 @@ Module Module1
     Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer,
                       ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String,
                       ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    Public Const SW_NORMAL As Integer = 1
+    Public Const SW_SHOWNORMAL As Integer = 1
     ' Global Variable --- Module8
     Private DES As New Security.Cryptography.TripleDESCryptoServiceProvider
     Private MD5 As New Security.Cryptography.MD5CryptoServiceProvider
@@ -33,6 +35,16 @@ Module Module1
         Dim Selected As Integer ' 0 indicates NO
         Dim Pos As Integer
     End Structure
+    ' Values are the indexes of Form1's SOpt/DOpt option buttons for each kind.
+    Public Enum DLDB As Short
+        ORACLE = 0
+        ACCESS = 1
+        FoxPro = 2
+        MYSQL = 3
+        MSSQL = 4
+        TEXT = 6
+        TEXTPOLL = 7
+    End Enum
     Public Editing As Boolean
     Public SessionID As Integer
     Public SessionName As String
@@ -70,6 +82,8 @@ Module Module1
     Public IsODBCSrc As Boolean
     Public MySQLSrcDB As String
     Public MySQLDestDB As String
+    Public PostgSrcDB As String
+    Public PostgDestDB As String
     Public MSSQLSrcCE As Boolean = False
     Public MSSQLTgtCE As Boolean = False
     Public MSSQLSrcDB As String
@@ -100,7 +114,7 @@ Module Module1
     Public UseMySQLBulkMode As String = "N" ' By Default - 7 Dec 2011
     Public MySQLFKCheck As Integer = 1 ' By Default - 3 Jan 2012
     Public EnableMSSQLIdIns As String = "N" ' Enable Idenity - 4 Mar 2014
-    Public ConvertViewsFlag As Boolean = True
+    Public ConvertViewsFlag As Boolean = False
     Public SQLDumpViews As Boolean = False
 
     ' Global Variable --- Module20
@@ -765,6 +779,35 @@ ErrPos:
                 SS = ""
                 Exit Function
         End Select
+    End Function
+    ''' <summary>
+    ''' The source table's primary-key columns, comma separated, as the source connection's
+    ''' reader reports them; "" when it has none.
+    ''' </summary>
+    Public Function GetPriKeyCols(ByVal TableName As String, ByVal OwnName As String) As String
+        Dim DL As New DLClass, Cols As String = ""
+        Dim Tab As String = TableName
+        If SDB = "MySQL" Then
+            Tab = "`" & TableName & "`"
+        ElseIf SDB = "ORACLE" Then
+            If Len(Trim(OwnName)) > 0 Then Tab = OwnName & "." & TableName
+        ElseIf SDB = "MSSQL" And Len(OwnName) > 0 Then
+            Tab = "[" & OwnName & "].[" & TableName & "]"
+        ElseIf SDB <> "ODBC" Then
+            Tab = "[" & TableName & "]"
+        End If
+        Try
+            DL.OpenConnection(SConn, SConnType, SDB)
+            Dim Rdr As IDataReader = DL.GetReader("SELECT * FROM " & Tab & " WHERE 1=2")
+            For Each Row As DataRow In DL.GetDLSchema(Rdr).Rows
+                If Not IsDBNull(Row("IsPrimary")) AndAlso Row("IsPrimary") = 1 Then Cols = Cols & IIf(Len(Cols) > 0, ",", "") & Row("FieldName")
+            Next
+            Rdr.Close()
+        Catch
+            Cols = ""
+        End Try
+        DL.CloseConnection()
+        Return Cols
     End Function
     Public Sub GotoDestForm()
         If SQLDumpViews Then

@@ -60,18 +60,18 @@ Partial Module Module2
 
         ' FoxPro free tables are addressed by file path. The name is bracketed when it holds a
         ' space.
-        If DDB = "FOXPRO" And VFPDirDBC = "DIR" Then
+        If DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR" Then
             If InStr(DTabs(Pos).TableName, " ") Then
                 Sql = Sql & "[" & DBFPath & DTabs(Pos).TableName & ".dbf] ("
             Else
                 Sql = Sql & DBFPath & DTabs(Pos).TableName & ".dbf ("
             End If
         Else
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 Sql = Sql & ToOracle(DTabs(Pos).TableName) & " ("
-            ElseIf DDB = "MySQL" Then
+            ElseIf DDB_Renamed = "MySQL" Then
                 Sql = Sql & "`" & DTabs(Pos).TableName & "` ("
-            ElseIf DDB = "MSSQL" Then
+            ElseIf DDB_Renamed = "MSSQL" Then
                 If Len(DTabs(Pos).OwnName) > 0 Then
                     Sql = Sql & "[" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] ("
                 Else
@@ -94,16 +94,16 @@ Partial Module Module2
                     Else
                         DcName = SDCols(K).SCName
                     End If
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         Sql = Sql & " [" & DcName & "],"
                         Tsql = Tsql & " [" & DcName & "],"
-                    ElseIf DDB = "MySQL" Then
+                    ElseIf DDB_Renamed = "MySQL" Then
                         Sql = Sql & " `" & DcName & "`,"
                         Tsql = Tsql & " `" & DcName & "`,"
-                    ElseIf DDB = "MSSQL" Then
+                    ElseIf DDB_Renamed = "MSSQL" Then
                         Sql = Sql & " [" & DcName & "],"
                         Tsql = Tsql & " [" & DcName & "],"
-                    ElseIf DDB = "ORACLE" Then
+                    ElseIf DDB_Renamed = "ORACLE" Then
                         Sql = Sql & ToOracle(DcName) & ","
                         Tsql = Tsql & ToOracle(DcName) & ","
                     Else : Sql = Sql & DcName & ","
@@ -118,17 +118,17 @@ Partial Module Module2
         Sql = Sql & ") VALUES ("
 
         Tsql = Left(Tsql, Len(Tsql) - 1)
-        If DDB = "ACCESS" Then
+        If DDB_Renamed = "ACCESS" Then
             Tsql = Tsql & " FROM [" & DTabs(Pos).TableName & "] "
-        ElseIf DDB = "MySQL" Then
+        ElseIf DDB_Renamed = "MySQL" Then
             Tsql = Tsql & " FROM `" & DTabs(Pos).TableName & "` "
-        ElseIf DDB = "MSSQL" Then
+        ElseIf DDB_Renamed = "MSSQL" Then
             If Len(DTabs(Pos).OwnName) > 0 Then
                 Tsql = Tsql & " FROM [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] "
             Else
                 Tsql = Tsql & " FROM [" & DTabs(Pos).TableName & "] "
             End If
-        ElseIf DDB = "ORACLE" Then
+        ElseIf DDB_Renamed = "ORACLE" Then
             Tsql = Tsql & " FROM " & ToOracle(DTabs(Pos).TableName)
         Else
             Tsql = Tsql & " FROM " & DTabs(Pos).TableName
@@ -210,7 +210,7 @@ Partial Module Module2
 
         SavedLog = LogTxt
 
-        If DDB = "MSSQL" Then
+        If DDB_Renamed = "MSSQL" Then
             If GetMSSQL_Bulk() = "Y" Then
                 HasBinaryField = False
                 For K = 0 To SrcRS.FieldCount - 1
@@ -245,7 +245,7 @@ Partial Module Module2
 
         ' Direct load needs an ODAC target connection, the bulk option set, and an edition other
         ' than T.
-        If DDB = "ORACLE" And DConnType = "ODAC" And UseOraBulkMode = "Y" Then
+        If DDB_Renamed = "ORACLE" And DConnType = "ODAC" And UseOraBulkMode = "Y" Then
             If DLEdition = "T" Then 'Oracle Direct Path Load not available in Trial Edition
                 SetLogTxt("T", vbCrLf & "Oracle Direct Insert is not available in Trial Edition")
             Else
@@ -287,10 +287,10 @@ Partial Module Module2
         ' must match the target engine so names with spaces or reserved words work.
         If DConnType = "OLEDB" Then
             DbA = New OleDb.OleDbCommandBuilder(TgtAdp)
-            If DDB = "MySQL" Then
+            If DDB_Renamed = "MySQL" Then
                 DbA.QuotePrefix = "`"
                 DbA.QuoteSuffix = "`"
-            ElseIf DDB = "MSSQL" Or DDB = "ACCESS" Then
+            ElseIf DDB_Renamed = "MSSQL" Or DDB_Renamed = "ACCESS" Then
                 DbA.QuotePrefix = "["
                 DbA.QuoteSuffix = "]"
             Else
@@ -304,10 +304,10 @@ Partial Module Module2
             OraA.QuoteSuffix = ""
         Else
             OdA = New Odbc.OdbcCommandBuilder(TgtAdp)
-            If DDB = "MySQL" Then
+            If DDB_Renamed = "MySQL" Then
                 OdA.QuotePrefix = "`"
                 OdA.QuoteSuffix = "`"
-            ElseIf DDB = "MSSQL" Or DDB = "ACCESS" Then
+            ElseIf DDB_Renamed = "MSSQL" Or DDB_Renamed = "ACCESS" Then
                 OdA.QuotePrefix = "["
                 OdA.QuoteSuffix = "]"
             Else
@@ -337,7 +337,7 @@ Partial Module Module2
                         If SDB = "FOXPRO" And SrcRS.GetDataTypeName(L) = "DBTYPE_BINARY" Then
                             TgtDrow.Item(L) = Encoding.UTF8.GetString(SrcRS.Item(L))
                         Else
-                            If DDB <> "MySQL" Then  'ODBC library does not like returning byte array values
+                            If DDB_Renamed <> "MySQL" Then  'ODBC library does not like returning byte array values
                                 BytBuffer = SrcRS.Item(L)
                                 TgtDrow.Item(L) = BytBuffer
                             Else
@@ -349,7 +349,7 @@ Partial Module Module2
                         TgtDrow.Item(L) = DBNull.Value
                     End If
                 ElseIf SrcRS.GetFieldType(L).FullName = "System.Boolean" Then
-                    If DDB = "ORACLE" Then
+                    If DDB_Renamed = "ORACLE" Then
                         ' Oracle targets receive the Boolean as the text "1" or "0".
                         TgtDrow.Item(L) = IIf(SrcRS.Item(L), "1", "0")
                     Else
@@ -367,7 +367,7 @@ Partial Module Module2
                             TgtDrow.Item(L) = SrcRS.Item(L)
                         End If
                     End If
-                ElseIf DDB = "MSSQL" And (SrcRS.GetFieldType(L).FullName = "System.Date" _
+                ElseIf DDB_Renamed = "MSSQL" And (SrcRS.GetFieldType(L).FullName = "System.Date" _
                     Or SrcRS.GetFieldType(L).FullName = "System.DateTime") Then
                     If TgtDs.Tables(0).Columns(L).DataType.Name = "String" Then
                         If IsDBNull(SrcRS.Item(L)) Then

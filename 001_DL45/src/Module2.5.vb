@@ -169,7 +169,7 @@ Partial Module Module2
         If Not FirstRow And GetMySQL_Bulk() = "Y" Then
 
             Dim MyDL1 As New DLClass
-            MyDL1.OpenConnection(DConn, DConnType, DDB)
+            MyDL1.OpenConnection(DConn, DConnType, DDB_Renamed)
 
             ' Foreign key checks are switched off for this session only, and only when
             ' MySQLFKCheck is 1. The matching restore comes after the loop.

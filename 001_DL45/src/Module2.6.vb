@@ -43,12 +43,12 @@ Partial Module Module2
         If TextMode = "E" Then 'Set Text to Bold Red
             ' For these Oracle codes the form shows a skip notice instead of Msg, but the file
             ' below still receives the original Msg.
-            If UCase(DDB) = "ORACLE" And (InStr(Msg, "ORA-01408") > 0 Or InStr(Msg, "ORA-02261") > 0) Then
+            If UCase(DDB_Renamed) = "ORACLE" And (InStr(Msg, "ORA-01408") > 0 Or InStr(Msg, "ORA-02261") > 0) Then
                 'Error creating such Unique Composite Index. Do not flag as error
                 Frm14.LogTxt.AppendText(vbCrLf & "Skipping Index since such Unique or Primary Key Index already exist")
             Else
                 'MSSQL does not allow load to Identity Column. Do not flag as error
-                If UCase(DDB) = "MSSQL" And InStr(Msg, "does not have the identity property") > 0 Then Exit Sub
+                If UCase(DDB_Renamed) = "MSSQL" And InStr(Msg, "does not have the identity property") > 0 Then Exit Sub
 
                 ' The previous colour is restored so that later appends are not red.
                 Dim C As Color = Frm14.LogTxt.SelectionColor
@@ -113,18 +113,18 @@ L0:
         Dim EncQ As String = Chr(34)
 
         'Set target insert Statement
-        If DDB = "FOXPRO" And VFPDirDBC = "DIR" Then
+        If DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR" Then
             If InStr(DTabs(Pos).TableName, " ") <> 0 Then
                 InsStmt = "INSERT INTO [" & DBFPath & DTabs(Pos).TableName & ".dbf] ("
             Else
                 InsStmt = "INSERT INTO " & DBFPath & DTabs(Pos).TableName & ".dbf ("
             End If
 
-        ElseIf DDB = "ORACLE" Then
+        ElseIf DDB_Renamed = "ORACLE" Then
             InsStmt = "INSERT INTO " & ToOracle(DTabs(Pos).TableName) & " ("
-        ElseIf DDB = "MySQL" Then
+        ElseIf DDB_Renamed = "MySQL" Then
             InsStmt = "INSERT INTO `" & DTabs(Pos).TableName & "` ("
-        ElseIf DDB = "MSSQL" Then
+        ElseIf DDB_Renamed = "MSSQL" Then
             'Check if owner
             If Len(DTabs(Pos).OwnName) <= 0 Then
                 InsStmt = "INSERT INTO [" & DTabs(Pos).TableName & "] ("
@@ -150,16 +150,16 @@ L0:
                         CSQL = SDCols(SRCol).SCName
                     End If
 
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         InsStmt &= " [" & CSQL & "],"
                         SSQL &= " [" & CSQL & "],"
-                    ElseIf DDB = "MySQL" Then
+                    ElseIf DDB_Renamed = "MySQL" Then
                         InsStmt &= " `" & CSQL & "`,"
                         SSQL &= " `" & CSQL & "`,"
-                    ElseIf DDB = "MSSQL" Then
+                    ElseIf DDB_Renamed = "MSSQL" Then
                         InsStmt &= " [" & CSQL & "],"
                         SSQL &= " [" & CSQL & "],"
-                    ElseIf DDB = "ORACLE" Then
+                    ElseIf DDB_Renamed = "ORACLE" Then
                         InsStmt &= ToOracle(CSQL) & ","
                         SSQL &= ToOracle(CSQL) & ","
                     Else
@@ -176,18 +176,18 @@ L0:
         SSQL = Left(SSQL, Len(SSQL) - 1)
 
         'Complete statement
-        If DDB = "ACCESS" Then
+        If DDB_Renamed = "ACCESS" Then
             SSQL &= " FROM [" & DTabs(Pos).TableName & "] "
-        ElseIf DDB = "MySQL" Then
+        ElseIf DDB_Renamed = "MySQL" Then
             SSQL &= " FROM `" & DTabs(Pos).TableName & "` "
-        ElseIf DDB = "MSSQL" Then
+        ElseIf DDB_Renamed = "MSSQL" Then
             'Check if owner
             If Len(DTabs(Pos).OwnName) <= 0 Then
                 SSQL &= " FROM [" & DTabs(Pos).TableName & "] "
             Else
                 SSQL &= " FROM [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] "
             End If
-        ElseIf DDB = "ORACLE" Then
+        ElseIf DDB_Renamed = "ORACLE" Then
             SSQL &= " FROM " & ToOracle(DTabs(Pos).TableName)
         Else
             SSQL &= " FROM " & DTabs(Pos).TableName
@@ -297,7 +297,7 @@ L0:
         Dim TgtSelSQL As Data.IDataReader
         EncChr = "?"
 
-        InsDLC.OpenConnection(DConn, DConnType, DDB)
+        InsDLC.OpenConnection(DConn, DConnType, DDB_Renamed)
         ' WHERE 1=2 returns no rows. It only opens a reader on the target's column layout.
         TgtSelSQL = InsDLC.GetReader(SSQL & " WHERE 1=2")
         LogTxt4Row1 = LogTxt
@@ -336,7 +336,7 @@ L0:
                     Param1.ParameterName = EncChr & Replace(SDR.GetName(RowPos), " ", "_")
 
                     If SDR.GetFieldType(RowPos).FullName = "System.Date" Then
-                        If DDB = "MySQL" Or DDB = "MSSQL" Then
+                        If DDB_Renamed = "MySQL" Or DDB_Renamed = "MSSQL" Then
                             Param1.Value = Format(SDR.GetValue(RowPos), "yyyy-MM-dd")
                         Else
                             ' Targets other than MySQL and MSSQL receive the day-month-year text
@@ -345,7 +345,7 @@ L0:
                         End If
 
                     ElseIf SDR.GetFieldType(RowPos).FullName = "System.DateTime" Then
-                        If DDB = "MySQL" Or DDB = "MSSQL" Then
+                        If DDB_Renamed = "MySQL" Or DDB_Renamed = "MSSQL" Then
                             Param1.Value = Format(SDR.GetValue(RowPos), "yyyy-MM-dd HH:mm:ss")
                         Else
                             Param1.Value = Format(SDR.GetValue(RowPos), "dd-MM-yyyy HH:mm:ss")
@@ -366,14 +366,14 @@ L0:
                 For RowPos = 0 To SDR.FieldCount - 1
                     If Not IsDBNull(SDR(RowPos)) Then
                         If SDR.GetFieldType(RowPos).FullName = "System.Date" Then
-                            If DDB = "MySQL" Or DDB = "MSSQL" Then
+                            If DDB_Renamed = "MySQL" Or DDB_Renamed = "MSSQL" Then
                                 IDLC.Parameters(RowPos).Value = Format(SDR(RowPos), "yyyy-MM-dd")
                             Else
                                 IDLC.Parameters(RowPos).Value = Format(SDR(RowPos), "dd-MM-yyyy")
                             End If
 
                         ElseIf SDR.GetFieldType(RowPos).FullName = "System.DateTime" Then
-                            If DDB = "MySQL" Or DDB = "MSSQL" Then
+                            If DDB_Renamed = "MySQL" Or DDB_Renamed = "MSSQL" Then
                                 IDLC.Parameters(RowPos).Value = Format(SDR(RowPos), "yyyy-MM-dd HH:mm:ss")
                             Else
                                 IDLC.Parameters(RowPos).Value = Format(SDR(RowPos), "dd-MM-yyyy HH:mm:ss")
@@ -432,14 +432,14 @@ L0:
         End If
         'Checks if field is date and return value should it be of date type, where time removed
         If FDType = "System.Date" Then
-            If DDB = "MySQL" Then
+            If DDB_Renamed = "MySQL" Then
                 GetDateValue = Format(FVal, "yyyy-MM-dd")
             Else
                 GetDateValue = Format(FVal, "dd-MM-yyyy")
             End If
 
         ElseIf FDType = "System.DateTime" Then
-            If DDB = "MySQL" Then
+            If DDB_Renamed = "MySQL" Then
                 GetDateValue = Format(FVal, "yyyy-MM-dd HH:mm:ss")
             Else
                 GetDateValue = Format(FVal, "dd-MM-yyyy HH:mm:ss")
@@ -473,9 +473,9 @@ L0:
     ''' </summary>
     Private Function GetEncCharLeft() As String
         GetEncCharLeft = ""
-        If DDB = "MSSQL" Or DDB = "ACCESS" Then
+        If DDB_Renamed = "MSSQL" Or DDB_Renamed = "ACCESS" Then
             GetEncCharLeft = "["
-        ElseIf DDB = "MYSQL" Then
+        ElseIf DDB_Renamed = "MYSQL" Then
             GetEncCharLeft = "`"
         Else
             '_=Oracle | ~=MySQL | !=Foxpro | %=MsSQL | $=ODBC | &=Oledb
@@ -486,9 +486,9 @@ L0:
 
     Private Function GetEncCharRight() As String
         GetEncCharRight = ""
-        If DDB = "MSSQL" Or DDB = "ACCESS" Then
+        If DDB_Renamed = "MSSQL" Or DDB_Renamed = "ACCESS" Then
             GetEncCharRight = "]"
-        ElseIf DDB = "MYSQL" Then
+        ElseIf DDB_Renamed = "MYSQL" Then
             GetEncCharRight = "`"
         Else
             '_=Oracle | ~=MySQL | !=Foxpro | %=MsSQL | $=ODBC | &=Oledb
@@ -534,7 +534,7 @@ L0:
 
         SqlStmt = ""
         DLCObj = New DLClass
-        DLCObj.OpenConnection(DConn, DConnType, DDB)
+        DLCObj.OpenConnection(DConn, DConnType, DDB_Renamed)
         GetFK = DLCObj.GetReader("select CONSTRAINT_NAME from INFORMATION_SCHEMA.TABLE_CONSTRAINTS where TABLE_NAME='" & Replace(TabName, "'", "''") & "' AND TABLE_SCHEMA='" & Replace(OwnName, "'", "''") & "' AND CONSTRAINT_TYPE='PRIMARY KEY'")
         ' The first Read happens before the loop, so GetFK(0) is valid on entry. The loop ends
         ' when the next Read returns False.

@@ -34,7 +34,7 @@ Partial Module Module2
         FTSql = ""
         Dim tConn1 As New DLClass
 
-        tConn1.OpenConnection(DConn, DConnType, DDB)
+        tConn1.OpenConnection(DConn, DConnType, DDB_Renamed)
 
         FTSql = "select table_schema,table_name,constraint_name from information_schema.key_column_usage  "
         ' Backslashes are doubled before quotes because MySQL string literals treat a backslash as
@@ -50,7 +50,7 @@ Partial Module Module2
                 Dim tConn11 As New DLClass
                 ' Each ALTER runs on its own connection because the first one is still busy with
                 ' the open reader over the key list.
-                tConn11.OpenConnection(DConn, DConnType, DDB)
+                tConn11.OpenConnection(DConn, DConnType, DDB_Renamed)
                 tCmd = tConn11.GetCommand(FTSql)
                 tCmd.ExecuteNonQuery()
                 tCmd.Dispose()
@@ -80,7 +80,7 @@ L0:
         Dim FTSql As String
         FTSql = ""
 
-        tConn1.OpenConnection(DConn, DConnType, DDB)
+        tConn1.OpenConnection(DConn, DConnType, DDB_Renamed)
 
         ' A relationship has one row per column pair, so distinct yields one ALTER per constraint.
         ' szObject is the referencing table.

@@ -37,7 +37,7 @@ Module Module4
         RowsInserted = 0
         CurRow = 0
         Dim DLM As New DLClass
-        DLM.OpenConnection(DConn, DConnType, DDB)
+        DLM.OpenConnection(DConn, DConnType, DDB_Renamed)
         Frm14.RowPro.Minimum = 1
         If NoOfBatches > 1 Then Frm14.RowPro.Maximum = NoOfBatches
         If NoOfBatches > 0 Then
@@ -194,11 +194,11 @@ L1:
         Dim SelSql As String
         Dim TestDR As IDataReader
         SrcTgtTableMatch = False
-        TestDL.OpenConnection(DConn, DConnType, DDB)
-        If DDB = "MSSQL" Then
+        TestDL.OpenConnection(DConn, DConnType, DDB_Renamed)
+        If DDB_Renamed = "MSSQL" Then
             SelSql = "select * from [" & Replace(DTabs(Pos).OwnName, "]", "]]") & "].[" & Replace(DTabs(Pos).TableName, "]", "]]") & "]"
             TestDR = TestDL.GetReader(SelSql)
-        ElseIf DDB = "MySQL" Then
+        ElseIf DDB_Renamed = "MySQL" Then
             ' Only the table name is used, so the connection's current database applies. Backticks
             ' in the name are doubled.
             SelSql = "select * from `" & Replace(DTabs(Pos).TableName, "`", "``") & "`"

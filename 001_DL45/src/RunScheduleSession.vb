@@ -52,7 +52,7 @@ Module RunScheduleSession
             F14.Visible = False
         End If
 
-        F14.SrcDestLabel.Text = "Source DB:" & SDB & " To Target DB:" & DDB
+        F14.SrcDestLabel.Text = "Source DB:" & SDB & " To Target DB:" & DDB_Renamed
         F14.SrcDestLabel.Refresh()
         ' Lets the label paint before the long copy blocks the UI thread.
         Application.DoEvents()
@@ -63,12 +63,12 @@ Module RunScheduleSession
 
                 ' Text to database and database to database use StartLoading. Any text target uses
                 ' StartLoadFromDB2Text.
-                If SDB = "TEXT" And DDB <> "TEXT" Then
+                If SDB = "TEXT" And DDB_Renamed <> "TEXT" Then
 
                     StartLoading(SesLogFname, F14)
-                ElseIf SDB <> "TEXT" And DDB = "TEXT" Then
+                ElseIf SDB <> "TEXT" And DDB_Renamed = "TEXT" Then
                     StartLoadFromDB2Text(SesLogFname, F14)
-                ElseIf SDB = "TEXT" And DDB = "TEXT" Then
+                ElseIf SDB = "TEXT" And DDB_Renamed = "TEXT" Then
                     StartLoadFromDB2Text(SesLogFname, F14)
                 Else
                     StartLoading(SesLogFname, F14)
@@ -93,7 +93,7 @@ Module RunScheduleSession
         RSCmd.CommandText = "update sessions set " & "LastRunDate='" & LastRunDatetime.ToString("yyyy-MM-dd") & "',LastRunTime='" & LastRunDatetime.ToString("HH\:mm\:ss") & "',SessionError=" & IIf(SessionFlag, "1", "0") & " where sessionid=" & SesCode
 
         RSCmd.ExecuteNonQuery()
-        If DDB <> "TEXT" And MainFlag = True And SQLDump = False Then
+        If DDB_Renamed <> "TEXT" And MainFlag = True And SQLDump = False Then
             Dim I As Integer
             For I = 0 To UBound(FirstDLTabs)
                 ' Tables created in this run are marked as existing and their first-time option is
@@ -157,9 +157,9 @@ errhand:
             DConn = RSRdr("TargetConnStr")
 
             SDB = RSRdr("SourceDBName")
-            DDB = RSRdr("TargetDBName")
+            DDB_Renamed = RSRdr("TargetDBName")
             SrcVFPDirDBC = IIf(IsDBNull(RSRdr("SourceType")), "", RSRdr("SourceType"))
-            If DDB = "MSSQL" Then
+            If DDB_Renamed = "MSSQL" Then
                 ' An MSSQL target with no type is treated as Below 2005. For other targets
                 ' TargetType goes to VFPDirDBC.
                 MSSQLDestVer = IIf(IsDBNull(RSRdr("TargetType")), "Below 2005", RSRdr("TargetType"))
@@ -318,7 +318,7 @@ errhand:
                     STabs(I).TextQualifier = IIf(IsDBNull(RSRdr("TextQ")), "", RSRdr("TextQ"))
 
                 End If
-                If DDB = "TEXT" Then
+                If DDB_Renamed = "TEXT" Then
 
                     DFormat = IIf(IsDBNull(RSRdr("DFormat")), "", RSRdr("DFormat"))
                     TextDirDest = IIf(IsDBNull(RSRdr("TextDirDest")), "", RSRdr("TextDirDest"))
@@ -471,7 +471,7 @@ errhand:
 
                     STabs(I).ColHeader = RSRdr("SFirstColLine")
 
-                    If DDB = "TEXT" Then
+                    If DDB_Renamed = "TEXT" Then
                         DFormat = IIf(IsDBNull(RSRdr("DFormat")), "", RSRdr("DFormat"))
                         TextDirDest = IIf(IsDBNull(RSRdr("TextDirDest")), "", RSRdr("TextDirDest"))
                         FileFormat = IIf(IsDBNull(RSRdr("FileFormat")), "", RSRdr("FileFormat"))

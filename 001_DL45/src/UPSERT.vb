@@ -67,16 +67,16 @@ Module UPSERT
 
         Dim ErrCount As Integer = 0
         Dim ParamID As String = "?"
-        If UCase(DDB) = "MSSQL" Then
+        If UCase(DDB_Renamed) = "MSSQL" Then
             ParamID = "@"
-        ElseIf UCase(DDB) = "MYSQL" Then
+        ElseIf UCase(DDB_Renamed) = "MYSQL" Then
             ParamID = "?"
         Else
             ParamID = "?"
         End If
         Dim PMVal(0) As String
         Dim PMType(0) As String
-        If DDB = "FOXPRO" And VFPDirDBC = "DIR" Then
+        If DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR" Then
             If InStr(DTabs(Pos).TableName, " ") Then
                 InsIntoSQL = "INSERT INTO [" & DBFPath & DTabs(Pos).TableName & ".dbf] ("
                 UpdSQL = "UPDATE [" & DBFPath & DTabs(Pos).TableName & ".dbf] SET"
@@ -85,15 +85,15 @@ Module UPSERT
                 UpdSQL = "UPDATE " & DBFPath & DTabs(Pos).TableName & ".dbf SET "
             End If
         Else
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 InsIntoSQL = "INSERT INTO " & ToOracle(DTabs(Pos).TableName) & " ("
                 UpdSQL = "UPDATE " & ToOracle(DTabs(Pos).TableName) & " SET "
 
-            ElseIf DDB = "MySQL" Then
+            ElseIf DDB_Renamed = "MySQL" Then
                 InsIntoSQL = "INSERT INTO `" & DTabs(Pos).TableName & "` ("
                 UpdSQL = "UPDATE `" & DTabs(Pos).TableName & "` SET "
 
-            ElseIf DDB = "MSSQL" Then
+            ElseIf DDB_Renamed = "MSSQL" Then
                 If Not Len(DTabs(Pos).OwnName) > 0 Then
                     InsIntoSQL = "INSERT INTO [" & DTabs(Pos).TableName & "] ("
                     UpdSQL = "UPDATE [" & DTabs(Pos).TableName & "] SET "
@@ -120,20 +120,20 @@ Module UPSERT
                         ColTypeArr = SDCols(FldName).SDtype
                     End If
 
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         InsIntoSQL = InsIntoSQL & " [" & ColName & "],"
                         InsValSQL = InsValSQL & " [" & ColName & "],"
                         UpdSQL = UpdSQL & " [" & ColName & "]=?,"
                     Else
-                        If DDB = "MySQL" Then
+                        If DDB_Renamed = "MySQL" Then
                             InsIntoSQL = InsIntoSQL & " `" & ColName & "`,"
                             InsValSQL = InsValSQL & " `" & ColName & "`,"
                             UpdSQL = UpdSQL & " `" & ColName & "`=?,"
-                        ElseIf DDB = "MSSQL" Then
+                        ElseIf DDB_Renamed = "MSSQL" Then
                             InsIntoSQL = InsIntoSQL & " [" & ColName & "],"
                             InsValSQL = InsValSQL & " [" & ColName & "],"
                             UpdSQL = UpdSQL & " [" & ColName & "]=?,"
-                        ElseIf DDB = "ORACLE" Then
+                        ElseIf DDB_Renamed = "ORACLE" Then
                             InsIntoSQL = InsIntoSQL & ColName & ","
                             UpdSQL = UpdSQL & ColName & "=" & ":" & ColName & ","
                             InsValSQL = InsValSQL & ColName & ","
@@ -164,17 +164,17 @@ Module UPSERT
         InsIntoSQL = InsIntoSQL & ") VALUES ("
 
         UpdSQL = Left(UpdSQL, Len(UpdSQL) - 1)
-        If DDB = "MSSQL" Or DDB = "ACCESS" Then
+        If DDB_Renamed = "MSSQL" Or DDB_Renamed = "ACCESS" Then
             UpdSQL = UpdSQL & " WHERE [" & Col1CName & "]="
         Else
-            If DDB = "MySQL" Then
+            If DDB_Renamed = "MySQL" Then
                 UpdSQL = UpdSQL & " WHERE `" & Col1CName & "`="
             Else
                 UpdSQL = UpdSQL & " WHERE " & Col1CName & "="
             End If
         End If
         For FldName = 0 To UBound(PMVal)
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 InsIntoSQL = InsIntoSQL & ":" & Mid(PMVal(FldName), 2) & ","
             Else
                 InsIntoSQL = InsIntoSQL & "?,"
@@ -184,13 +184,13 @@ Module UPSERT
         InsIntoSQL = InsIntoSQL & ")"
 
         InsValSQL = Left(InsValSQL, Len(InsValSQL) - 1)
-        If DDB = "ACCESS" Then
+        If DDB_Renamed = "ACCESS" Then
             InsValSQL = InsValSQL & " FROM [" & DTabs(Pos).TableName & "] "
 
-        ElseIf DDB = "MySQL" Then
+        ElseIf DDB_Renamed = "MySQL" Then
             InsValSQL = InsValSQL & " FROM `" & DTabs(Pos).TableName & "` "
         Else
-            If DDB = "MSSQL" Then
+            If DDB_Renamed = "MSSQL" Then
                 If Not Len(DTabs(Pos).OwnName & "") > 0 Then
                     InsValSQL = InsValSQL & " FROM [" & DTabs(Pos).TableName & "] "
                 Else
@@ -267,14 +267,14 @@ Module UPSERT
         End If
         SrcTabDC = New DLClass ' cant reuse existing class
         DBCnt = New DLClass
-        SrcTabDC.OpenConnection(DConn, DConnType, DDB)
-        DBCnt.OpenConnection(DConn, DConnType, DDB)
+        SrcTabDC.OpenConnection(DConn, DConnType, DDB_Renamed)
+        DBCnt.OpenConnection(DConn, DConnType, DDB_Renamed)
         DChkCmd = SrcTabDC.GetCommand2
         DUpdCmd = SrcTabDC.GetCommand2
         DChkCmd.CommandType = CommandType.Text
         DUpdCmd.CommandType = CommandType.Text
 
-        If DDB = "MSSQL" And EnableMSSQLIdIns = "Y" Then
+        If DDB_Renamed = "MSSQL" And EnableMSSQLIdIns = "Y" Then
             Dim StrTmp As String = ""
             If Not Len(DTabs(Pos).OwnName) > 0 Then
                 StrTmp = "SELECT OBJECTPROPERTY( OBJECT_ID(N'" & DTabs(Pos).TableName & "'), 'TableHasIdentity')"
@@ -282,7 +282,7 @@ Module UPSERT
                 StrTmp = "SELECT OBJECTPROPERTY( OBJECT_ID(N'" & DTabs(Pos).OwnName & "." & DTabs(Pos).TableName & "'), 'TableHasIdentity')"
             End If
             Dim DCls As New DLClass
-            DCls.OpenConnection(DConn, DConnType, DDB)
+            DCls.OpenConnection(DConn, DConnType, DDB_Renamed)
             Dim drCls As DbDataReader = DCls.GetReader(StrTmp)
             drCls.Read()
             If drCls.GetInt32(0) = 1 Then
@@ -354,12 +354,12 @@ Module UPSERT
                     Col1Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName1))
                     Col1Val = "'" & Replace(Col1Val, "'", "''") & "'"
                 Case "System.DateTime", "System.Date", "System.TimeStamp"
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         Col1Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName1)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName1), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                     Else
-                        If DDB = "FOXPRO" Then
+                        If DDB_Renamed = "FOXPRO" Then
                             Col1Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName1)), "NULL", "(" & Format(SrcCnt.Item(STabs(Pos).SCName1), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                        ElseIf DDB = "ORACLE" Then
+                        ElseIf DDB_Renamed = "ORACLE" Then
                             Col1Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName1)), "NULL", "To_Date('" & Format(SrcCnt.Item(STabs(Pos).SCName1), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                         Else
                             Col1Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName1)), "NULL", "'" & Format(SrcCnt.Item(STabs(Pos).SCName1), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -382,12 +382,12 @@ Module UPSERT
                         Col2Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName2))
                         Col2Val = "'" & Replace(Col2Val, "'", "''") & "'"
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             Col2Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName2)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName2), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                         Else
-                            If DDB = "FOXPRO" Then
+                            If DDB_Renamed = "FOXPRO" Then
                                 Col2Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName2)), "NULL", "(" & Format(SrcCnt.Item(STabs(Pos).SCName2), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                            ElseIf DDB = "ORACLE" Then
+                            ElseIf DDB_Renamed = "ORACLE" Then
                                 Col2Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName2)), "NULL", "To_Date('" & Format(SrcCnt.Item(STabs(Pos).SCName2), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                             Else
                                 Col2Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName2)), "NULL", "'" & Format(SrcCnt.Item(STabs(Pos).SCName2), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -409,12 +409,12 @@ Module UPSERT
                         Col3Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName3))
                         Col3Val = "'" & Replace(Col3Val, "'", "''") & "'"
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             Col3Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName3)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName3), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                         Else
-                            If DDB = "FOXPRO" Then
+                            If DDB_Renamed = "FOXPRO" Then
                                 Col3Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName3)), "NULL", "(" & Format(SrcCnt.Item(STabs(Pos).SCName3), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                            ElseIf DDB = "ORACLE" Then
+                            ElseIf DDB_Renamed = "ORACLE" Then
                                 Col3Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName3)), "NULL", "To_Date('" & Format(SrcCnt.Item(STabs(Pos).SCName3), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                             Else
                                 Col3Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName3)), "NULL", "'" & Format(SrcCnt.Item(STabs(Pos).SCName3), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -436,12 +436,12 @@ Module UPSERT
                         Col4Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName4))
                         Col4Val = "'" & Replace(Col4Val, "'", "''") & "'"
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             Col4Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName4)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName4), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                         Else
-                            If DDB = "FOXPRO" Then
+                            If DDB_Renamed = "FOXPRO" Then
                                 Col4Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName4)), "NULL", "(" & Format(SrcCnt.Item(STabs(Pos).SCName4), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                            ElseIf DDB = "ORACLE" Then
+                            ElseIf DDB_Renamed = "ORACLE" Then
                                 Col4Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName4)), "NULL", "To_Date('" & Format(SrcCnt.Item(STabs(Pos).SCName4), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                             Else
                                 Col4Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName4)), "NULL", "'" & Format(SrcCnt.Item(STabs(Pos).SCName4), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -464,20 +464,20 @@ Module UPSERT
                 Col1UpdSQL = UpdSQL & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val & " AND " & Col4CName & "=" & Col4Val
             End If
             If Len(STabs(Pos).DCName4) > 0 Then
-                If DDB = "ACCESS" Then
+                If DDB_Renamed = "ACCESS" Then
                     DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
                 Else
-                    If DDB = "MSSQL" Then
+                    If DDB_Renamed = "MSSQL" Then
                         If Not Len(DTabs(Pos).OwnName) > 0 Then
                             DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
                         Else
                             DBValCnt = "select count(*) from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
                         End If
                     Else
-                        If DDB = "MySQL" Then
+                        If DDB_Renamed = "MySQL" Then
                             DBValCnt = "select count(*) from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val & " AND `" & Col2CName & "`=" & Col2Val & " AND `" & Col3CName & "`=" & Col3Val & " AND `" & Col4CName & "`=" & Col4Val
                         Else
-                            If DDB = "ORACLE" Then
+                            If DDB_Renamed = "ORACLE" Then
                                 DBValCnt = "select count(*) from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val & " AND " & Col4CName & "=" & Col4Val
                             Else
                                 DBValCnt = "select count(*) from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val & " AND " & Col4CName & "=" & Col4Val
@@ -487,20 +487,20 @@ Module UPSERT
                 End If
             Else
                 If Len(STabs(Pos).DCName3) > 0 Then
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val
                     Else
-                        If DDB = "MSSQL" Then
+                        If DDB_Renamed = "MSSQL" Then
                             If Not Len(DTabs(Pos).OwnName) > 0 Then
                                 DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val
                             Else
                                 DBValCnt = "select count(*) from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val
                             End If
                         Else
-                            If DDB = "MySQL" Then
+                            If DDB_Renamed = "MySQL" Then
                                 DBValCnt = "select count(*) from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val & " AND `" & Col2CName & "`=" & Col2Val & " AND `" & Col3CName & "`=" & Col3Val
                             Else
-                                If DDB = "ORACLE" Then
+                                If DDB_Renamed = "ORACLE" Then
                                     DBValCnt = "select count(*) from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val
                                 Else
                                     DBValCnt = "select count(*) from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val
@@ -510,20 +510,20 @@ Module UPSERT
                     End If
                 Else
                     If Len(STabs(Pos).DCName2) > 0 Then
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val
                         Else
-                            If DDB = "MSSQL" Then
+                            If DDB_Renamed = "MSSQL" Then
                                 If Not Len(DTabs(Pos).OwnName) > 0 Then
                                     DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val
                                 Else
                                     DBValCnt = "select count(*) from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val
                                 End If
                             Else
-                                If DDB = "MySQL" Then
+                                If DDB_Renamed = "MySQL" Then
                                     DBValCnt = "select count(*) from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val & " AND `" & Col2CName & "`=" & Col2Val
                                 Else
-                                    If DDB = "ORACLE" Then
+                                    If DDB_Renamed = "ORACLE" Then
                                         DBValCnt = "select count(*) from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val
                                     Else
                                         DBValCnt = "select count(*) from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val
@@ -532,20 +532,20 @@ Module UPSERT
                             End If
                         End If
                     Else
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val
                         Else
-                            If DDB = "MSSQL" Then
+                            If DDB_Renamed = "MSSQL" Then
                                 If Not Len(DTabs(Pos).OwnName) > 0 Then
                                     DBValCnt = "select count(*) from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val
                                 Else
                                     DBValCnt = "select count(*) from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val
                                 End If
                             Else
-                                If DDB = "MySQL" Then
+                                If DDB_Renamed = "MySQL" Then
                                     DBValCnt = "select count(*) from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val
                                 Else
-                                    If DDB = "ORACLE" Then
+                                    If DDB_Renamed = "ORACLE" Then
                                         DBValCnt = "select count(*) from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val
                                     Else
                                         DBValCnt = "select count(*) from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val
@@ -557,7 +557,7 @@ Module UPSERT
                 End If
             End If
             DChkCmd.CommandText = Col1UpdSQL
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 ' USE PARAMETERS
                 For FldName = 0 To SrcCnt.FieldCount - 1  ' Set ParamList USe in ADO.net while executing query
                     If SrcCnt.GetFieldType(FldName).FullName = "System.Boolean" Then
@@ -590,7 +590,7 @@ Module UPSERT
                 Next
             Else
                 For FldName = 0 To SrcCnt.FieldCount - 1  ' Set ParamList USe in ADO.net while executing query
-                    If ((DDB = "ACCESS" Or DDB = "MSSQL") And (SDB = "ACCESS" Or SDB = "TEXT" Or SDB = "TEXTPOL" Or SDB = "MSSQL") And (SrcCnt.GetFieldType(FldName).FullName = "System.Boolean" Or UCase(PMType(FldName)) = "BOOLEAN" Or UCase(PMType(FldName)) = "BIT")) Then
+                    If ((DDB_Renamed = "ACCESS" Or DDB_Renamed = "MSSQL") And (SDB = "ACCESS" Or SDB = "TEXT" Or SDB = "TEXTPOL" Or SDB = "MSSQL") And (SrcCnt.GetFieldType(FldName).FullName = "System.Boolean" Or UCase(PMType(FldName)) = "BOOLEAN" Or UCase(PMType(FldName)) = "BIT")) Then
                         DChkCmd.Parameters.Item(FldName).Value = IIf(CBool(SrcCnt.Item(FldName)), True, False)
                         DUpdCmd.Parameters.Item(FldName).Value = IIf(CBool(SrcCnt.Item(FldName)), True, False)
                     Else
@@ -614,7 +614,7 @@ Module UPSERT
                             Else
                                 If SrcCnt.GetFieldType(FldName).FullName = "System.Byte[]" Then
                                     If Not IsDBNull(SrcCnt.Item(FldName)) Then
-                                        If Not DDB = "MySQL" Then
+                                        If Not DDB_Renamed = "MySQL" Then
                                             BinVal = SrcCnt.Item(FldName)
                                             DChkCmd.Parameters.Item(FldName).Value = BinVal
                                             DUpdCmd.Parameters.Item(FldName).Value = BinVal
@@ -642,7 +642,7 @@ Module UPSERT
                 RowOpStatus = "I"
             Else
                 If STabs(Pos).LoadOpt = "UPSERT" Then
-                    If DDB = "MSSQL" And EnableMSSQLIdIns = "Y" Then
+                    If DDB_Renamed = "MSSQL" And EnableMSSQLIdIns = "Y" Then
                         DChkCmd.Parameters.RemoveAt(ParamID & Col1CName)
                         Col1UpdSQL = removeIdCol(Col1UpdSQL, Col1CName)
                         If Len(STabs(Pos).SCName2) > 0 Then
@@ -664,7 +664,7 @@ Module UPSERT
                         End If
                     End If
                     DChkCmd.ExecuteNonQuery()
-                    If DDB = "MSSQL" And EnableMSSQLIdIns = "Y" Then  ' all params removed
+                    If DDB_Renamed = "MSSQL" And EnableMSSQLIdIns = "Y" Then  ' all params removed
                         DChkCmd.Parameters.Clear()
                         For FldName = 0 To UBound(PMVal)
                             pX1 = DChkCmd.CreateParameter()
@@ -705,7 +705,7 @@ Module UPSERT
                 End If
             End If
         End While
-        If UCase(DDB) = "MSSQL" And EnableMSSQLIdIns = "Y" And MSSQLTableHasIdentityCol Then
+        If UCase(DDB_Renamed) = "MSSQL" And EnableMSSQLIdIns = "Y" And MSSQLTableHasIdentityCol Then
             If Not Len(DTabs(Pos).OwnName) > 0 Then
                 Icmd.CommandText = "SET IDENTITY_INSERT [" & DTabs(Pos).TableName & "] OFF"
             Else
@@ -829,8 +829,8 @@ L40:
         SrcCnRs.OpenConnection(SConn, SConnType, SDB)
         SrcTabDC = New DLClass
         DBCnt = New DLClass
-        SrcTabDC.OpenConnection(DConn, DConnType, DDB)
-        DBCnt.OpenConnection(DConn, DConnType, DDB)
+        SrcTabDC.OpenConnection(DConn, DConnType, DDB_Renamed)
+        DBCnt.OpenConnection(DConn, DConnType, DDB_Renamed)
 
         DeleteCount = 0
         RecordsFound = 0
@@ -838,16 +838,16 @@ L40:
         Dim SrcList As String = "SELECT "
         Dim CountSrcSQL As String = ""
 
-        If DDB = "ORACLE" Then
+        If DDB_Renamed = "ORACLE" Then
             SrcList = SrcList & STabs(Pos).DCName1 & ","
         Else
-            If DDB = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
+            If DDB_Renamed = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
                 SrcList = SrcList & STabs(Pos).DCName1 & ","
             Else
-                If DDB = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                If DDB_Renamed = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
                     SrcList = SrcList & "`" & STabs(Pos).DCName1 & "`,"
                 Else
-                    If DDB = "MSSQL" Then
+                    If DDB_Renamed = "MSSQL" Then
                         SrcList = SrcList & "[" & STabs(Pos).DCName1 & "],"
                     Else
                         SrcList = SrcList & "[" & STabs(Pos).DCName1 & "],"
@@ -856,16 +856,16 @@ L40:
             End If
         End If
         If Len(STabs(Pos).DCName2) > 0 Then
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 SrcList = SrcList & STabs(Pos).DCName2 & ","
             Else
-                If DDB = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                If DDB_Renamed = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
                     SrcList = SrcList & STabs(Pos).DCName2 & ","
                 Else
-                    If DDB = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                    If DDB_Renamed = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
                         SrcList = SrcList & "`" & STabs(Pos).DCName2 & "`,"
                     Else
-                        If DDB = "MSSQL" Then
+                        If DDB_Renamed = "MSSQL" Then
                             SrcList = SrcList & "[" & STabs(Pos).DCName2 & "],"
                         Else
                             SrcList = SrcList & "[" & STabs(Pos).DCName2 & "],"
@@ -875,16 +875,16 @@ L40:
             End If
         End If
         If Len(STabs(Pos).DCName3) > 0 Then
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 SrcList = SrcList & STabs(Pos).DCName3 & ","
             Else
-                If DDB = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                If DDB_Renamed = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
                     SrcList = SrcList & STabs(Pos).DCName3 & ","
                 Else
-                    If DDB = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                    If DDB_Renamed = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
                         SrcList = SrcList & "`" & STabs(Pos).DCName3 & "`,"
                     Else
-                        If DDB = "MSSQL" Then
+                        If DDB_Renamed = "MSSQL" Then
                             SrcList = SrcList & "[" & STabs(Pos).DCName3 & "],"
                         Else
                             SrcList = SrcList & "[" & STabs(Pos).DCName3 & "],"
@@ -894,16 +894,16 @@ L40:
             End If
         End If
         If Len(STabs(Pos).DCName4) > 0 Then
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 SrcList = SrcList & STabs(Pos).DCName4 & ","
             Else
-                If DDB = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                If DDB_Renamed = "FOXPRO" Then   ' Crashes if the fox table if mistakenly added to PK combo
                     SrcList = SrcList & STabs(Pos).DCName4 & ","
                 Else
-                    If DDB = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
+                    If DDB_Renamed = "MySQL" Then   ' Crashes if the fox table if mistakenly added to PK combo
                         SrcList = SrcList & "`" & STabs(Pos).DCName4 & "`,"
                     Else
-                        If DDB = "MSSQL" Then
+                        If DDB_Renamed = "MSSQL" Then
                             SrcList = SrcList & "[" & STabs(Pos).DCName4 & "],"
                         Else
                             SrcList = SrcList & "[" & STabs(Pos).DCName4 & "],"
@@ -913,7 +913,7 @@ L40:
             End If
         End If
         SrcList = Left(SrcList, Len(SrcList) - 1)
-        If DDB = "FOXPRO" And VFPDirDBC = "DIR" Then
+        If DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR" Then
             If InStr(DTabs(Pos).TableName, " ") Then
                 CountSrcSQL = "select count(*) from [" & DBFPath & DTabs(Pos).TableName & ".dbf] "
                 SrcList = SrcList & " FROM [" & DBFPath & DTabs(Pos).TableName & ".dbf] "
@@ -922,15 +922,15 @@ L40:
                 SrcList = SrcList & " FROM " & DBFPath & DTabs(Pos).TableName & ".dbf "
             End If
         Else
-            If DDB = "ORACLE" Then
+            If DDB_Renamed = "ORACLE" Then
                 CountSrcSQL = "select count(*) from " & ToOracle(DTabs(Pos).TableName)
                 SrcList = SrcList & " FROM " & ToOracle(DTabs(Pos).TableName)
             Else
-                If DDB = "MySQL" Then
+                If DDB_Renamed = "MySQL" Then
                     CountSrcSQL = "select count(*) from `" & DTabs(Pos).TableName & "` "
                     SrcList = SrcList & " FROM `" & DTabs(Pos).TableName & "` "
                 Else
-                    If DDB = "MSSQL" Then
+                    If DDB_Renamed = "MSSQL" Then
                         If Not Len(DTabs(Pos).OwnName) > 0 Then
                             CountSrcSQL = "select count(*) from [" & DTabs(Pos).TableName & "] "
                             SrcList = SrcList & " FROM [" & DTabs(Pos).TableName & "] "
@@ -972,12 +972,12 @@ L40:
                     Col1Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName1))
                     Col1Val = "'" & Replace(Col1Val, "'", "''") & "'"
                 Case "System.DateTime", "System.Date", "System.TimeStamp"
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         Col1Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName1)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName1), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                     Else
-                        If DDB = "FOXPRO" Then
+                        If DDB_Renamed = "FOXPRO" Then
                             Col1Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName1)), "NULL", "(" & Format(DBCount.Item(STabs(Pos).DCName1), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                        ElseIf DDB = "ORACLE" Then
+                        ElseIf DDB_Renamed = "ORACLE" Then
                             Col1Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName1)), "NULL", "To_Date('" & Format(DBCount.Item(STabs(Pos).DCName1), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                         Else
                             Col1Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName1)), "NULL", "'" & Format(DBCount.Item(STabs(Pos).DCName1), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -998,12 +998,12 @@ L40:
                         Col2Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName2))
                         Col2Val = "'" & Replace(Col2Val, "'", "''") & "'"
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             Col2Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName2)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName2), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                         Else
-                            If DDB = "FOXPRO" Then
+                            If DDB_Renamed = "FOXPRO" Then
                                 Col2Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName2)), "NULL", "(" & Format(DBCount.Item(STabs(Pos).DCName2), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                            ElseIf DDB = "ORACLE" Then
+                            ElseIf DDB_Renamed = "ORACLE" Then
                                 Col2Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName2)), "NULL", "To_Date('" & Format(DBCount.Item(STabs(Pos).DCName2), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                             Else
                                 Col2Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName2)), "NULL", "'" & Format(DBCount.Item(STabs(Pos).DCName2), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -1025,12 +1025,12 @@ L40:
                         Col3Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName3))
                         Col3Val = "'" & Replace(Col3Val, "'", "''") & "'"
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             Col3Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName3)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName3), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                         Else
-                            If DDB = "FOXPRO" Then
+                            If DDB_Renamed = "FOXPRO" Then
                                 Col3Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName3)), "NULL", "(" & Format(DBCount.Item(STabs(Pos).DCName3), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                            ElseIf DDB = "ORACLE" Then
+                            ElseIf DDB_Renamed = "ORACLE" Then
                                 Col3Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName3)), "NULL", "To_Date('" & Format(DBCount.Item(STabs(Pos).DCName3), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                             Else
                                 Col3Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName3)), "NULL", "'" & Format(DBCount.Item(STabs(Pos).DCName3), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -1052,12 +1052,12 @@ L40:
                         Col4Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName4))
                         Col4Val = "'" & Replace(Col4Val, "'", "''") & "'"
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             Col4Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName4)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName4), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
                         Else
-                            If DDB = "FOXPRO" Then
+                            If DDB_Renamed = "FOXPRO" Then
                                 Col4Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName4)), "NULL", "(" & Format(DBCount.Item(STabs(Pos).DCName4), "yyyy-MM-dd HH:mm:ss") & ")")    ' else it will be string
-                            ElseIf DDB = "ORACLE" Then
+                            ElseIf DDB_Renamed = "ORACLE" Then
                                 Col4Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName4)), "NULL", "To_Date('" & Format(DBCount.Item(STabs(Pos).DCName4), "yyyy-MM-dd HH:mm:ss") & "','yyyy-mm-dd HH24:mi:ss')")    ' else it will be string
                             Else
                                 Col4Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName4)), "NULL", "'" & Format(DBCount.Item(STabs(Pos).DCName4), "yyyy-MM-dd HH:mm:ss") & "'")    ' else it will be string
@@ -1168,20 +1168,20 @@ L40:
             RowsProcessed = RowsProcessed + 1
             If (RecExists.Item(0) = 0) Then  ' Means the Row Not Exists in source table ( but there in dest table) so delete 
                 If Len(STabs(Pos).DCName4) > 0 Then
-                    If DDB = "ACCESS" Then
+                    If DDB_Renamed = "ACCESS" Then
                         DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
                     Else
-                        If DDB = "MSSQL" Then
+                        If DDB_Renamed = "MSSQL" Then
                             If Not Len(DTabs(Pos).OwnName) > 0 Then
                                 DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
                             Else
                                 DeleteSQL = "delete from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
                             End If
                         Else
-                            If DDB = "MySQL" Then
+                            If DDB_Renamed = "MySQL" Then
                                 DeleteSQL = "delete from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val & " AND `" & Col2CName & "`=" & Col2Val & " AND `" & Col3CName & "`=" & Col3Val & " AND `" & Col4CName & "`=" & Col4Val
                             Else
-                                If DDB = "ORACLE" Then
+                                If DDB_Renamed = "ORACLE" Then
                                     DeleteSQL = "delete from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val & " AND " & Col4CName & "=" & Col4Val
                                 Else
                                     DeleteSQL = "delete from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val & " AND " & Col4CName & "=" & Col4Val
@@ -1191,20 +1191,20 @@ L40:
                     End If
                 Else
                     If Len(STabs(Pos).DCName3) > 0 Then
-                        If DDB = "ACCESS" Then
+                        If DDB_Renamed = "ACCESS" Then
                             DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val
                         Else
-                            If DDB = "MSSQL" Then
+                            If DDB_Renamed = "MSSQL" Then
                                 If Not Len(DTabs(Pos).OwnName) > 0 Then
                                     DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val
                                 Else
                                     DeleteSQL = "delete from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val
                                 End If
                             Else
-                                If DDB = "MySQL" Then
+                                If DDB_Renamed = "MySQL" Then
                                     DeleteSQL = "delete from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val & " AND `" & Col2CName & "`=" & Col2Val & " AND `" & Col3CName & "`=" & Col3Val
                                 Else
-                                    If DDB = "ORACLE" Then
+                                    If DDB_Renamed = "ORACLE" Then
                                         DeleteSQL = "delete from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val
                                     Else
                                         DeleteSQL = "delete from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val & " AND " & Col3CName & "=" & Col3Val
@@ -1214,20 +1214,20 @@ L40:
                         End If
                     Else
                         If Len(STabs(Pos).DCName2) > 0 Then
-                            If DDB = "ACCESS" Then
+                            If DDB_Renamed = "ACCESS" Then
                                 DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val
                             Else
-                                If DDB = "MSSQL" Then
+                                If DDB_Renamed = "MSSQL" Then
                                     If Not Len(DTabs(Pos).OwnName) > 0 Then
                                         DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val
                                     Else
                                         DeleteSQL = "delete from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val
                                     End If
                                 Else
-                                    If DDB = "MySQL" Then
+                                    If DDB_Renamed = "MySQL" Then
                                         DeleteSQL = "delete from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val & " AND `" & Col2CName & "`=" & Col2Val
                                     Else
-                                        If DDB = "ORACLE" Then
+                                        If DDB_Renamed = "ORACLE" Then
                                             DeleteSQL = "delete from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val
                                         Else
                                             DeleteSQL = "delete from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val & " AND " & Col2CName & "=" & Col2Val
@@ -1236,20 +1236,20 @@ L40:
                                 End If
                             End If
                         Else
-                            If DDB = "ACCESS" Then
+                            If DDB_Renamed = "ACCESS" Then
                                 DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val
                             Else
-                                If DDB = "MSSQL" Then
+                                If DDB_Renamed = "MSSQL" Then
                                     If Not Len(DTabs(Pos).OwnName) > 0 Then
                                         DeleteSQL = "delete from [" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val
                                     Else
                                         DeleteSQL = "delete from [" & DTabs(Pos).OwnName & "].[" & DTabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val
                                     End If
                                 Else
-                                    If DDB = "MySQL" Then
+                                    If DDB_Renamed = "MySQL" Then
                                         DeleteSQL = "delete from `" & DTabs(Pos).TableName & "` WHERE `" & Col1CName & "`=" & Col1Val
                                     Else
-                                        If DDB = "ORACLE" Then
+                                        If DDB_Renamed = "ORACLE" Then
                                             DeleteSQL = "delete from " & ToOracle(DTabs(Pos).TableName) & " WHERE " & Col1CName & "=" & Col1Val
                                         Else
                                             DeleteSQL = "delete from " & DTabs(Pos).TableName & " WHERE " & Col1CName & "=" & Col1Val

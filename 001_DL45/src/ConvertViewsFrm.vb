@@ -1,0 +1,3 @@
+Friend Class ConvertViewsFrm
+    Inherits System.Windows.Forms.Form
+End Class

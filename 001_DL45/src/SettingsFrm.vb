@@ -1,0 +1,3 @@
+Friend Class SettingsFrm
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class frmAbout
+    Inherits System.Windows.Forms.Form
+End Class

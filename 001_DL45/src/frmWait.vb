@@ -1,0 +1,3 @@
+Friend Class frmWait
+    Inherits System.Windows.Forms.Form
+End Class
