@@ -1,9 +1,8 @@
 Module EditSessionModule
     Private TabCode As Int16
-    Private MainFlag As Boolean
     Public Sub EditSession(ByVal SesID As Int32)
-        ' Reset each call, since this module-level flag would otherwise carry an earlier failure
-        ' over.
+        ' RunScheduleSession's flag, which its Load steps clear. Reset each call, since it would
+        ' otherwise carry an earlier failure over.
         MainFlag = True
         DQ = Chr(34)
         LoadSessInfo(SesID)

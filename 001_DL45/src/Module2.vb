@@ -28,7 +28,6 @@ Partial Module Module2
     Dim STime As DateTime
     Dim ETime As DateTime
     Dim Frm14 As Form14
-    Dim SessionFlag As Boolean
     Private WithEvents OraBulkCopy As OracleBulkCopy
     Dim DLRuntime As Boolean = False
     Dim NoRowsCopied As Long = 0

@@ -2,7 +2,8 @@ Imports System.IO
 Module RunScheduleSession
     Dim TabCode As Integer
     Dim SesLogFname As String
-    Dim MainFlag As Boolean
+    ' Also EditSessionModule's flag: the load steps below clear it for both.
+    Public MainFlag As Boolean
     Public SesName, MSSQL_BulkMode, MSSQL_CodePage, MSSQL_WorkDir, MySQL_BulkMode As String
     Public SessionFlag As Boolean
     Public DLR_DLRowBatchSize, DLR_DefTimeOut As Integer
@@ -19,11 +20,16 @@ Module RunScheduleSession
         ' Each load step below may clear MainFlag. Later steps and the copy run only while it
         ' stays True.
         MainFlag = True
+        ' Module2's drop/delete/create failures set it during this run.
+        SessionFlag = False
         Dim Q As String = Chr(34)
         Dim LastRunDatetime As DateTime
         ' Taken before loading, so the recorded time is the start of the run.
         LastRunDatetime = Now
         LoadSessInfo(SesCode)
+        ' A missing session (or a script session without its SQLDumpSessions row) is logged by
+        ' errhand, and nothing runs.
+        If Not MainFlag Then Err.Raise(vbObjectError + 1, , "Session (or its SQL script settings) not found in the repository")
         If MainFlag = True Then
             LoadTabInfo(SesCode)
         End If

@@ -37,7 +37,9 @@ namespace DLSDRoot
                 if (string.Equals(command, "SETKEY", StringComparison.Ordinal))
                 {
                     string directory = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-                    RegistryKey runKey = Registry.LocalMachine.OpenSubKey(keyPath, true);
+                    // CreateSubKey opens the Run key writable, or makes it where the registry lacks it
+                    // (Mono's starts empty).
+                    RegistryKey runKey = Registry.LocalMachine.CreateSubKey(keyPath);
                     runKey.SetValue(RunValueName, directory + "\\DataLoaderScheduler.exe");
                 }
                 else if (string.Equals(command, "DELKEY", StringComparison.Ordinal))
