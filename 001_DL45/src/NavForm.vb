@@ -3,9 +3,9 @@ Friend Class NavForm
 #Region " Navigation Form Code [ver. 1.7] "
     Private Const SQL_SUCCESS As Integer = 0
     Private Const SQL_FETCH_NEXT As Integer = 1
-    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Int32, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Int32) As Short
-    Private Declare Function SQLDrivers Lib "ODBC32.DLL" (ByVal henv As Int32, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
+    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
+    Private Declare Function SQLDrivers Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
@@ -116,7 +116,7 @@ Friend Class NavForm
         Dim sDSN As New Compatibility.VB6.FixedLengthString(1024)
         Dim sDesc As New Compatibility.VB6.FixedLengthString(1024)
         Dim iLenDSN, iLenDescription As Short
-        Dim henv As Int32
+        Dim henv As IntPtr
 
         ' ODBCList keeps at least one slot even if the environment cannot be allocated.
         ODBCList = New String(0) {}
@@ -157,7 +157,7 @@ Friend Class NavForm
         Dim sDSN As New Compatibility.VB6.FixedLengthString(1024)
         Dim sDRV As New Compatibility.VB6.FixedLengthString(1024)
         Dim iLenDSN, iLenDescription As Short
-        Dim henv As Int32
+        Dim henv As IntPtr
         DSNList = New DSNType(0) {}
         'Get the value
         iRow = 0
