@@ -4,6 +4,8 @@ Imports VB = Microsoft.VisualBasic
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 Friend Class MDIForm1
 	Inherits System.Windows.Forms.Form
+	' The edition as the title shows it; frmAbout shows it too.
+	Friend verstr As String
 	
 	Sub mAbout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mAbout.Click
 		frmAbout.Show()
@@ -29,9 +31,8 @@ Friend Class MDIForm1
         If DLR = True Then
             Me.Close()
         End If
-        Dim verstr As String
         If IsIndEdition = True Then
-            verstr = Replace(Me.ProductName, "&", "&&")
+            verstr = Replace(Module1.ProductName, "&", "&&")
         Else
             If DLEdition = "E" Then
                 verstr = "Enterprise Edition"
