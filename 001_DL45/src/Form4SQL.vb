@@ -321,7 +321,7 @@ L0:
         ' Column 1 is the ColMap button column. Row order matches STabs because InitializeDG fills
         ' rows in STabs order and both text columns use programmatic sorting, so e.RowIndex
         ' indexes STabs directly.
-        If e.ColumnIndex = DG.Columns(1).Index Then
+        If e.ColumnIndex = DG.Columns(1).Index And e.RowIndex >= 0 Then
             Dim FRM As New Form5SQL
             FRM.TabIDLabel.Text = CInt(STabs(e.RowIndex).TabId)
             FRM.SrcNam.Text = "Source:" & DG.Rows(e.RowIndex).Cells("SrcTab").Value
