@@ -7,7 +7,7 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Friend Module RunSQLSession
     Dim LogTxt As String
     Dim SQLFName, LogFname As String
-    Dim LineBreak, CmntStr, TrmtStr As String
+    Friend LineBreak, CmntStr, TrmtStr As String
     Dim FNum As Short
     Dim SQLFileToWrite As IO.StreamWriter
     Dim StartTime, EndTime As Date
