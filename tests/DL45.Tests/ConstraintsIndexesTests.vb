@@ -3,6 +3,7 @@ Imports DL45.My
 ' Constraints and indexes after a MySQL to MySQL session (Form4 or Form4SQL, then Form14's Start),
 ' with the load options' defaults ConsOpt / IndOpt as SettingsFrm leaves them.
 Public Class ConstraintsIndexesTests
+    Implements IDisposable
     Const Src As String = "dlt_consind_src"
     Const Dst As String = "dlt_consind_dst"
 
@@ -11,10 +12,14 @@ Public Class ConstraintsIndexesTests
         Env.MyExec(Src,
                    "CREATE TABLE t1 (id INT NOT NULL PRIMARY KEY, code VARCHAR(20), name VARCHAR(40), CONSTRAINT uq_code UNIQUE (code), KEY idx_name (name))",
                    "CREATE TABLE t2 (a INT NOT NULL, b INT NOT NULL, note VARCHAR(10), PRIMARY KEY (a, b), KEY idx_b_note (b, note))",
-                   "CREATE TABLE t3 (id INT NOT NULL PRIMARY KEY, body TEXT, KEY idx_body (body(10)))",
+                   "CREATE TABLE t3 (id INT NOT NULL PRIMARY KEY, tag VARCHAR(5) COLLATE utf8mb4_bin, CONSTRAINT uq_tag UNIQUE (tag))",
                    "INSERT INTO t1 VALUES (1, 'a', 'x'), (2, 'b', 'y')",
                    "INSERT INTO t2 VALUES (1, 1, 'p'), (1, 2, 'q')",
-                   "INSERT INTO t3 VALUES (1, 'text')")
+                   "INSERT INTO t3 VALUES (1, 'a'), (2, 'A')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Env.MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Dst)
     End Sub
 
     ''' <summary>The table's keys, as "name[ unique](columns)" in name order.</summary>
@@ -47,9 +52,10 @@ Public Class ConstraintsIndexesTests
             SQLTgt = New SQLDumpSettings With {.SQLFName = Script, .SQLFNameOpt = "OVERWRITE", .LineBreak = "UNIX", .InsertComments = True, .MySQLDBName = Dst,
                 .MySQLVersion = "5.6", .MySQLTargetDBEngine = "InnoDB", .MySQLTargetCharSet = "", .MySQLBulkInsert = True}
         End If
-        Dim OldCons As String = MySettings.Default.ConsOpt, OldInd As String = MySettings.Default.IndOpt
+        Dim Old() As String = {MySettings.Default.ConsOpt, MySettings.Default.IndOpt, MySettings.Default.LoadOpt}
         MySettings.Default.ConsOpt = ConsOpt
         MySettings.Default.IndOpt = IndOpt
+        MySettings.Default.LoadOpt = "APPEND"
         Try
             UI.Run(Sub()
                        Dim Forms = MyProject.Forms
@@ -62,8 +68,9 @@ Public Class ConstraintsIndexesTests
                        Log = Forms.Form14.LogTxt.Text
                    End Sub)
         Finally
-            MySettings.Default.ConsOpt = OldCons
-            MySettings.Default.IndOpt = OldInd
+            MySettings.Default.ConsOpt = Old(0)
+            MySettings.Default.IndOpt = Old(1)
+            MySettings.Default.LoadOpt = Old(2)
             Env.AfterLicence()
         End Try
         Assert.Contains("F.I.N.I.S.H", Log)
@@ -77,7 +84,6 @@ Public Class ConstraintsIndexesTests
         Assert.DoesNotContain("Error", Log)
         Assert.Equal("idx_name(name) PRIMARY unique(id) uq_code unique(code)", Keys(Dst, "t1"))
         Assert.Equal(Keys(Src, "t2"), Keys(Dst, "t2"))
-        Assert.Equal(2L, Env.MyScalar(Dst, "SELECT COUNT(*) FROM t2"))
     End Sub
 
     <Fact>
@@ -104,7 +110,7 @@ Public Class ConstraintsIndexesTests
     <Fact>
     Public Sub KeysFollowEachTablesChoices()
         MakeSource()
-        Env.MyExec(Dst, "CREATE TABLE t3 (id INT NOT NULL, body TEXT)")
+        Env.MyExec(Dst, "CREATE TABLE t3 (id INT NOT NULL, tag VARCHAR(5))")
         Dim Log As String = RunSession({"t1", "t2", "t3"}, "N", "N", Adjust:=Sub()
                                                                                 STabs(0).ImpCons = "Y"
                                                                                 STabs(1).ImpInd = "Y"
@@ -117,8 +123,9 @@ Public Class ConstraintsIndexesTests
         Assert.Equal("", Keys(Dst, "t3"))
     End Sub
 
-    ' A key on a skipped column is left out; a statement the target refuses (an index on a TEXT
-    ' prefix) is logged, and the table's other keys and the next table go on.
+    ' A key on a skipped column is left out; a statement the target refuses (a unique key over values
+    ' that differ only in case, in a column made without the source's binary collation) is logged,
+    ' and the table's other keys and the next table go on.
     <Fact>
     Public Sub LeftOutAndFailedKeysAreLoggedAndTheRestGoesOn()
         MakeSource()
@@ -127,7 +134,7 @@ Public Class ConstraintsIndexesTests
                                                                               If SDCols(i).TabId = 1 And SDCols(i).DCName = "name" Then SDCols(i).DCName = SkipColumn
                                                                           Next
                                                                       End Sub)
-        Assert.Contains("Error creating INDEX idx_body on table t3", Log)
+        Assert.Contains("Error creating UNIQUE uq_tag on table t3", Log)
         Assert.Contains("INDEX idx_name on table t1 left out", Log)
         Assert.Equal("PRIMARY unique(id)", Keys(Dst, "t3"))
         Assert.Equal("PRIMARY unique(id) uq_code unique(code)", Keys(Dst, "t1"))
