@@ -29,8 +29,9 @@ Friend Class BackupRepo
 	Private Sub BelvanorButton3_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton3.Click
         On Error GoTo L0
         My.Computer.FileSystem.CreateDirectory(BckDest.Text)
-        ' True overwrites an earlier copy in the same folder.
-        My.Computer.FileSystem.CopyFile(DLFolder & "\DLRepo.sdf", BckDest.Text & "\DLRepo.sdf", True)
+        ' True overwrites an earlier copy in the same folder. The repository's name is lower case, as
+        ' RepConnection has it (case counts where file names do, e.g. under Mono).
+        My.Computer.FileSystem.CopyFile(DLFolder & "\dlrepo.sdf", BckDest.Text & "\DLRepo.sdf", True)
         MsgBox("Repository Successfully Backed Up")
         Me.Close()
         Exit Sub

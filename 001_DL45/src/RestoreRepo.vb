@@ -16,9 +16,9 @@ Friend Class RestoreRepo
         If MsgBox(Msg, vbYesNo, "Restore Repository?") <> vbYes Then
             Exit Sub
         End If
-        ' Overwrites DLRepo.sdf without checking the chosen file. An empty path or a copy failure
-        ' goes to L0, and the form stays open.
-        My.Computer.FileSystem.CopyFile(BckDest.Text, DLFolder & "\DLRepo.sdf", True)
+        ' Overwrites dlrepo.sdf (RepConnection's name) without checking the chosen file. An empty
+        ' path or a copy failure goes to L0, and the form stays open.
+        My.Computer.FileSystem.CopyFile(BckDest.Text, DLFolder & "\dlrepo.sdf", True)
         MsgBox("Repository Successfully Restored")
         Me.Close()
         Exit Sub

@@ -202,10 +202,11 @@ errhand:
             DLR_DefTimeOut = IIf(IsDBNull(RSRdr("DefCmdTimeout")), 600, RSRdr("DefCmdTimeout"))
 
             MySQLDestDB = RSRdr("MySQLDestDBName")
-            ' Bulk flags are upper-cased, so y and Y both count. A missing value means N.
-            UseOraBulkMode = IIf(IsDBNull(RSRdr("Ora_Bulk")), "N", UCase(RSRdr("Ora_Bulk")))
+            ' Bulk flags are upper-cased, so y and Y both count. A missing value means N (If, unlike
+            ' IIf, does not pass a NULL to UCase).
+            UseOraBulkMode = If(IsDBNull(RSRdr("Ora_Bulk")), "N", UCase(RSRdr("Ora_Bulk")))
 
-            UseMySQLBulkMode = IIf(IsDBNull(RSRdr("MySQL_BulkLoad")), "N", UCase(RSRdr("MySQL_BulkLoad")))
+            UseMySQLBulkMode = If(IsDBNull(RSRdr("MySQL_BulkLoad")), "N", UCase(RSRdr("MySQL_BulkLoad")))
             MySQLFKCheck = IIf(IsDBNull(RSRdr("MySQL_FKChecking")), 1, RSRdr("MySQL_FKChecking"))
 
             ' Only an exact Y selects a SQL script target. NULL or any other value means normal

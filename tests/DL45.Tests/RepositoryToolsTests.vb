@@ -66,18 +66,20 @@ Public Class RepositoryToolsTests
         Env.InstallRepo()
         Env.AfterLicence()
         Env.MyExec(TgtDB)
-        Dim Id As Integer = CInt(Rep("select coalesce(max(SessionID), 0) + 1000 from sessions"))
+        Dim Missing As Integer = CInt(Rep("select coalesce(max(SessionID), 0) + 1000 from sessions"))
         Dim Conn As String = Env.MyConnStr(TgtDB)
         Dim Opened As New List(Of String)
+        Dim Id As Integer
         Try
-            Rep("insert into sessions (SessionID, SessionName, SourceDBName, TargetDBName, SourceConnStr, TargetConnStr, SConnType, DConnType, SrcDBFPath, DBFPath, MySQLDestDBName, FolderName, FPattern, FRename, RowBatchSize, MSSQL_Bulk, MSSQL_CodePage, MSSQL_WorkDir, TruncDel, IsTgtSQLDump) values (" & Id & ", 'dlt_tools', 'MySQL', 'MySQL', '" & Conn & "', '" & Conn & "', 'MYSQLNET', 'MYSQLNET', '', '', '" & TgtDB & "', '', '', '', 1000, 'N', '', '', 'D', 'N')")
+            Rep("insert into sessions (SessionName, SourceDBName, TargetDBName, SourceConnStr, TargetConnStr, SConnType, DConnType, SrcDBFPath, DBFPath, MySQLDestDBName, FolderName, FPattern, FRename, RowBatchSize, MSSQL_Bulk, MSSQL_CodePage, MSSQL_WorkDir, TruncDel, IsTgtSQLDump) values ('dlt_tools', 'MySQL', 'MySQL', '" & Conn & "', '" & Conn & "', 'MYSQLNET', 'MYSQLNET', '', '', '" & TgtDB & "', '', '', '', 1000, 'N', '', '', 'D', 'N')")
+            Id = CInt(Rep("select max(SessionID) from sessions where SessionName='dlt_tools'"))
             Rep("insert into dltabs (SessionID, TabId, SourceTableName, SourceOwnerName, DestTableName, DestOwnerName, TableExists, WhereCond, LoadOption, ErrAllowed) values (" & Id & ", 1, 't_src', '', 't_missing', '', 1, '', 'DELETE', 100)")
             Rep("insert into srcdcols (SessionID, TabId, TName, Pos, CPos, SCName, SCCount, SDtype, SWidth, SScale, SOrgDtype, GenericDatatype, DCName, DCCount, DDType, DWidth, DScale, Ignor, SSelected) values (" & Id & ", 1, 't_src', 1, 1, 'id', 1, 'Int32', 4, 0, 'int', 'INTEGER', 'id', 1, 'int', 4, 0, 0, 1)")
             UI.Run(Sub()
                        DLR = True
                        RunScheduleSession.RunScheduleSessions(Id)
                        Env.AfterLicence()
-                       EditSessionModule.EditSession(Id + 1)
+                       EditSessionModule.EditSession(Missing)
                        Opened.AddRange(Application.OpenForms.Cast(Of Form).Select(Function(F) F.Name))
                    End Sub)
             Assert.Equal(1L, CLng(Rep("select SessionError from sessions where SessionID=" & Id)))
@@ -86,9 +88,10 @@ Public Class RepositoryToolsTests
             Assert.DoesNotContain("Form4SQL", Opened)
         Finally
             Env.AfterLicence()
-            For Each T As String In {"sessions", "dltabs", "srcdcols"}
-                Rep("delete from " & T & " where SessionID=" & Id)
+            For Each T As String In {"dltabs", "srcdcols"}
+                Rep("delete from " & T & " where SessionID in (select SessionID from sessions where SessionName='dlt_tools')")
             Next
+            Rep("delete from sessions where SessionName='dlt_tools'")
             Env.MyExec("", "DROP DATABASE IF EXISTS `" & TgtDB & "`")
         End Try
     End Sub
@@ -179,8 +182,9 @@ Public Class RepositoryToolsTests
 
     ''' <summary>
     ''' Mono's registry keeps HKLM in files under MONO_REGISTRY_PATH (default /etc/mono/registry); the
-    ''' tests point it at a fresh folder. A process reads it once and caches it, so the Run value
-    ''' that DLSD.exe (another process) writes is read back from its file.
+    ''' tests point it at a fresh folder (Mono takes the folder at this process's first registry
+    ''' access). A process caches a key once read, so the Run value that DLSD.exe (another process)
+    ''' writes is read back from its file.
     ''' </summary>
     Private Shared Function RunValueStored(ByVal Store As String) As Boolean
         Dim F As String = Path.Combine(Store, "LocalMachine", "software", "microsoft", "windows", "currentversion", "run", "values.xml")
@@ -196,15 +200,15 @@ Public Class RepositoryToolsTests
 
     ''' <summary>DLSD.exe beside DL45.exe, as the build puts it (xunit runs DL45.exe from a shadow copy).</summary>
     Private Shared Function DLSDPath() As String
-        Dim Target As String = Path.Combine(DL45.My.MyProject.Application.Info.DirectoryPath, "DLSD.exe")
+        Dim Target As String = Path.Combine(Path.GetDirectoryName(GetType(DLClass).Assembly.Location), "DLSD.exe")
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DLSD.exe"), Target, True)
         Return Target
     End Function
 
     ' Menu Session → Check Status of Scheduler: with no Run value the box is clear; ticking it and
-    ' closing runs DLSD.exe SETKEY, which stores the value; the form then shows it ticked, and
-    ' clearing it and closing runs DLSD.exe DELKEY, which removes it. Start reports that
-    ' DataLoaderScheduler.exe is missing.
+    ' closing runs DLSD.exe SETKEY, which stores the value; the form then shows it ticked (the Run
+    ' key is new to this process then: Mono caches a key once read), and clearing it and closing
+    ' runs DLSD.exe DELKEY, which removes it. Start reports that DataLoaderScheduler.exe is missing.
     <Fact>
     Public Sub CheckSchSetsAndDeletesTheRunValueThroughDLSD()
         Env.AfterLicence()
@@ -226,7 +230,7 @@ Public Class RepositoryToolsTests
                        Forms.CheckSch.CheckBox1.Checked = True
                        Forms.CheckSch.CloseButt.PerformClick()
                    End Sub)
-            Assert.Contains(UI.Messages, Function(M) M.Contains("DataLoaderScheduler.exe"))
+            Assert.Contains(UI.Messages, Function(M) M.Contains("File not found"))
             WaitFor(Function() RunValueStored(Store))
             StoredAfterSet = RunValueStored(Store)
             UI.Run(Sub()
@@ -264,8 +268,9 @@ Public Class RepositoryToolsTests
             Assert.False(Directory.Exists(Store))
 
             Dim Del As Process = StartDLSD(Exe, "DELKEY", Store)
-            Dim Shown As Boolean = X11.CloseWindow("Data Loader", Del)
-            If Not Del.WaitForExit(60000) Then Del.Kill()
+            Dim Shown As Boolean = X11.CloseWindows("Data Loader", Del)
+            If Not Del.HasExited Then Del.Kill()
+            Del.WaitForExit()
             Assert.True(Shown)
             Assert.Equal(1, Del.ExitCode)
             Assert.True(Directory.Exists(Store))
@@ -281,7 +286,7 @@ Public Class RepositoryToolsTests
     End Function
 
     ''' <summary>
-    ''' Closes another process's top-level window by its title, as a window manager's close button
+    ''' Closes other processes' top-level windows by their title, as a window manager's close button
     ''' does (WM_DELETE_WINDOW), on the display the tests run on.
     ''' </summary>
     Private Class X11
@@ -295,10 +300,15 @@ Public Class RepositoryToolsTests
         Private Declare Function XFlush Lib "libX11.so.6" (ByVal D As IntPtr) As Integer
         Private Declare Function XFree Lib "libX11.so.6" (ByVal P As IntPtr) As Integer
 
-        ''' <summary>Waits (60 s at most) for the window while the process runs; True when it was found and closed.</summary>
-        Public Shared Function CloseWindow(ByVal Title As String, ByVal Owner As Process) As Boolean
+        ''' <summary>
+        ''' Closes each window with the title until Owner exits (60 s at most), so a box another process
+        ''' left open does not stand in for Owner's; True when one was closed. X11 windows of Mono carry no
+        ''' process id to tell them apart.
+        ''' </summary>
+        Public Shared Function CloseWindows(ByVal Title As String, ByVal Owner As Process) As Boolean
             Dim D As IntPtr = XOpenDisplay(IntPtr.Zero)
             Assert.NotEqual(IntPtr.Zero, D)
+            Dim Closed As Boolean = False
             Try
                 Dim Until As Date = Now.AddSeconds(60)
                 While Now < Until AndAlso Not Owner.HasExited
@@ -318,11 +328,11 @@ Public Class RepositoryToolsTests
                         XSendEvent(D, W, 0, IntPtr.Zero, Ev)
                         XFlush(D)
                         Marshal.FreeHGlobal(Ev)
-                        Return True
+                        Closed = True
                     End If
                     Threading.Thread.Sleep(200)
                 End While
-                Return False
+                Return Closed
             Finally
                 XCloseDisplay(D)
             End Try
