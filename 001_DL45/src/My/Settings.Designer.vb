@@ -17,6 +17,15 @@ Namespace My
             End Get
         End Property
 
+        ' Mono saves a setting that was not set in this run as an empty value; setting each one
+        ' again keeps its default.
+        Protected Overrides Sub OnSettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs)
+            For Each P As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(P.Name) = Me(P.Name)
+            Next
+            MyBase.OnSettingsSaving(sender, e)
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("")> _
         Public Property SourceDB() As String
