@@ -395,11 +395,11 @@ Module DBToText
                         End If
                     Loop While rdr.Read()
                     If Not rdr.IsClosed Then rdr.Close()
-                    sw.Close()
                     SetLogTxt("T", vbCrLf & RowsFetched & " Rows Loaded") 'Rows fetched
                     SetLogTxt("L", "")
                 End If
             End If
+            sw.Close()
 
             ' A cancel stops the table loop, so later tables are not exported.
             If CancelSession Or CancelTable Then '2309 not re-opened

@@ -62,6 +62,8 @@ Friend Class MSSQLDest
         End If
         ODBCDrv.Enabled = False
 
+        ' Without OLE DB on the machine no provider is listed; ODBC can still be chosen.
+        Try
         Dim enumerator As New OleDb.OleDbEnumerator
         Dim ORT As OleDb.OleDbDataReader = OleDb.OleDbEnumerator.GetRootEnumerator
         Dim SName As String = ""
@@ -78,6 +80,8 @@ Friend Class MSSQLDest
         If Not ORT Is Nothing Then
             ORT = Nothing
         End If
+        Catch ex As NotImplementedException
+        End Try
 
         IsInitializing = True
 

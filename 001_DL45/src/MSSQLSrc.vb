@@ -96,6 +96,8 @@ Friend Class MSSQLSrc
 
         ODBCDrv.Enabled = False
         'Search for Providers
+        ' Without OLE DB on the machine no provider is listed; ODBC can still be chosen.
+        Try
         Dim oEnum As New System.Data.OleDb.OleDbEnumerator()
         Dim rdr As OleDb.OleDbDataReader = System.Data.OleDb.OleDbEnumerator.GetRootEnumerator()
         Dim data As String = ""
@@ -111,6 +113,8 @@ Friend Class MSSQLSrc
 
         If rdr.IsClosed = False Then rdr.Close()
         If rdr IsNot Nothing Then rdr = Nothing
+        Catch ex As NotImplementedException
+        End Try
 
         ' The flag is raised again while restoring saved choices. Otherwise setting Checked on the
         ' radio buttons would fire their handlers and try to connect before the form is shown.

@@ -41,9 +41,8 @@ Friend Module RunSQLSession
         StartTime = Now
         SetLogTxtSQL("TB", "Started loading at :" & Now)
 
-        ' LineBreak is used only inside statements: before a CREATE TABLE's closing parenthesis
-        ' and between batched MySQL rows. Every written line still ends with the writer's own
-        ' newline.
+        ' LineBreak ends every written line, and separates the columns of a CREATE TABLE and
+        ' batched MySQL rows.
         If SQLTgt.LineBreak = "WIN" Then
             LineBreak = vbCrLf
         Else
@@ -276,28 +275,28 @@ L0:
                 If SDCols(i).SSelected = 1 Then
                     ' Y and B are the FoxPro CREATE TABLE codes for currency and double.
                     If DDB_Renamed = "FOXPRO" And UCase(SDCols(i).SDtype) = "CURRENCY" Then
-                        StatementT = StatementT & vbCr & SDCols(i).SCName & " Y" & ","
+                        StatementT = StatementT & LineBreak & SDCols(i).SCName & " Y" & ","
                     ElseIf DDB_Renamed = "FOXPRO" And UCase(SDCols(i).SDtype) = "DOUBLE" Then
-                        StatementT = StatementT & vbCr & SDCols(i).SCName & " B" & ","
+                        StatementT = StatementT & LineBreak & SDCols(i).SCName & " B" & ","
                     Else
                         If DDB_Renamed = "ACCESS" Then
                             If UCase(SDCols(i).DDType) = "BINARY" Then
-                                StatementT = StatementT & vbCr & " [" & SDCols(i).SCName & "]  " & "OLEOBJECT" & SDCols(i).NullAttr & ","
+                                StatementT = StatementT & LineBreak & " [" & SDCols(i).SCName & "]  " & "OLEOBJECT" & SDCols(i).NullAttr & ","
                             ElseIf UCase(SDCols(i).DDType) = "BOOLEAN" Then
-                                StatementT = StatementT & vbCr & " [" & SDCols(i).SCName & "]  " & "yesno" & ","
+                                StatementT = StatementT & LineBreak & " [" & SDCols(i).SCName & "]  " & "yesno" & ","
                             Else
-                                StatementT = StatementT & vbCr & " [" & SDCols(i).SCName & "] " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & ","
+                                StatementT = StatementT & LineBreak & " [" & SDCols(i).SCName & "] " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & ","
                             End If
                         ElseIf DDB_Renamed = "MySQL" Then
-                            StatementT = StatementT & vbCr & QuoteMyIdent(SDCols(i).SCName) & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & SDCols(i).DefAttr & ","
+                            StatementT = StatementT & LineBreak & QuoteMyIdent(SDCols(i).SCName) & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & SDCols(i).DefAttr & ","
                         ElseIf DDB_Renamed = "MSSQL" Then
-                            StatementT = StatementT & vbCr & QuoteMsIdent(SDCols(i).SCName) & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & SDCols(i).DefAttr & ","
+                            StatementT = StatementT & LineBreak & QuoteMsIdent(SDCols(i).SCName) & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & SDCols(i).DefAttr & ","
                         ElseIf DDB_Renamed = "ORACLE" Then
                             ' Oracle takes the DEFAULT clause before NOT NULL, so DefAttr comes
                             ' first here.
-                            StatementT = StatementT & vbCr & ToOracle(SDCols(i).SCName) & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).DefAttr & SDCols(i).NullAttr & ","
+                            StatementT = StatementT & LineBreak & ToOracle(SDCols(i).SCName) & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).DefAttr & SDCols(i).NullAttr & ","
                         Else
-                            StatementT = StatementT & vbCr & SDCols(i).SCName & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & SDCols(i).DefAttr & ","
+                            StatementT = StatementT & LineBreak & SDCols(i).SCName & " " & UCase(GetTgtDatatype(SDCols(i).SOrgDtype, SDCols(i).GenericDatatype)) & GtWidthSQL(i, "O") & SDCols(i).NullAttr & SDCols(i).DefAttr & ","
                         End If
                     End If
                 End If
@@ -449,9 +448,12 @@ L0:
                 ElseIf TOpt = "O" Then
 
                     Select Case UCase(Trim(GetTgtDatatype(SDCols(Pos).SOrgDtype, SDCols(Pos).GenericDatatype)))
-                        Case "DATE", "DATETIME", "BIT", "DECIMAL", "FLOAT", "IMAGE", "INT", "MONEY", "NTEXT", "NUMERIC", "REAL", "SMALLDATETIME", _
+                        Case "DATE", "DATETIME", "BIT", "FLOAT", "IMAGE", "INT", "MONEY", "NTEXT", "REAL", "SMALLDATETIME", _
                              "SMALLINT", "SMALLMONEY", "TEXT", "TIMESTAMP", "TINYINT", "UNIQUEIDENTIFIER"
                             StmtT = ""
+                        Case "DECIMAL", "NUMERIC"
+                            ' Without a size SQL Server takes (18,0) and drops the fraction.
+                            If SDCols(Pos).SWidth > 0 Then StmtT = "(" & Trim(Str(SDCols(Pos).SWidth)) & "," & SDCols(Pos).SScale & ")"
                         Case "CHAR", "VARCHAR", "VARBINARY", "NCHAR", "NVARCHAR", "BINARY"
                             StmtT = "(" & Trim(Str(SDCols(Pos).SWidth)) & ")"
 
@@ -978,10 +980,11 @@ L13:
             For z = 0 To DR.FieldCount - 1
                 Select Case DR.GetFieldType(z).FullName
                     Case "System.Char[]", "System.String", "System.Char"
-                        ' On this path a null text value becomes an empty string '' rather than
-                        ' NULL.
-                        FldContent = SQLText(IIf(IsDBNull(DR(z)), "", DR(z)))
-                        FldValue = FldValue & "'" & FldContent & "',"
+                        If IsDBNull(DR(z)) Then
+                            FldValue = FldValue & "NULL,"
+                        Else
+                            FldValue = FldValue & "'" & SQLText(DR(z)) & "',"
+                        End If
 
                     Case "System.Date", "System.DateTime", "System.Time"
                         If Not IsDBNull(DR(z)) Then
@@ -1137,6 +1140,7 @@ L13:
             Else
                 SQLFileToWrite = My.Computer.FileSystem.OpenTextFileWriter(LFile, False)
             End If
+            SQLFileToWrite.NewLine = LineBreak
 
             ' This is a VB6 pattern: mm is the month and nn is minutes.
             SQLFileToWrite.WriteLine(CmntStr & DDB_Renamed & " SQL Dump File. Created on: " & VB6.Format(Now, "mm-dd-yyyy hh:nn:ss"))
