@@ -8,12 +8,13 @@ Public Class TextAndScriptTests
     Friend Const SrcDB As String = "dlt_textscript_src"
 
     ''' <summary>
-    ''' What Form13 does once the session is saved: Form14 gets the log file and its Start runs
-    ''' the load. (When Form13 is in place this becomes its Next.)
+    ''' Form13 as the user leaves it (a session name, the log file when one is given), Next, then
+    ''' Form14's Start; returns the run's log text.
     ''' </summary>
     Private Shared Function StartRun(ByVal LogFile As String) As String
-        P.Forms.Form14.SesLogFname = LogFile
-        P.Forms.Form14.Show()
+        P.Forms.Form13.SesName.Text = "text and script"
+        If LogFile <> "" Then P.Forms.Form13.LogFName.Text = LogFile
+        P.Forms.Form13.NXTButt.PerformClick()
         P.Forms.Form14.StartButton.PerformClick()
         Return P.Forms.Form14.LogTxt.Text
     End Function
@@ -95,7 +96,7 @@ Public Class TextAndScriptTests
     Public Sub OracleTablesToFixedWidthTextFiles()
         Env.AfterLicence()
         Env.InstallRepo()
-        Dim OraConn As String = "Data Source=DLTTEXTORA;User Id=SCOTT;Password=tiger"
+        Dim OraConn As String = "Data Source=dlttextora:1521/ORCL;User Id=SCOTT;Password=tiger"
         Dim Ora As New DLClass
         Ora.OpenConnection(OraConn, "ODAC", "ORACLE")
         For Each S As String In {"DROP TABLE IF EXISTS DEPT", "DROP TABLE IF EXISTS PHOTO",
@@ -108,14 +109,17 @@ Public Class TextAndScriptTests
         Dim Dir As String = NewFolder("dlt_text_fixed")
         Dim Log As String = ""
         UI.Run(Sub()
-                   ' What Form1 (Oracle source, text target) and Form6 leave behind; Form6's Next
-                   ' goes on with GotoDestForm.
-                   SDB = "ORACLE" : DDB_Renamed = "TEXT" : SQLDump = False
-                   SConnType = "ODAC" : SConn = OraConn : STabSql = 0
-                   ReDim STabs(1)
-                   STabs(0).TableName = "DEPT" : STabs(0).OwnName = "SCOTT" : STabs(0).OnlyTabName = "DEPT"
-                   STabs(1).TableName = "PHOTO" : STabs(1).OwnName = "SCOTT" : STabs(1).OnlyTabName = "PHOTO"
-                   GotoDestForm()
+                   OpenForm1(0, 6)
+                   With P.Forms.Form6
+                       .OrclUsr.Text = "SCOTT"
+                       .OrclPwd.Text = "tiger"
+                       .HostOrIP.Text = "dlttextora"
+                       .TB_SID.Text = "ORCL"
+                       .ConnButt.PerformClick()
+                       .OraSrcTables.SelectedItems.Add("DEPT")
+                       .OraSrcTables.SelectedItems.Add("PHOTO")
+                       .NXTButt.PerformClick()
+                   End With
                    P.Forms.Form12c.FileFormatOpt(1).Checked = True
                    P.Forms.Form12c.ColNames.Checked = True
                    P.Forms.Form12c.DefExt.Text = ""
