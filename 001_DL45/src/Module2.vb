@@ -41,11 +41,10 @@ Partial Module Module2
         Dim isCopied As Boolean
         Dim isDeleted As Boolean
         Dim isCreated As Boolean
-        Dim sw As Boolean
         Dim quo As String = Chr(34)
         Dim BulkSucceeded As Boolean
 
-        sw = False
+        SessionFlag = False
         CancelSession = False
         CancelTable = False
         LogFname = LogFn
@@ -175,7 +174,7 @@ Partial Module Module2
 
             ' The backslashes make the colons literal, so the stored time is HH:mm:ss whatever the
             ' culture's time separator is.
-            cmd = DLRep.GetCommand("update sessions set LastRunDate='" & Date.Now.ToString("yyyy-MM-dd") & "',LastRunTime='" & Date.Now.ToString("HH\:mm\:ss") & "',SessionError=" & IIf(sw = True, "1", "0") & " where sessionid=" & FSesId)
+            cmd = DLRep.GetCommand("update sessions set LastRunDate='" & Date.Now.ToString("yyyy-MM-dd") & "',LastRunTime='" & Date.Now.ToString("HH\:mm\:ss") & "',SessionError=" & IIf(SessionFlag, "1", "0") & " where sessionid=" & FSesId)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
 
