@@ -297,11 +297,11 @@ Partial Module Module2
 
                 End If
 
-                ' Editions other than E stop at MaxRowsLimit. Only edition T sends the rows built
-                ' since the last batch; other editions discard them.
+                ' Editions other than E stop at MaxRowsLimit, after sending the rows built since
+                ' the last batch.
                 If DLEdition <> "E" Then
                     If RowCtr >= MaxRowsLimit Then
-                        If DLEdition = "T" Then
+                        If Len(Rowval) > 0 Then
                             Rowval = VB.Left(Rowval, Len(Rowval) - 1)
 
                             Dim sqlcmd1 As IDbCommand = MyDL1.GetCommand(CQry & Rowval & ";")

@@ -308,7 +308,8 @@ L0:
                     sw.Close()
                     System.Windows.Forms.Application.DoEvents()
                     Dim DBConn As New MySql.Data.MySqlClient.MySqlConnection
-                    DBConn.ConnectionString = DConn
+                    ' The client sends the local file only when the connection allows it.
+                    DBConn.ConnectionString = DConn & ";AllowLoadLocalInfile=true"
                     Dim bulk As New MySql.Data.MySqlClient.MySqlBulkLoader(DBConn)
                     bulk.Local = True
                     bulk.TableName = "`" & Replace(DTabs(Pos).TableName, "`", "``") & "`"
@@ -355,8 +356,9 @@ L0:
             If Dir(BkFileName) <> "" Then
                 sw.Close()
                 Dim DBConn As New MySql.Data.MySqlClient.MySqlConnection
-                DBConn.ConnectionString = DConn
+                DBConn.ConnectionString = DConn & ";AllowLoadLocalInfile=true"
                 Dim bulk As New MySql.Data.MySqlClient.MySqlBulkLoader(DBConn)
+                bulk.Local = True
                 bulk.TableName = "`" & Replace(DTabs(Pos).TableName, "`", "``") & "`"
                 bulk.FieldTerminator = "<|>"
                 bulk.LineTerminator = "%%\n"

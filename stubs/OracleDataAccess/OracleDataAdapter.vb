@@ -25,7 +25,10 @@ Namespace Oracle.DataAccess.Client
             DataAdapter = adapter
         End Sub
 
+        ' The builder reuses its parameters for each row (leaving out NOT NULL columns whose value is
+        ' null), so the type one row's value gave a parameter is cleared for the next.
         Protected Overrides Sub ApplyParameterInfo(ByVal parameter As DbParameter, ByVal datarow As DataRow, ByVal statementType As StatementType, ByVal whereClause As Boolean)
+            parameter.ResetDbType()
         End Sub
 
         Protected Overrides Function GetParameterName(ByVal parameterOrdinal As Integer) As String

@@ -1,0 +1,353 @@
+''' <summary>
+''' Drives a new session through the wizard's own screens, as a user does: the menu's Create New
+''' Session → Form1 → source screen → target screen → Form4, then starts the run.
+''' </summary>
+Friend Module Wizard
+    Public Const MySQLKind As Short = 3
+    Public Const OracleKind As Short = 0
+
+    ''' <summary>The program's default form instances (of the test's UI thread).</summary>
+    Public ReadOnly Property F As DL45.My.MyProject.MyForms
+        Get
+            Return DL45.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Sets My.Settings values (name, value, name, value …) for the body, and puts the old ones back.</summary>
+    Public Sub WithSettings(ByVal Body As Action, ByVal ParamArray NameValues() As Object)
+        Dim S As DL45.My.MySettings = DL45.My.MySettings.Default
+        Dim Old As New Dictionary(Of String, Object)
+        For I As Integer = 0 To UBound(NameValues) Step 2
+            Old(NameValues(I)) = S(NameValues(I))
+            S(NameValues(I)) = NameValues(I + 1)
+        Next
+        Try
+            Body()
+        Finally
+            For Each Name As String In Old.Keys
+                S(Name) = Old(Name)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Session / Create New Session, then Form1's source and target kinds.</summary>
+    Public Sub Kinds(ByVal Source As Short, ByVal Target As Short)
+        F.MDIForm1.Show()
+        F.MDIForm1.mCreateNewSes.PerformClick()
+        F.Form1.SOpt(Source).Checked = True
+        F.Form1.DOpt(Target).Checked = True
+        F.Form1.NXT.PerformClick()
+    End Sub
+
+    ''' <summary>MySQLSrc: connect, pick the database and the tables, Next.</summary>
+    Public Sub MySQLSource(ByVal Database As String, ByVal ParamArray Tables() As String)
+        With F.MySQLSrc
+            .SrvTBox.Text = Env.MyHost
+            .PortTBox.Text = "3306"
+            .UserTBox.Text = Env.MyUser
+            .PassTbox.Text = Env.MyPwd
+            .ConnButt.PerformClick()
+            .MySQLDBCombo.SelectedItem = Database
+            For Each T As String In Tables
+                .MySQLSrcTables.SetSelected(.MySQLSrcTables.Items.IndexOf(T), True)
+            Next
+            .NXT.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>MySQLDest: connect, pick the database, the bulk load and foreign-key boxes, Next.</summary>
+    Public Sub MySQLTarget(ByVal Database As String, Optional ByVal BulkLoad As Boolean = False, Optional ByVal NoFKChecks As Boolean = False)
+        With F.MySQLDest
+            .SrvTBox.Text = Env.MyHost
+            .PortTBox.Text = "3306"
+            .UserTBox.Text = Env.MyUser
+            .PassTbox.Text = Env.MyPwd
+            .ConnButt.PerformClick()
+            .MySQLDBCombo.SelectedItem = Database
+            .MySQLBulkModeChk.Checked = BulkLoad
+            .FKChkBox.Checked = NoFKChecks
+            .NXT.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>Form9 with ODAC (Option4) and a net service name: connect, the direct load box, Next.</summary>
+    Public Sub OracleTarget(ByVal Service As String, ByVal User As String, ByVal DirectLoad As Boolean)
+        With F.Form9
+            .NetSrvOpt.Checked = True
+            .TB_OrclSvc.Text = Service
+            .OrclUsr.Text = User
+            .OrclPwd.Text = "pwd"
+            .ConnButt.PerformClick()
+            .OraDirectLoad.Checked = DirectLoad
+            .NXTButt.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The hand-over from Form4's Next to the run, as Form13 and Form14 make it: Form14's Start
+    ''' (Module2.StartLoading with the session's log file). Once Form13 exists, its Next goes here.
+    ''' Returns the run's log as Form14 shows it.
+    ''' </summary>
+    Public Function Run(Optional ByVal LogFile As String = "") As String
+        F.Form14.SesLogFname = LogFile
+        F.Form14.Show()
+        F.Form14.StartButton.PerformClick()
+        Return F.Form14.LogTxt.Text
+    End Function
+
+    ''' <summary>A MySQL to MySQL session with the given tables; returns the run's log.</summary>
+    Public Function MySQLSession(ByVal Src As String, ByVal Tables() As String, ByVal Tgt As String, Optional ByVal BulkLoad As Boolean = False, Optional ByVal NoFKChecks As Boolean = False, Optional ByVal LogFile As String = "", Optional ByVal BeforeRun As Action = Nothing, Optional ByVal AfterRun As Action = Nothing) As String
+        Dim Log As String = ""
+        UI.Run(Sub()
+                   Kinds(MySQLKind, MySQLKind)
+                   MySQLSource(Src, Tables)
+                   MySQLTarget(Tgt, BulkLoad, NoFKChecks)
+                   F.Form4.NXTButt.PerformClick()
+                   If BeforeRun IsNot Nothing Then BeforeRun()
+                   Log = Run(LogFile)
+                   If AfterRun IsNot Nothing Then AfterRun()
+               End Sub, Function(D) If(D.Text = "Cancel Loading", DialogResult.Yes, DialogResult.None))
+        Return Log
+    End Function
+End Module
+
+''' <summary>
+''' MySQL source into MySQL (MySQLDest): the load options, the bulk loader and the foreign-key box,
+''' rejected rows with their error limit, the edition's row limit and a cancelled run.
+''' </summary>
+Public Class LoadOptionsTests
+    Private Const Src As String = "dlt_loadopt_src"
+    Private Const Tgt As String = "dlt_loadopt_tgt"
+    Private ReadOnly Both() As String = {"customers", "orderlines"}
+
+    Private Sub Source(ByVal ParamArray More() As String)
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Env.MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Tgt, "CREATE DATABASE " & Tgt)
+        Env.MyExec(Src, "CREATE TABLE customers (id int NOT NULL PRIMARY KEY, name varchar(20), city varchar(20))",
+                   "CREATE TABLE orderlines (orderno int NOT NULL, lineno int NOT NULL, qty int, PRIMARY KEY (orderno, lineno))",
+                   "INSERT INTO customers VALUES (1,'Ann','Oslo'),(2,'Bobby','Rome'),(3,'Cy','Lima'),(4,'Dora','Kyiv'),(5,'Ed','Riga')",
+                   "INSERT INTO orderlines VALUES (1,1,5),(1,2,6),(2,1,7),(3,1,8)")
+        Env.MyExec(Src, More)
+    End Sub
+
+    Private Function Rows(ByVal Sql As String) As String
+        Return Convert.ToString(Env.MyScalar(Tgt, Sql))
+    End Function
+
+    Private Function Customers() As String
+        Return Rows("select group_concat(concat_ws(':',id,name,city) order by id) from customers")
+    End Function
+
+    Private Function Lines() As String
+        Return Rows("select group_concat(concat_ws(':',orderno,lineno,qty) order by orderno,lineno) from orderlines")
+    End Function
+
+    Private Sub Finish()
+        SaveErrRows = "N"
+        Env.AfterLicence()
+        Env.MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Tgt)
+    End Sub
+
+    ' Each load option of the session, in turn on the same two tables; UPSERT and INSERT compare on
+    ' the source's primary key (one column, and two for orderlines).
+    <Fact>
+    Public Sub EachLoadOptionOnTheSameTables()
+        Source("DELETE FROM customers WHERE id > 3")
+        Dim Log As String
+        Wizard.WithSettings(
+            Sub()
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("customers Table Created Successfully", Log)
+                Assert.Equal("int(11),varchar(20),varchar(20)", Rows("select group_concat(column_type order by ordinal_position) from information_schema.columns where table_schema='" & Tgt & "' and table_name='customers'"))
+                Assert.Equal("1:Ann:Oslo,2:Bobby:Rome,3:Cy:Lima", Customers())
+                Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8", Lines())
+
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Equal("6/8", Rows("select concat((select count(*) from customers),'/',(select count(*) from orderlines))"))
+
+                DL45.My.MySettings.Default.LoadOpt = "DELETE"
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("Existing Rows deleted succesfully from table customers", Log)
+                Assert.Equal("1:Ann:Oslo,2:Bobby:Rome,3:Cy:Lima", Customers())
+                DL45.My.MySettings.Default.TruncDel = "T"
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("Existing Rows truncated succesfully from table orderlines", Log)
+                Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8", Lines())
+
+                Env.MyExec(Tgt, "ALTER TABLE customers ADD extra int")
+                DL45.My.MySettings.Default.LoadOpt = "DROP"
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("customers Table dropped", Log)
+                Assert.Equal("3", Rows("select count(*) from information_schema.columns where table_schema='" & Tgt & "' and table_name='customers'"))
+                Assert.Equal("1:Ann:Oslo,2:Bobby:Rome,3:Cy:Lima", Customers())
+
+                Env.MyExec(Src, "UPDATE customers SET city='Bern' WHERE id=2", "INSERT INTO customers VALUES (4,'Dora','Kyiv')",
+                           "UPDATE orderlines SET qty=60 WHERE orderno=1 AND lineno=2", "INSERT INTO orderlines VALUES (1,3,9)")
+                Env.MyExec(Tgt, "INSERT INTO customers VALUES (9,'Old','Gone')", "INSERT INTO orderlines VALUES (9,9,9)")
+                DL45.My.MySettings.Default.LoadOpt = "UPSERT"
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("4 Rows Processed. 3 Rows Updated. 1 Rows Inserted.", Log)
+                Assert.Contains("5 Rows Processed. 4 Rows Updated. 1 Rows Inserted.", Log)
+                Assert.Equal("1:Ann:Oslo,2:Bobby:Bern,3:Cy:Lima,4:Dora:Kyiv,9:Old:Gone", Customers())
+                Assert.Equal("1:1:5,1:2:60,1:3:9,2:1:7,3:1:8,9:9:9", Lines())
+
+                Env.MyExec(Src, "UPDATE customers SET city='Graz' WHERE id=3", "INSERT INTO customers VALUES (5,'Ed','Riga')")
+                DL45.My.MySettings.Default.LoadOpt = "INSERT"
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("5 Rows Processed. 4 Rows Skipped. 1 Rows Inserted.", Log)
+                Assert.Equal("1:Ann:Oslo,2:Bobby:Bern,3:Cy:Lima,4:Dora:Kyiv,5:Ed:Riga,9:Old:Gone", Customers())
+
+                DL45.My.MySettings.Default.LoadOpt = "UPSERT"
+                DL45.My.MySettings.Default.DelRows = "Y"
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("1 of 6 deleted because they were not existing in source table.", Log)
+                Assert.Equal("1:Ann:Oslo,2:Bobby:Bern,3:Cy:Graz,4:Dora:Kyiv,5:Ed:Riga", Customers())
+                Assert.Equal("1:1:5,1:2:60,1:3:9,2:1:7,3:1:8", Lines())
+            End Sub, "LoadOpt", "APPEND", "TruncDel", "D", "DelRows", "N", "JustUpdate", "N", "ImpDefVal", "N", "ConsOpt", "N", "IndOpt", "N", "MySQL_Bulk", "Y", "DLRowBatchSize", 1000)
+        Finish()
+    End Sub
+
+    ' UPSERT and INSERT need each source key column paired with a target column: a target whose key
+    ' column has another name keeps the session on Form4.
+    <Fact>
+    Public Sub UpsertNeedsTheKeyColumnInTheTarget()
+        Source()
+        Env.MyExec(Tgt, "CREATE TABLE customers (cust_id int, name varchar(20), city varchar(20))")
+        Dim OnForm4 As Boolean
+        Wizard.WithSettings(
+            Sub()
+                UI.Run(Sub()
+                           Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
+                           Wizard.MySQLSource(Src, "customers")
+                           Wizard.MySQLTarget(Tgt)
+                           Wizard.F.Form4.NXTButt.PerformClick()
+                           OnForm4 = Wizard.F.Form4.Visible And Not Wizard.F.Form13.Visible
+                       End Sub)
+            End Sub, "LoadOpt", "UPSERT")
+        Assert.True(OnForm4)
+        Assert.Contains(UI.Messages, Function(M) M.Contains("Please Choose Comparison Columns for table: customers for UPSERT or INSERT loading option"))
+        Finish()
+    End Sub
+
+    ' MySqlBulkLoader in batches and for the rest, and the foreign-key box: checked, rows whose
+    ' parent is missing load; unchecked, the target refuses them.
+    <Fact>
+    Public Sub BulkLoaderAndForeignKeyChecks()
+        Source("INSERT INTO orderlines VALUES (7,1,1)",
+               "CREATE TABLE big (id int NOT NULL PRIMARY KEY, name varchar(20), amount decimal(10,2), made datetime)",
+               "INSERT INTO big SELECT seq, concat('n', seq), seq / 4, '2024-01-02 03:04:05' FROM seq_1_to_2500")
+        Env.MyExec(Tgt, "CREATE TABLE customers (id int NOT NULL PRIMARY KEY, name varchar(20), city varchar(20))",
+                   "CREATE TABLE orderlines (orderno int NOT NULL, lineno int NOT NULL, qty int, PRIMARY KEY (orderno, lineno), FOREIGN KEY (orderno) REFERENCES customers(id))")
+        Dim Log As String = ""
+        Wizard.WithSettings(
+            Sub()
+                Log = Wizard.MySQLSession(Src, {"big", "customers", "orderlines"}, Tgt, BulkLoad:=True, NoFKChecks:=True)
+                Assert.Contains("Using Bulk Load Method.", Log)
+                Assert.Equal("2500", Rows("select count(*) from big"))
+                Assert.Equal("625.00:2024-01-02 03:04:05", Rows("select concat(amount,':',made) from big where id=2500"))
+                Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8,7:1:1", Lines())
+
+                Env.MyExec(Tgt, "DELETE FROM orderlines", "DELETE FROM customers")
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("a foreign key constraint fails", Log)
+                Assert.Equal("5", Rows("select count(*) from customers"))
+                Assert.Equal("0", Rows("select count(*) from orderlines"))
+            End Sub, "LoadOpt", "APPEND", "MySQL_Bulk", "Y", "DLRowBatchSize", 1000)
+        Finish()
+    End Sub
+
+    ' Rows whose value doesn't fit the target column are logged, saved with SaveErrRows, and stop
+    ' the table at the error limit; the next table still loads. Row by row (MySQL_Bulk N) and in
+    ' multi-row statements (Y), where a refused statement drops its rows.
+    <Fact>
+    Public Sub RejectedRowsAreSavedUntilTheErrorLimit()
+        Source()
+        Env.MyExec(Tgt, "CREATE TABLE customers (id int NOT NULL PRIMARY KEY, name varchar(3), city varchar(20))")
+        Dim LogFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_loadopt_run.log")
+        Dim ErrFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_loadopt_run-ErrRows.log")
+        IO.File.Delete(LogFile)
+        IO.File.Delete(ErrFile)
+        Dim Log As String = ""
+        Wizard.WithSettings(
+            Sub()
+                SaveErrRows = "Y"
+                G_ErrAllowed = 2
+                Log = Wizard.MySQLSession(Src, Both, Tgt, LogFile:=LogFile)
+                Assert.Contains("Row 2 has error Data too long for column 'name'", Log)
+                Assert.Contains("Aborting Loading Rows for Table :customers As Errors Exceeded 2 Allowed", Log)
+                Assert.Equal("1:Ann:Oslo,3:Cy:Lima", Customers())
+                Assert.Equal({"2,'Bobby','Rome'", "4,'Dora','Kyiv'"}, IO.File.ReadAllLines(ErrFile))
+                Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8", Lines())
+
+                Env.MyExec(Tgt, "DELETE FROM customers", "DROP TABLE orderlines")
+                DL45.My.MySettings.Default.MySQL_Bulk = "Y"
+                G_ErrAllowed = 1
+                Log = Wizard.MySQLSession(Src, Both, Tgt)
+                Assert.Contains("Data too long for column 'name'", Log)
+                Assert.Contains("Aborting Loading Rows for Table :customers As Errors Exceeded 1 Allowed", Log)
+                Assert.Equal("", Customers())
+                Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8", Lines())
+            End Sub, "LoadOpt", "APPEND", "MySQL_Bulk", "N", "DLRowBatchSize", 2)
+        IO.File.Delete(LogFile)
+        IO.File.Delete(ErrFile)
+        Finish()
+    End Sub
+
+    ' The row limit MyMain sets for the Trial (50) and Standard (100000) editions stops each table
+    ' there and shows the upgrade button: through the bulk loader, and in multi-row statements whose
+    ' batch size doesn't divide the limit.
+    <Fact>
+    Public Sub EditionRowLimits()
+        Source("CREATE TABLE big (id int NOT NULL PRIMARY KEY, name varchar(20))",
+               "INSERT INTO big SELECT seq, concat('n', seq) FROM seq_1_to_100001")
+        Dim Log As String = ""
+        Dim Upgrade As Boolean
+        Dim Check As Action = Sub() Upgrade = Wizard.F.Form14.UpgButton.Visible
+        Wizard.WithSettings(
+            Sub()
+                DLEdition = "T"
+                MaxRowsLimit = 50
+                LimitMsg = "Reached Trial Edition limit of 50 Rows. Please purchase a registered version of Data Loader to remove this limit"
+                Log = Wizard.MySQLSession(Src, {"big", "customers"}, Tgt, BulkLoad:=True, AfterRun:=Check)
+                Assert.Contains("Reached Trial Edition limit of 50 Rows.", Log)
+                Assert.True(Upgrade)
+                Assert.Equal("50/5", Rows("select concat((select count(*) from big),'/',(select count(*) from customers))"))
+
+                DLEdition = "S"
+                MaxRowsLimit = 100000
+                LimitMsg = "Reached Standard Edition limit of 100000 Rows. Please purchase a Professional or Enterprise Edition of Data Loader to remove this limit"
+                Upgrade = False
+                Log = Wizard.MySQLSession(Src, {"big", "customers"}, Tgt, AfterRun:=Check)
+                Assert.Contains("Reached Standard Edition limit of 100000 Rows.", Log)
+                Assert.True(Upgrade)
+                Assert.Equal("100000/5", Rows("select concat((select count(*) from big),'/',(select count(*) from customers))"))
+            End Sub, "LoadOpt", "DELETE", "TruncDel", "T", "MySQL_Bulk", "Y", "DLRowBatchSize", 300)
+        Finish()
+    End Sub
+
+    ' Form14's Cancel during a run: the table stops at the next batch sent, and the next table is not
+    ' loaded.
+    <Fact>
+    Public Sub CancelledRunStopsAtTheNextBatch()
+        Source("CREATE TABLE big (id int NOT NULL PRIMARY KEY, name varchar(20))",
+               "INSERT INTO big SELECT seq, concat('n', seq) FROM seq_1_to_2500")
+        Dim Log As String = ""
+        Wizard.WithSettings(
+            Sub()
+                Log = Wizard.MySQLSession(Src, {"big", "customers"}, Tgt, BeforeRun:=
+                    Sub()
+                        AddHandler Wizard.F.Form14.Label2.TextChanged,
+                            Sub(Lbl, E)
+                                If CType(Lbl, Label).Text.EndsWith("Rows Loaded") And Wizard.F.Form14.CNCLButt.Enabled Then Wizard.F.Form14.CNCLButt.PerformClick()
+                            End Sub
+                    End Sub)
+            End Sub, "LoadOpt", "APPEND", "MySQL_Bulk", "Y", "DLRowBatchSize", 1000)
+        Assert.Contains(UI.Messages, Function(M) M.Contains("Are you sure to cancel Loading"))
+        Assert.Contains("User Requested to cancel loading", Log)
+        Assert.DoesNotContain("customers", Log)
+        Assert.Equal("2000", Rows("select count(*) from big"))
+        Assert.Equal("0", Rows("select count(*) from information_schema.tables where table_schema='" & Tgt & "' and table_name='customers'"))
+        Finish()
+    End Sub
+End Class
