@@ -17,7 +17,7 @@ Public Class OleDbScreensTests
                    If Source = 3 Then
                        TextAndScriptTests.ChooseMySQLSource(Target)
                    Else
-                       TextAndScriptTests.OpenForm1(Source, Target)
+                       Wizard.Kinds(Source, Target)
                    End If
                    Shown = Screen().Visible
                    HasImage = Screen().Controls.Find("Button2", True).Single().BackgroundImage IsNot Nothing

@@ -7,17 +7,6 @@ Imports P = DL45.My.MyProject
 Public Class TextAndScriptTests
     Friend Const SrcDB As String = "dlt_textscript_src"
 
-    ''' <summary>
-    ''' Form13 as the user leaves it (a session name, the log file when one is given), Next, then
-    ''' Form14's Start; returns the run's log text.
-    ''' </summary>
-    Private Shared Function StartRun(ByVal LogFile As String) As String
-        P.Forms.Form13.SesName.Text = "text and script"
-        If LogFile <> "" Then P.Forms.Form13.LogFName.Text = LogFile
-        P.Forms.Form13.NXTButt.PerformClick()
-        P.Forms.Form14.StartButton.PerformClick()
-        Return P.Forms.Form14.LogTxt.Text
-    End Function
 
     Friend Shared Sub MakeSource()
         Env.MyExec(SrcDB, "DROP TABLE IF EXISTS customers", "DROP TABLE IF EXISTS orders", "DROP TABLE IF EXISTS readings",
@@ -29,30 +18,10 @@ Public Class TextAndScriptTests
                    "INSERT INTO readings WITH RECURSIVE s(n) AS (SELECT 1 UNION ALL SELECT n + 1 FROM s WHERE n < 60) SELECT n FROM s")
     End Sub
 
-    ''' <summary>Session → Create New Session, then Form1's source and target buttons and Next.</summary>
-    Friend Shared Sub OpenForm1(ByVal SourceOption As Integer, ByVal TargetOption As Integer)
-        P.Forms.MDIForm1.Show()
-        P.Forms.MDIForm1.mCreateNewSes.PerformClick()
-        P.Forms.Form1.SOpt(SourceOption).Checked = True
-        P.Forms.Form1.DOpt(TargetOption).Checked = True
-        P.Forms.Form1.NXT.PerformClick()
-    End Sub
-
     ''' <summary>Form1 → MySQLSrc, connected to the test database, the tables chosen, Next.</summary>
     Friend Shared Sub ChooseMySQLSource(ByVal TargetOption As Integer, ByVal ParamArray Tables() As String)
-        OpenForm1(3, TargetOption)
-        With P.Forms.MySQLSrc
-            .SrvTBox.Text = Env.MyHost
-            .PortTBox.Text = "3306"
-            .UserTBox.Text = Env.MyUser
-            .PassTbox.Text = Env.MyPwd
-            .ConnButt.PerformClick()
-            .MySQLDBCombo.SelectedItem = SrcDB
-            For Each T As String In If(Tables.Length = 0, {"customers", "orders"}, Tables)
-                .MySQLSrcTables.SetSelected(.MySQLSrcTables.Items.IndexOf(T), True)
-            Next
-            .NXT.PerformClick()
-        End With
+        Wizard.Kinds(Wizard.MySQLKind, TargetOption)
+        Wizard.MySQLSource(SrcDB, If(Tables.Length = 0, {"customers", "orders"}, Tables))
     End Sub
 
     Friend Shared Function NewFolder(ByVal Name As String) As String
@@ -80,7 +49,7 @@ Public Class TextAndScriptTests
                    P.Forms.Form12c.FName.Text = Dir
                    P.Forms.Form12c.NXTBUTT.PerformClick()
                    P.Forms.Form4.NXTButt.PerformClick()
-                   Log = StartRun(IO.Path.Combine(Dir, "run.log"))
+                   Log = Wizard.Run(IO.Path.Combine(Dir, "run.log"))
                End Sub)
         Assert.Equal({"id;name;city", "1;'Ann';'Oslo'", "2;'Bob O'Neil';", "3;'Cy';'Rome'"}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "customers.csv")))
         Assert.Equal({"orderno;custid;amount;shipped", "10;1;12.50;" & CStr(#3/7/2024 2:05:09 PM#), "11;3;7.25;"}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "orders.csv")))
@@ -109,7 +78,7 @@ Public Class TextAndScriptTests
         Dim Dir As String = NewFolder("dlt_text_fixed")
         Dim Log As String = ""
         UI.Run(Sub()
-                   OpenForm1(0, 6)
+                   Wizard.Kinds(0, 6)
                    With P.Forms.Form6
                        .OrclUsr.Text = "SCOTT"
                        .OrclPwd.Text = "tiger"
@@ -126,7 +95,7 @@ Public Class TextAndScriptTests
                    P.Forms.Form12c.FName.Text = Dir
                    P.Forms.Form12c.NXTBUTT.PerformClick()
                    P.Forms.Form4.NXTButt.PerformClick()
-                   Log = StartRun("")
+                   Log = Wizard.Run("")
                End Sub)
         Dim Dept() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "DEPT.txt"))
         Assert.Equal(4, Dept.Length)
@@ -198,7 +167,7 @@ Public Class TextAndScriptTests
                    P.Forms.SQLTargetFrm.BulkInsertChk.Checked = True
                    P.Forms.SQLTargetFrm.NXTButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
-                   StartRun("")
+                   Wizard.Run("")
                End Sub)
         Env.AfterLicence()
         Dim Text As String = IO.File.ReadAllText(Script)
@@ -247,7 +216,7 @@ Public Class TextAndScriptTests
                    P.Forms.SQLTargetFrm.InsComments.Checked = False
                    P.Forms.SQLTargetFrm.NXTButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
-                   StartRun("")
+                   Wizard.Run("")
                End Sub)
         Env.AfterLicence()
         Dim Text As String = IO.File.ReadAllText(Script)
@@ -283,7 +252,7 @@ Public Class TextAndScriptTests
                    P.Forms.SQLTargetFrm.InsComments.Checked = True
                    P.Forms.SQLTargetFrm.NXTButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
-                   StartRun("")
+                   Wizard.Run("")
                End Sub)
         Env.AfterLicence()
         Assert.Equal("kept", IO.File.ReadAllText(Script))
@@ -325,7 +294,7 @@ Public Class TextAndScriptTests
                    P.Forms.Form12c.FName.Text = Dir
                    P.Forms.Form12c.NXTBUTT.PerformClick()
                    P.Forms.Form4.NXTButt.PerformClick()
-                   TextLog = StartRun("")
+                   TextLog = Wizard.Run("")
                    Upgrade = P.Forms.Form14.UpgButton.Visible
                End Sub)
         UI.Run(Sub()
@@ -334,7 +303,7 @@ Public Class TextAndScriptTests
                    P.Forms.SQLTargetFrm.BulkInsertChk.Checked = True
                    P.Forms.SQLTargetFrm.NXTButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
-                   ScriptLog = StartRun("")
+                   ScriptLog = Wizard.Run("")
                End Sub)
         Env.AfterLicence()
         Assert.True(Upgrade)
