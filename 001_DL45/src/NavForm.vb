@@ -97,7 +97,8 @@ Friend Class NavForm
         Msg = "Conversion of View Code from one database format to another database format is a complex process. "
         Msg = Msg & vbCrLf & "Data Loader will try best to convert the view code but it cannot be 100% automated and will require some manual intervention."
         Msg = Msg & vbCrLf & "Data Loader doesn't guarantee that it will convert views code completely."
-        Msg = Msg & vbCrLf & vbCrLf & "Please proceed if you agree to hhese terms."
+        Msg = Msg & vbCrLf & vbCrLf & "Please proceed if you agree to these terms."
+        If MsgBox(Msg, MsgBoxStyle.OkCancel, "Convert Views") <> MsgBoxResult.Ok Then Exit Sub
 
         Me.Hide()
 
