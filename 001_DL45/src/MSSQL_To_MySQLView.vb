@@ -302,13 +302,8 @@ Module MSSQL_To_MySQLView
 
             End If
 
-            ' A hyphen anywhere in the argument text selects the subtraction form, and Col2 is
-            ' inserted as written.
-            If InStr(FunctionText, "-") > 0 Then
-                FunctionText = Col1 + " - interval " + Col2 + " " + DayString + " "
-            Else
-                FunctionText = Col1 + " + interval " + Col2 + " " + DayString + " "
-            End If
+            ' Col2 is inserted as written, sign included: MySQL takes "+ interval -3 day".
+            FunctionText = Col1 + " + interval " + Col2 + " " + DayString + " "
 
             Dim txt1 As String = ""
             Dim txt2 As String = ""
@@ -641,7 +636,10 @@ Module MSSQL_To_MySQLView
 
             If Ret > 0 Then
                 CommaPos = Ret
-                FuncText = Ora_to_MySQL_View.GetDeCode(Txt, "CAST", FuncEndPos)
+                ' Read from this CAST on, so a CAST left as it is doesn't hide the ones after it;
+                ' FuncEndPos is then made a position in the whole text.
+                FuncText = Ora_to_MySQL_View.GetDeCode(Mid(Txt, Ret), "CAST", FuncEndPos)
+                FuncEndPos = FuncEndPos + Ret - 1
             End If
 
             If InStr(FuncText.ToLower, " as int") > 0 Then

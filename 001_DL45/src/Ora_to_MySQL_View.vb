@@ -518,6 +518,7 @@ Module Ora_to_MySQL_View
         FunTxt = Replace(FunTxt, "RR", "%y")
         FunTxt = Replace(FunTxt, "rr", "%y")
         FunTxt = Replace(FunTxt, "HH24", "%H")
+        FunTxt = Replace(FunTxt, "hh24", "%H")
         FunTxt = Replace(FunTxt, "HH", "%H")
         FunTxt = Replace(FunTxt, "hh", "%h")
         FunTxt = Replace(FunTxt, "mi", "%i")

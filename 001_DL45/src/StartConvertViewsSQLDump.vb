@@ -338,7 +338,7 @@ Public Class StartConvertViewsSQLDump
         SaveFileDialog1.Title = "Save " & SDB & " Source Views Text"
         SaveFileDialog1.FileName = SrcFileName
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            SrcTxtBox.SaveFile(SaveFileDialog1.FileName)
+            IO.File.WriteAllText(SaveFileDialog1.FileName, SrcTxtBox.Text)
             SrcFileName = SaveFileDialog1.FileName
             SrcSaved = True
         End If
@@ -346,7 +346,7 @@ Public Class StartConvertViewsSQLDump
         SaveFileDialog1.Title = "Save Converted " & DDB_Renamed & " Views Text"
         SaveFileDialog1.FileName = TgtFileName
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            TgtTxtBox.SaveFile(SaveFileDialog1.FileName)
+            IO.File.WriteAllText(SaveFileDialog1.FileName, TgtTxtBox.Text)
             TgtFileName = SaveFileDialog1.FileName
             TgtSaved = True
         End If
@@ -378,7 +378,7 @@ Public Class StartConvertViewsSQLDump
         SaveFileDialog1.Title = "Save " & SDB & " Source Views Text"
         SaveFileDialog1.FileName = SrcFileName
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            SrcTxtBox.SaveFile(SaveFileDialog1.FileName)
+            IO.File.WriteAllText(SaveFileDialog1.FileName, SrcTxtBox.Text)
             SrcFileName = SaveFileDialog1.FileName
             SaveSrcButton.Enabled = False
             ' Save All goes off only once both panes are saved.
@@ -391,7 +391,7 @@ Public Class StartConvertViewsSQLDump
         SaveFileDialog1.Title = "Save Converted " & DDB_Renamed & " Views Text"
         SaveFileDialog1.FileName = TgtFileName
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            TgtTxtBox.SaveFile(SaveFileDialog1.FileName)
+            IO.File.WriteAllText(SaveFileDialog1.FileName, TgtTxtBox.Text)
             TgtFileName = SaveFileDialog1.FileName
             SaveTgtButton.Enabled = False
             If SaveSrcButton.Enabled = False Then SaveAllButton.Enabled = False

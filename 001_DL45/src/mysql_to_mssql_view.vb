@@ -81,8 +81,9 @@ Module mysql_to_mssql_view
     End Function
 
     ''' <summary>
-    ''' Only matches " CONCAT(" with a leading space. A CONCAT at the very start of the text, or
-    ''' directly after "(" or ",", is left alone.
+    ''' Matches " CONCAT(" with a leading space, which is kept; a CONCAT( right after "(" or ","
+    ''' (as MySQL writes a view) gets one first. A CONCAT at the very start of the text, or in
+    ''' GROUP_CONCAT, is left alone.
     ''' </summary>
     Public Function ConcatToExpr(ByVal Txt As String) As String
         Dim _OldPos As Integer = 0
@@ -100,6 +101,7 @@ Module mysql_to_mssql_view
         Dim Elem As String = ""
         Dim _CallOldPos As Integer = 0
 
+        Txt = Text.RegularExpressions.Regex.Replace(Txt, "(?<=[,(])CONCAT\(", " CONCAT(", Text.RegularExpressions.RegexOptions.IgnoreCase)
         _OldPos = InStr(Txt.ToUpper, " CONCAT(")
         Do While _OldPos > 0
 
@@ -133,7 +135,7 @@ Module mysql_to_mssql_view
             LEftTxt = ""
             RightText = ""
 
-            LEftTxt = Mid(Txt, 1, _CallOldPos - 1)
+            LEftTxt = Mid(Txt, 1, _CallOldPos)
             RightText = Mid(Txt, _NewPos + 1, Len(Txt))
 
             Txt = LEftTxt & Elem & RightText
@@ -228,7 +230,8 @@ Module mysql_to_mssql_view
     ''' <summary>
     ''' Rewrites "&lt;col&gt; +/- INTERVAL &lt;value&gt; &lt;unit&gt;" as DateAdd(unit, value, col).
     ''' For example, "d - INTERVAL 3 MONTH" gives "DateAdd(MONTH,-3,d)". The column is only the
-    ''' single whitespace-delimited token before the sign.
+    ''' single token before the sign, back to a blank, or to a comma or "(" outside its own
+    ''' brackets; that character and the one after the unit are kept.
     ''' </summary>
     Private Function Interval2DateAdd(ByVal Txt As String) As String
         Dim DateAddValue As String = ""
@@ -268,7 +271,7 @@ Module mysql_to_mssql_view
                     If (Mid(Txt, IndCol, 1) = " ") Or (Mid(Txt, IndCol, 1) = vbCrLf) Or (Mid(Txt, IndCol, 1) = vbLf) Or (Mid(Txt, IndCol, 1) = vbCr) Then
                     Else
                         For IndColP As Integer = IndCol To 1 Step -1
-                            If (Mid(Txt, IndColP, 1) = " ") Or (Mid(Txt, IndColP, 1) = vbCrLf) Or (Mid(Txt, IndColP, 1) = vbLf) Or (Mid(Txt, IndColP, 1) = vbCr) Then
+                            If (Mid(Txt, IndColP, 1) = " ") Or (Mid(Txt, IndColP, 1) = vbCrLf) Or (Mid(Txt, IndColP, 1) = vbLf) Or (Mid(Txt, IndColP, 1) = vbCr) Or (InStr(",(", Mid(Txt, IndColP, 1)) > 0 And Len(Replace(ColName, "(", "")) = Len(Replace(ColName, ")", ""))) Then
                                 Pos = IndColP
                                 Exit For
                             Else
@@ -298,11 +301,13 @@ Module mysql_to_mssql_view
                     End If
                 Next
 
+                ' The unit ends at a blank, comma or ")", or one past the end of the text (where Mid
+                ' gives "", which InStr finds in any string).
                 For IndV As Integer = ExprPos To Len(Txt)
                     If (Mid(Txt, IndV, 1) = " ") Or (Mid(Txt, IndV, 1) = vbCrLf) Or (Mid(Txt, IndV, 1) = vbLf) Or (Mid(Txt, IndV, 1) = vbCr) Then
                     Else
-                        For IndP As Integer = IndV To Len(Txt)
-                            If (Mid(Txt, IndP, 1) <> " ") And (Mid(Txt, IndP, 1) <> vbCrLf) And (Mid(Txt, IndP, 1) <> vbLf) And (Mid(Txt, IndP, 1) <> vbCr) Then
+                        For IndP As Integer = IndV To Len(Txt) + 1
+                            If (Mid(Txt, IndP, 1) <> " ") And (Mid(Txt, IndP, 1) <> vbCrLf) And (Mid(Txt, IndP, 1) <> vbLf) And (Mid(Txt, IndP, 1) <> vbCr) And InStr(",)", Mid(Txt, IndP, 1)) = 0 Then
                                 IntervalType = IntervalType & Mid(Txt, IndP, 1)
                             Else
                                 ExprPos = IndP
@@ -323,8 +328,8 @@ Module mysql_to_mssql_view
             Dim LEftTxt As String = ""
             Dim RightText As String = ""
 
-            LEftTxt = Mid(Txt, 1, Pos - 1)
-            RightText = Mid(Txt, ExprPos + 1, Len(Txt))
+            LEftTxt = Mid(Txt, 1, Pos)
+            RightText = Mid(Txt, ExprPos, Len(Txt))
 
             Txt = LEftTxt & DateAddValue & RightText
 
@@ -523,8 +528,9 @@ Module mysql_to_mssql_view
     End Function
 
     ''' <summary>
-    ''' The text up to and including the first letter of the first "FROM" is kept unchanged. Every
-    ''' "JOIN" after that point is matched without regard to case.
+    ''' The text up to and including the first letter of the first "FROM" is kept unchanged. After
+    ''' that point only MySQL's form of a comma join, a plain "JOIN" with no ON before the next
+    ''' bracket, becomes a CROSS JOIN; the case is ignored.
     ''' </summary>
     Public Function RemoveJoinCommasForMSSQL(ByVal Txt As String) As String
         Dim _OldPos As Integer = 0
@@ -537,7 +543,7 @@ Module mysql_to_mssql_view
 
             FromTxt = Mid(Txt, 1, _OldPos)
             BodyTxt = Mid(Txt, _OldPos + 1, Len(Txt))
-            BodyTxt = Replace(BodyTxt, "JOIN", "CROSS JOIN", 1, -1, CompareMethod.Text)
+            BodyTxt = Text.RegularExpressions.Regex.Replace(BodyTxt, "(?<!\b(LEFT|RIGHT|INNER|OUTER|CROSS|NATURAL|FULL)\s+)\bJOIN\b(?![^()]*\bON\b)", "CROSS JOIN", Text.RegularExpressions.RegexOptions.IgnoreCase)
             Txt = FromTxt & BodyTxt
         End If
 

@@ -494,14 +494,14 @@ Module mysql_to_oracle_view
                     End If
                 Next
 
-                ' The date operand is the single run of non-blank characters before the sign.
-                ' nStart ends on the blank in front of it, and that blank is cut out with the rest
-                ' of the expression.
+                ' The date operand is the single run of characters before the sign back to a
+                ' blank, or to a comma or "(" outside its own brackets. nStart ends on that
+                ' character, which is kept.
                 For ix As Integer = (nStart - 1) To 1 Step -1
                     If Not (Mid(Txt, ix, 1) = " " Or Mid(Txt, ix, 1) = vbCrLf Or Mid(Txt, ix, 1) = vbLf Or Mid(Txt, ix, 1) = vbCr) Then
                         For iy As Integer = ix To 1 Step -1
 
-                            If Mid(Txt, iy, 1) = " " Or Mid(Txt, iy, 1) = vbCrLf Or Mid(Txt, iy, 1) = vbLf Or Mid(Txt, iy, 1) = vbCr Then
+                            If Mid(Txt, iy, 1) = " " Or Mid(Txt, iy, 1) = vbCrLf Or Mid(Txt, iy, 1) = vbLf Or Mid(Txt, iy, 1) = vbCr Or (InStr(",(", Mid(Txt, iy, 1)) > 0 And Len(Replace(sPreSignThing, "(", "")) = Len(Replace(sPreSignThing, ")", ""))) Then
                                 nStart = iy
                                 Exit For
 
@@ -534,14 +534,15 @@ Module mysql_to_oracle_view
                     End If
                 Next
 
-                ' The unit is the word after the amount. nFinish moves to the blank after it, and
-                ' that blank is dropped with the expression.
+                ' The unit is the word after the amount. nFinish moves to the blank, comma or
+                ' bracket after it, which is kept, or one past the end of the text (where Mid gives
+                ' "", which InStr finds in any string).
                 For ix As Integer = nFinish To Len(Txt)
 
                     If Not (Mid(Txt, ix, 1) = " " Or Mid(Txt, ix, 1) = vbCrLf Or Mid(Txt, ix, 1) = vbLf Or Mid(Txt, ix, 1) = vbCr) Then
-                        For ix2 As Integer = ix To Len(Txt)
+                        For ix2 As Integer = ix To Len(Txt) + 1
 
-                            If Not Mid(Txt, ix2, 1) = " " And Not Mid(Txt, ix2, 1) = vbCrLf And Not Mid(Txt, ix2, 1) = vbLf And Not Mid(Txt, ix2, 1) = vbCr Then
+                            If Not Mid(Txt, ix2, 1) = " " And Not Mid(Txt, ix2, 1) = vbCrLf And Not Mid(Txt, ix2, 1) = vbLf And Not Mid(Txt, ix2, 1) = vbCr And InStr(",)", Mid(Txt, ix2, 1)) = 0 Then
                                 sDateTypeThing = sDateTypeThing & Mid(Txt, ix2, 1)
 
                             Else
@@ -572,20 +573,19 @@ Module mysql_to_oracle_view
 
 
             ElseIf sDateTypeThing.ToUpper() = "DAY" Then
-                ' DAY and every other unit become plain date arithmetic with the amount. The
-                ' trailing space stands in for the blank dropped after the unit.
+                ' DAY and every other unit become plain date arithmetic with the amount.
                 sNewString = sPreSignThing & IIf(sPostSignThing = "-", "-", "+")
-                sNewString = sNewString & sDateAmtThing & " "
+                sNewString = sNewString & sDateAmtThing
 
             Else
                 sNewString = sPreSignThing & IIf(sPostSignThing = "-", "-", "+")
-                sNewString = sNewString & sDateAmtThing & " "
+                sNewString = sNewString & sDateAmtThing
             End If
 
             ' break into two pieces
-            sTopPart = Mid(Txt, 1, nStart - 1)
-            ' nFinish = end of the interval type, +1 to jump it, len = whole rest of text
-            sSecondPart = Mid(Txt, nFinish + 1, Len(Txt))
+            sTopPart = Mid(Txt, 1, nStart)
+            ' nFinish = the character after the interval type, len = whole rest of text
+            sSecondPart = Mid(Txt, nFinish, Len(Txt))
             ' re-assemble txt adding new string to middle
             Txt = sTopPart & sNewString & sSecondPart
 
@@ -689,6 +689,7 @@ Module mysql_to_oracle_view
         FunTxt = Replace(FunTxt, "%a", "Dy", , , CompareMethod.Binary)
         FunTxt = Replace(FunTxt, "%b", "Mon", , , CompareMethod.Binary)
         FunTxt = Replace(FunTxt, "%c", "MM", , , CompareMethod.Binary)
+        FunTxt = Replace(FunTxt, "%m", "MM", , , CompareMethod.Binary)
         FunTxt = Replace(FunTxt, "%M", "Month", , , CompareMethod.Binary)
 
         FunTxt = Replace(FunTxt, "%y", "yy", , , CompareMethod.Binary)
@@ -781,9 +782,9 @@ Module mysql_to_oracle_view
             ' MONTHS_BETWEEN of 30.5 gives 30.5/12 = 2.54, truncated to 2. For DAY,
             ' TIMESTAMPDIFF(DAY,a,b) becomes TRUNC(b-a).
             If sPeriodType.ToUpper() = "YEAR" Then
-                sDecode = "TRUNC(MONTHS_BETWEEN(" & sDateTime1 & "," & sDateTime2 & ")/12)"
+                sDecode = "TRUNC(MONTHS_BETWEEN(" & sDateTime2 & "," & sDateTime1 & ")/12)"
             ElseIf sPeriodType.ToUpper() = "MONTH" Then
-                sDecode = "TRUNC(MONTHS_BETWEEN(" & sDateTime1 & "," & sDateTime2 & "))"
+                sDecode = "TRUNC(MONTHS_BETWEEN(" & sDateTime2 & "," & sDateTime1 & "))"
             ElseIf sPeriodType.ToUpper() = "DAY" Then
                 sDecode = "TRUNC(" & sDateTime2 & "-" & sDateTime1 & ")"
             ElseIf sPeriodType.ToUpper() = "WEEK" Then
@@ -953,10 +954,11 @@ Module mysql_to_oracle_view
         nPos = InStr(Txt.ToUpper(), "FROM")
         If nPos > 0 Then
             ' The cut falls just after the F of the first FROM, so only JOINs after it are
-            ' rewritten; "ROM" cannot hold a JOIN. The replace ignores case.
+            ' rewritten; "ROM" cannot hold a JOIN. Only MySQL's form of a comma join, a plain JOIN
+            ' with no ON before the next bracket, becomes a CROSS JOIN; the case is ignored.
             sTopPart = Mid(Txt, 1, nPos)
             sSecondPart = Mid(Txt, nPos + 1, Len(Txt))
-            sSecondPart = Replace(sSecondPart, "JOIN", "CROSS JOIN", , , CompareMethod.Text)
+            sSecondPart = Text.RegularExpressions.Regex.Replace(sSecondPart, "(?<!\b(LEFT|RIGHT|INNER|OUTER|CROSS|NATURAL|FULL)\s+)\bJOIN\b(?![^()]*\bON\b)", "CROSS JOIN", Text.RegularExpressions.RegexOptions.IgnoreCase)
             Txt = sTopPart & sSecondPart
         End If
 
