@@ -29,6 +29,8 @@ Friend Class Form15
             Cmd.ExecuteNonQuery()
             Cmd.CommandText = "delete from dltabs"
             Cmd.ExecuteNonQuery()
+            Cmd.CommandText = "delete from SQLDumpSessions"
+            Cmd.ExecuteNonQuery()
             Cmd.CommandText = "delete from sessions"
             Cmd.ExecuteNonQuery()
             ' Kill raises an error when nothing matches the pattern, which would jump to Err_
@@ -178,6 +180,10 @@ Err_:
             RepCon = New DLClass
             RepCon.OpenConnection(RepConnection, "SQLCE", "SQLCompact")
             Cmd = RepCon.GetCommand2()
+            Dim DumpCmd As DbCommand = RepCon.GetCommand2()
+            DumpCmd.CommandText = "delete from SQLDumpSessions where SessionID=@SesId"
+            DumpCmd.Parameters.Add(DumpCmd.CreateParameter())
+            DumpCmd.Parameters(0).ParameterName = "@SesId"
             ' Deletes every selected row, not only the current one, removing child rows before the
             ' sessions row for each ID.
             For Each aRow In SesDBGrid.SelectedRows
@@ -189,11 +195,13 @@ Err_:
                 Cmd.ExecuteNonQuery()
                 Cmd.CommandText = "delete from dltabs where sessionid=" & SesId
                 Cmd.ExecuteNonQuery()
+                DumpCmd.Parameters(0).Value = SesId
+                DumpCmd.ExecuteNonQuery()
                 Cmd.CommandText = "delete from sessions where sessionid=" & SesId
                 Cmd.ExecuteNonQuery()
-                ' Kill raises an error on a missing file, so a session whose log is already gone
-                ' would stop the loop and leave later rows undeleted.
-                If Dir$(LogFile) <> "" Then
+                ' Kill raises an error on a missing file or an empty name (for which Dir$ gives a file
+                ' of the current folder), which would stop the loop and leave later rows undeleted.
+                If Len(LogFile) > 0 AndAlso Dir$(LogFile) <> "" Then
                     Kill(LogFile)
                 End If
             Next

@@ -7,7 +7,6 @@ Public Class Form13Tests
 
     Private Const Src As String = "dlt_form13_src"
     Private Const Dst As String = "dlt_form13_dst"
-    Private ReadOnly Saved As New List(Of Integer)
 
     ''' <summary>The program's default form instances (those of the calling thread).</summary>
     Private Shared ReadOnly Property Forms As DL45.My.MyProject.MyForms
@@ -17,76 +16,14 @@ Public Class Form13Tests
     End Property
 
     Public Sub New()
-        ' The install step keeps an existing repository, so it is run only when there is none.
-        If Not IO.File.Exists(DLFolder.Replace("\", "/") & "/dlrepo.sdf") Then Env.InstallRepo()
-        MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Dst)
-        MyExec(Src, "CREATE TABLE customers (id INT PRIMARY KEY, name VARCHAR(50), balance DECIMAL(10,2), joined DATETIME)",
-               "INSERT INTO customers VALUES (1,'Ann',10.50,'2020-01-02 03:04:05'),(2,'O''Brien',-3.25,NULL),(3,NULL,0,'2021-12-31 23:59:59')",
-               "CREATE TABLE orders (ono INT PRIMARY KEY, cid INT, item VARCHAR(20))",
-               "INSERT INTO orders VALUES (10,1,'pen'),(11,2,'ink')")
-        MyExec(Dst)
+        MakeDatabases(Src, Dst)
     End Sub
 
     ''' <summary>Removes the sessions the test saved, and its databases.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Id As Integer In Saved
-            For Each T As String In {"srcdcols", "dltabs", "SQLDumpSessions", "sessions"}
-                RepScalar("delete from " & T & " where SessionID=" & Id)
-            Next
-        Next
+        DeleteSaved()
         MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Dst)
     End Sub
-
-    ''' <summary>
-    ''' Drives the wizard as a user would, from MDIForm1's Create New Session through Form4's
-    ''' Next, for both tables of Src into Dst. Where is the customers table's WHERE condition, as
-    ''' Form5 sets it.
-    ''' </summary>
-    Private Sub WizardToForm13(Optional ByVal Where As String = "")
-        Forms.MDIForm1.Show()
-        Forms.MDIForm1.mCreateNewSes.PerformClick()
-        Forms.Form1._SOpt_3.Checked = True
-        Forms.Form1._DOpt_3.Checked = True
-        Forms.Form1.NXT.PerformClick()
-
-        Forms.MySQLSrc.SrvTBox.Text = MyHost
-        Forms.MySQLSrc.PortTBox.Text = "3306"
-        Forms.MySQLSrc.UserTBox.Text = MyUser
-        Forms.MySQLSrc.PassTbox.Text = MyPwd
-        Forms.MySQLSrc.ConnButt.PerformClick()
-        Forms.MySQLSrc.MySQLDBCombo.SelectedItem = Src
-        Forms.MySQLSrc.MySQLSrcTables.SetSelected(Forms.MySQLSrc.MySQLSrcTables.Items.IndexOf("customers"), True)
-        Forms.MySQLSrc.MySQLSrcTables.SetSelected(Forms.MySQLSrc.MySQLSrcTables.Items.IndexOf("orders"), True)
-        Forms.MySQLSrc.NXT.PerformClick()
-
-        Forms.MySQLDest.SrvTBox.Text = MyHost
-        Forms.MySQLDest.PortTBox.Text = "3306"
-        Forms.MySQLDest.UserTBox.Text = MyUser
-        Forms.MySQLDest.PassTbox.Text = MyPwd
-        Forms.MySQLDest.ConnButt.PerformClick()
-        Forms.MySQLDest.MySQLDBCombo.SelectedItem = Dst
-        Forms.MySQLDest.NXT.PerformClick()
-
-        STabs(Array.FindIndex(STabs, Function(T) T.TableName = "customers")).WhereCond = Where
-        Forms.Form4.NXTButt.PerformClick()
-    End Sub
-
-    ''' <summary>Form13 as the user leaves it: a session name, then Next; returns FSesId.</summary>
-    Private Function SaveInForm13(ByVal Name As String) As Integer
-        Forms.Form13.SesName.Text = Name
-        Forms.Form13.NXTButt.PerformClick()
-        Saved.Add(FSesId)
-        Return FSesId
-    End Function
-
-    Private Function RepScalar(ByVal Sql As String) As Object
-        Dim Rep As New DLClass
-        Rep.OpenConnection(RepConnection, "SQLCE")
-        Dim Rdr As IDataReader = Rep.GetReader(Sql)
-        RepScalar = If(Rdr.Read(), Rdr(0), Nothing)
-        Rdr.Close()
-        Rep.CloseConnection()
-    End Function
 
     ' The job: Form1 → MySQLSrc → MySQLDest → Form4 → Form13 → Form14 Start copies both tables,
     ' and the session is in the repository, its tables created on that run marked as existing.
@@ -96,7 +33,7 @@ Public Class Form13Tests
         Dim Log As String = ""
         UI.Run(Sub()
                    Env.AfterLicence()
-                   WizardToForm13()
+                   WizardToForm13(Src, Dst)
                    SesId = SaveInForm13("form13 job")
                    Assert.True(Forms.Form14.Visible)
                    Log = Forms.Form14.SesLogFname
@@ -125,7 +62,7 @@ Public Class Form13Tests
         Dim SesId As Integer
         UI.Run(Sub()
                    Env.AfterLicence()
-                   WizardToForm13("name <> 'O''Brien'")
+                   WizardToForm13(Src, Dst, "name <> 'O''Brien'")
                    SesId = SaveInForm13("form13 rerun")
                    Forms.Form14.StartButton.PerformClick()
                    Forms.Form14.FinishButt.PerformClick()
@@ -153,7 +90,7 @@ Public Class Form13Tests
         Dim MaxBefore As Long
         UI.Run(Sub()
                    Env.AfterLicence()
-                   WizardToForm13()
+                   WizardToForm13(Src, Dst)
                    SesId = SaveInForm13("form13 edit")
                End Sub)
         MaxBefore = CLng(RepScalar("select max(SessionID) from sessions"))
@@ -186,22 +123,7 @@ Public Class Form13Tests
         IO.File.Delete(Script)
         UI.Run(Sub()
                    Env.AfterLicence()
-                   Forms.MDIForm1.Show()
-                   Forms.MDIForm1.mCreateNewSes.PerformClick()
-                   Forms.Form1._SOpt_3.Checked = True
-                   Forms.Form1._DOpt_7.Checked = True
-                   Forms.Form1.NXT.PerformClick()
-                   Forms.MySQLSrc.SrvTBox.Text = MyHost
-                   Forms.MySQLSrc.UserTBox.Text = MyUser
-                   Forms.MySQLSrc.PassTbox.Text = MyPwd
-                   Forms.MySQLSrc.ConnButt.PerformClick()
-                   Forms.MySQLSrc.MySQLDBCombo.SelectedItem = Src
-                   Forms.MySQLSrc.MySQLSrcTables.SetSelected(Forms.MySQLSrc.MySQLSrcTables.Items.IndexOf("orders"), True)
-                   Forms.MySQLSrc.NXT.PerformClick()
-                   Forms.SQLTargetFrm.SQLFName.Text = Script
-                   Forms.SQLTargetFrm.Option2.Checked = True
-                   Forms.SQLTargetFrm.NXTButt.PerformClick()
-                   Forms.Form4SQL.NXTButt.PerformClick()
+                   WizardToForm13(Src, Dst, Script:=Script)
                    SesId = SaveInForm13("form13 script")
                    Forms.Form14.StartButton.PerformClick()
                    Forms.Form14.FinishButt.PerformClick()
@@ -224,7 +146,7 @@ Public Class Form13Tests
     Public Sub NextRefusedWithoutNameOrRepository()
         UI.Run(Sub()
                    Env.AfterLicence()
-                   WizardToForm13()
+                   WizardToForm13(Src, Dst)
                    Forms.Form13.SesName.Text = " "
                    Forms.Form13.NXTButt.PerformClick()
                    Assert.Contains(UI.Messages, Function(M) M.Contains("Please enter the Session Name"))
