@@ -31,30 +31,10 @@ Public Module SavedSessions
     ''' Dst or the script. Where is the customers table's WHERE condition, as Form5 sets it.
     ''' </summary>
     Public Sub WizardToForm13(ByVal Src As String, ByVal Dst As String, Optional ByVal Where As String = "", Optional ByVal Script As String = "")
-        Forms.MDIForm1.Show()
-        Forms.MDIForm1.mCreateNewSes.PerformClick()
-        Forms.Form1._SOpt_3.Checked = True
-        If Script = "" Then Forms.Form1._DOpt_3.Checked = True Else Forms.Form1._DOpt_7.Checked = True
-        Forms.Form1.NXT.PerformClick()
-
-        Forms.MySQLSrc.SrvTBox.Text = MyHost
-        Forms.MySQLSrc.PortTBox.Text = "3306"
-        Forms.MySQLSrc.UserTBox.Text = MyUser
-        Forms.MySQLSrc.PassTbox.Text = MyPwd
-        Forms.MySQLSrc.ConnButt.PerformClick()
-        Forms.MySQLSrc.MySQLDBCombo.SelectedItem = Src
-        Forms.MySQLSrc.MySQLSrcTables.SetSelected(Forms.MySQLSrc.MySQLSrcTables.Items.IndexOf("customers"), True)
-        Forms.MySQLSrc.MySQLSrcTables.SetSelected(Forms.MySQLSrc.MySQLSrcTables.Items.IndexOf("orders"), True)
-        Forms.MySQLSrc.NXT.PerformClick()
-
+        Wizard.Kinds(Wizard.MySQLKind, If(Script = "", Wizard.MySQLKind, 7))
+        Wizard.MySQLSource(Src, "customers", "orders")
         If Script = "" Then
-            Forms.MySQLDest.SrvTBox.Text = MyHost
-            Forms.MySQLDest.PortTBox.Text = "3306"
-            Forms.MySQLDest.UserTBox.Text = MyUser
-            Forms.MySQLDest.PassTbox.Text = MyPwd
-            Forms.MySQLDest.ConnButt.PerformClick()
-            Forms.MySQLDest.MySQLDBCombo.SelectedItem = Dst
-            Forms.MySQLDest.NXT.PerformClick()
+            Wizard.MySQLTarget(Dst)
         Else
             Forms.SQLTargetFrm.SQLFName.Text = Script
             Forms.SQLTargetFrm.Option2.Checked = True
