@@ -1,6 +1,5 @@
 ' Stand-in for System.Data.SqlServerCe (SQL Server Compact), which can't be had here. The .sdf file
 ' is a SQLite database, reached through Mono.Data.Sqlite; only the members the program uses.
-Imports System.Collections
 Imports System.Globalization
 
 Namespace System.Data.SqlServerCe
