@@ -62,10 +62,7 @@ Public Class ConstraintsIndexesTests
                        If Script = "" Then Forms.Form4.Show() Else Forms.Form4SQL.Show()
                        If Adjust IsNot Nothing Then Adjust()
                        If Script = "" Then Forms.Form4.NXTButt.PerformClick() Else Forms.Form4SQL.NXTButt.PerformClick()
-                       Forms.Form14.SesLogFname = ""
-                       Forms.Form14.Show()
-                       Forms.Form14.StartButton.PerformClick()
-                       Log = Forms.Form14.LogTxt.Text
+                       Log = Wizard.Run()
                    End Sub)
         Finally
             MySettings.Default.ConsOpt = Old(0)

@@ -141,21 +141,12 @@ Public Class WizardTests
                        Forms.Form6.OraSrcTables.SelectedItems.Add("DEPT")
                        Forms.Form6.OraSrcTables.SelectedItems.Add("EMP")
                        Forms.Form6.NXTButt.PerformClick()
-                       With Forms.MySQLDest
-                           .SrvTBox.Text = Env.MyHost
-                           .PortTBox.Text = "3306"
-                           .UserTBox.Text = Env.MyUser
-                           .PassTbox.Text = Env.MyPwd
-                           .ConnButt.PerformClick()
-                           .MySQLDBCombo.Text = TgtDb
-                           .NXT.PerformClick()
-                       End With
+                       Wizard.MySQLTarget(TgtDb)
                        Assert.True(Forms.Form4.Visible)
                        ' EMP's key is its second column, so only the reader's IsKey can name it.
                        Assert.Equal("EMP_ID", STabs(1).SCName1)
                        Forms.Form4.NXTButt.PerformClick()
-                       Forms.Form14.Show()
-                       Forms.Form14.StartButton.PerformClick()
+                       Wizard.Run()
                        Assert.DoesNotContain("Error", Forms.Form14.LogTxt.Text)
                    End Sub)
             Assert.Empty(UI.Messages)
@@ -191,8 +182,7 @@ Public Class WizardTests
                        Assert.Equal("full_name", SDColOf("name").DCName)
                        Assert.Equal(60, SDColOf("name").DWidth)
                        Assert.Equal("BigInt", SDColOf("qty").DDType)
-                       Forms.Form14.Show()
-                       Forms.Form14.StartButton.PerformClick()
+                       Wizard.Run()
                    End Sub,
                    OnDialog:=Function(F)
                                  Dim Map As Form5 = TryCast(F, Form5)
