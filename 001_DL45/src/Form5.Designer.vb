@@ -30,10 +30,22 @@ Partial Class Form5
         Me.TgtWidth = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TgtScale = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Sel = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.WhereLbl = New System.Windows.Forms.Label()
+        Me.WhereTBox = New System.Windows.Forms.TextBox()
+        Me.LoadOptFrame = New System.Windows.Forms.GroupBox()
+        Me.LoadOptLbl = New System.Windows.Forms.Label()
+        Me.LoadOptCombo = New System.Windows.Forms.ComboBox()
+        Me.JustUpdateChk = New System.Windows.Forms.CheckBox()
+        Me.DelRowsChk = New System.Windows.Forms.CheckBox()
+        Me.KeyDG = New System.Windows.Forms.DataGridView()
+        Me.SrcKey = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.TgtKey = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.CNCLButt = New System.Windows.Forms.Button()
         Me.OKButt = New System.Windows.Forms.Button()
         CType(Me.DG, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.KeyDG, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.LoadOptFrame.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -74,7 +86,7 @@ Partial Class Form5
         Me.DG.Location = New System.Drawing.Point(8, 28)
         Me.DG.Name = "DG"
         Me.DG.RowHeadersVisible = False
-        Me.DG.Size = New System.Drawing.Size(626, 300)
+        Me.DG.Size = New System.Drawing.Size(626, 220)
         Me.DG.TabIndex = 0
         '
         'SrcCol
@@ -133,13 +145,106 @@ Partial Class Form5
         Me.Sel.Name = "Sel"
         Me.Sel.Width = 40
         '
+        'WhereLbl
+        '
+        Me.WhereLbl.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.WhereLbl.BackColor = System.Drawing.Color.Transparent
+        Me.WhereLbl.Location = New System.Drawing.Point(8, 256)
+        Me.WhereLbl.Name = "WhereLbl"
+        Me.WhereLbl.Size = New System.Drawing.Size(50, 14)
+        Me.WhereLbl.Text = "WHERE"
+        '
+        'WhereTBox
+        '
+        Me.WhereTBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.WhereTBox.Location = New System.Drawing.Point(60, 253)
+        Me.WhereTBox.Name = "WhereTBox"
+        Me.WhereTBox.Size = New System.Drawing.Size(574, 20)
+        Me.WhereTBox.TabIndex = 1
+        '
+        'LoadOptFrame
+        '
+        Me.LoadOptFrame.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LoadOptFrame.BackColor = System.Drawing.Color.Transparent
+        Me.LoadOptFrame.Controls.Add(Me.LoadOptLbl)
+        Me.LoadOptFrame.Controls.Add(Me.LoadOptCombo)
+        Me.LoadOptFrame.Controls.Add(Me.JustUpdateChk)
+        Me.LoadOptFrame.Controls.Add(Me.DelRowsChk)
+        Me.LoadOptFrame.Controls.Add(Me.KeyDG)
+        Me.LoadOptFrame.Location = New System.Drawing.Point(8, 278)
+        Me.LoadOptFrame.Name = "LoadOptFrame"
+        Me.LoadOptFrame.Size = New System.Drawing.Size(626, 142)
+        Me.LoadOptFrame.TabStop = False
+        Me.LoadOptFrame.Text = "Target Table Exists"
+        '
+        'LoadOptLbl
+        '
+        Me.LoadOptLbl.AutoSize = True
+        Me.LoadOptLbl.Location = New System.Drawing.Point(8, 22)
+        Me.LoadOptLbl.Name = "LoadOptLbl"
+        Me.LoadOptLbl.Size = New System.Drawing.Size(66, 14)
+        Me.LoadOptLbl.Text = "Load Option"
+        '
+        'LoadOptCombo
+        '
+        Me.LoadOptCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.LoadOptCombo.Items.AddRange(New Object() {"DROP", "DELETE", "APPEND", "UPSERT", "INSERT"})
+        Me.LoadOptCombo.Location = New System.Drawing.Point(90, 19)
+        Me.LoadOptCombo.Name = "LoadOptCombo"
+        Me.LoadOptCombo.Size = New System.Drawing.Size(120, 22)
+        Me.LoadOptCombo.TabIndex = 0
+        '
+        'JustUpdateChk
+        '
+        Me.JustUpdateChk.AutoSize = True
+        Me.JustUpdateChk.Location = New System.Drawing.Point(11, 50)
+        Me.JustUpdateChk.Name = "JustUpdateChk"
+        Me.JustUpdateChk.Size = New System.Drawing.Size(263, 18)
+        Me.JustUpdateChk.TabIndex = 1
+        Me.JustUpdateChk.Text = "UPSERT: Only Update Rows, Insert No New Rows"
+        '
+        'DelRowsChk
+        '
+        Me.DelRowsChk.AutoSize = True
+        Me.DelRowsChk.Location = New System.Drawing.Point(11, 73)
+        Me.DelRowsChk.Name = "DelRowsChk"
+        Me.DelRowsChk.Size = New System.Drawing.Size(310, 18)
+        Me.DelRowsChk.TabIndex = 2
+        Me.DelRowsChk.Text = "UPSERT / INSERT: Delete Target Rows Not in the Source"
+        '
+        'KeyDG
+        '
+        Me.KeyDG.AllowUserToAddRows = False
+        Me.KeyDG.AllowUserToDeleteRows = False
+        Me.KeyDG.BackgroundColor = System.Drawing.Color.White
+        Me.KeyDG.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SrcKey, Me.TgtKey})
+        Me.KeyDG.Location = New System.Drawing.Point(330, 12)
+        Me.KeyDG.Name = "KeyDG"
+        Me.KeyDG.RowHeadersVisible = False
+        Me.KeyDG.Size = New System.Drawing.Size(288, 124)
+        Me.KeyDG.TabIndex = 3
+        '
+        'SrcKey
+        '
+        Me.SrcKey.HeaderText = "Compare Source"
+        Me.SrcKey.Name = "SrcKey"
+        Me.SrcKey.Width = 140
+        '
+        'TgtKey
+        '
+        Me.TgtKey.HeaderText = "With Target"
+        Me.TgtKey.Name = "TgtKey"
+        Me.TgtKey.Width = 140
+        '
         'GroupBox1
         '
         Me.GroupBox1.BackColor = System.Drawing.Color.White
         Me.GroupBox1.Controls.Add(Me.CNCLButt)
         Me.GroupBox1.Controls.Add(Me.OKButt)
         Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.GroupBox1.Location = New System.Drawing.Point(0, 334)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, 426)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(642, 50)
         Me.GroupBox1.TabStop = False
@@ -175,11 +280,14 @@ Partial Class Form5
         Me.BackgroundImage = My.Resources.Resources.light_blue_background
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.CancelButton = Me.CNCLButt
-        Me.ClientSize = New System.Drawing.Size(642, 384)
+        Me.ClientSize = New System.Drawing.Size(642, 476)
         Me.Controls.Add(Me.TabIDLabel)
         Me.Controls.Add(Me.SourceTabName)
         Me.Controls.Add(Me.DestTabName)
         Me.Controls.Add(Me.DG)
+        Me.Controls.Add(Me.WhereLbl)
+        Me.Controls.Add(Me.WhereTBox)
+        Me.Controls.Add(Me.LoadOptFrame)
         Me.Controls.Add(Me.GroupBox1)
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MaximizeBox = False
@@ -189,8 +297,12 @@ Partial Class Form5
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Data Loader: Column Mapping"
         CType(Me.DG, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.KeyDG, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.LoadOptFrame.ResumeLayout(False)
+        Me.LoadOptFrame.PerformLayout()
         Me.GroupBox1.ResumeLayout(False)
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
     Friend WithEvents TabIDLabel As System.Windows.Forms.Label
@@ -206,6 +318,16 @@ Partial Class Form5
     Friend WithEvents TgtWidth As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents TgtScale As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Sel As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents WhereLbl As System.Windows.Forms.Label
+    Friend WithEvents WhereTBox As System.Windows.Forms.TextBox
+    Friend WithEvents LoadOptFrame As System.Windows.Forms.GroupBox
+    Friend WithEvents LoadOptLbl As System.Windows.Forms.Label
+    Friend WithEvents LoadOptCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents JustUpdateChk As System.Windows.Forms.CheckBox
+    Friend WithEvents DelRowsChk As System.Windows.Forms.CheckBox
+    Friend WithEvents KeyDG As System.Windows.Forms.DataGridView
+    Friend WithEvents SrcKey As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents TgtKey As System.Windows.Forms.DataGridViewComboBoxColumn
     Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents CNCLButt As System.Windows.Forms.Button
     Friend WithEvents OKButt As System.Windows.Forms.Button

@@ -25,6 +25,10 @@ Partial Class Form5SQL
         Me.SrcWidth = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SrcScale = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Sel = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.WhereLbl = New System.Windows.Forms.Label()
+        Me.WhereTBox = New System.Windows.Forms.TextBox()
+        Me.LoadOptLbl = New System.Windows.Forms.Label()
+        Me.LoadOptCombo = New System.Windows.Forms.ComboBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.CNCLButt = New System.Windows.Forms.Button()
         Me.OKButt = New System.Windows.Forms.Button()
@@ -60,7 +64,7 @@ Partial Class Form5SQL
         Me.DG.Location = New System.Drawing.Point(8, 28)
         Me.DG.Name = "DG"
         Me.DG.RowHeadersVisible = False
-        Me.DG.Size = New System.Drawing.Size(386, 300)
+        Me.DG.Size = New System.Drawing.Size(386, 240)
         Me.DG.TabIndex = 0
         '
         'SrcCol
@@ -95,6 +99,43 @@ Partial Class Form5SQL
         Me.Sel.HeaderText = "Include"
         Me.Sel.Name = "Sel"
         Me.Sel.Width = 50
+        '
+        'WhereLbl
+        '
+        Me.WhereLbl.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.WhereLbl.BackColor = System.Drawing.Color.Transparent
+        Me.WhereLbl.Location = New System.Drawing.Point(8, 276)
+        Me.WhereLbl.Name = "WhereLbl"
+        Me.WhereLbl.Size = New System.Drawing.Size(50, 14)
+        Me.WhereLbl.Text = "WHERE"
+        '
+        'WhereTBox
+        '
+        Me.WhereTBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.WhereTBox.Location = New System.Drawing.Point(90, 273)
+        Me.WhereTBox.Name = "WhereTBox"
+        Me.WhereTBox.Size = New System.Drawing.Size(304, 20)
+        Me.WhereTBox.TabIndex = 1
+        '
+        'LoadOptLbl
+        '
+        Me.LoadOptLbl.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.LoadOptLbl.BackColor = System.Drawing.Color.Transparent
+        Me.LoadOptLbl.Location = New System.Drawing.Point(8, 302)
+        Me.LoadOptLbl.Name = "LoadOptLbl"
+        Me.LoadOptLbl.Size = New System.Drawing.Size(80, 14)
+        Me.LoadOptLbl.Text = "Load Option"
+        '
+        'LoadOptCombo
+        '
+        Me.LoadOptCombo.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.LoadOptCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.LoadOptCombo.Items.AddRange(New Object() {"CREATE", "CREATEDROP", "DELETE", "APPEND"})
+        Me.LoadOptCombo.Location = New System.Drawing.Point(90, 299)
+        Me.LoadOptCombo.Name = "LoadOptCombo"
+        Me.LoadOptCombo.Size = New System.Drawing.Size(120, 22)
+        Me.LoadOptCombo.TabIndex = 2
         '
         'GroupBox1
         '
@@ -142,6 +183,10 @@ Partial Class Form5SQL
         Me.Controls.Add(Me.TabIDLabel)
         Me.Controls.Add(Me.SrcNam)
         Me.Controls.Add(Me.DG)
+        Me.Controls.Add(Me.WhereLbl)
+        Me.Controls.Add(Me.WhereTBox)
+        Me.Controls.Add(Me.LoadOptLbl)
+        Me.Controls.Add(Me.LoadOptCombo)
         Me.Controls.Add(Me.GroupBox1)
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MaximizeBox = False
@@ -153,6 +198,7 @@ Partial Class Form5SQL
         CType(Me.DG, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
     Friend WithEvents TabIDLabel As System.Windows.Forms.Label
@@ -163,6 +209,10 @@ Partial Class Form5SQL
     Friend WithEvents SrcWidth As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents SrcScale As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Sel As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents WhereLbl As System.Windows.Forms.Label
+    Friend WithEvents WhereTBox As System.Windows.Forms.TextBox
+    Friend WithEvents LoadOptLbl As System.Windows.Forms.Label
+    Friend WithEvents LoadOptCombo As System.Windows.Forms.ComboBox
     Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents CNCLButt As System.Windows.Forms.Button
     Friend WithEvents OKButt As System.Windows.Forms.Button

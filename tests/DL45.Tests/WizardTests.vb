@@ -216,6 +216,9 @@ Public Class WizardTests
         UI.Run(Sub()
                    Env.AfterLicence()
                    ReDim SDCols(3)
+                   ReDim STabs(1)
+                   ReDim DTabs(1)
+                   STabs(1).TabId = 1
                    For i As Integer = 0 To 3
                        SDCols(i).TabId = IIf(i < 3, 0, 1)
                        SDCols(i).SCName = "c" & i
@@ -284,6 +287,101 @@ Public Class WizardTests
             Assert.Empty(UI.Messages)
         Finally
             Env.MyExec("", "DROP DATABASE IF EXISTS " & SrcDb)
+        End Try
+    End Sub
+
+    ' Form5, opened from Form4's grid for each table: customers gets a WHERE condition, and orders,
+    ' whose existing target names its key order_no, UPSERT compared on ono = order_no. The wizard's
+    ' run and the saved session's run from the command line both act on them.
+    <Fact>
+    Public Sub Form5SetsWhereAndUpsertKeysThatBothRunsUse()
+        SavedSessions.MakeDatabases(SrcDb, TgtDb)
+        Env.MyExec(TgtDb, "CREATE TABLE orders (order_no INT PRIMARY KEY, cid INT, item VARCHAR(20))", "INSERT INTO orders VALUES (10, 1, 'old'), (12, 3, 'cap')")
+        Dim SesId As Integer
+        Dim Log As String = ""
+        Try
+            Wizard.WithSettings(
+                Sub()
+                    UI.Run(Sub()
+                               Env.AfterLicence()
+                               Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
+                               Wizard.MySQLSource(SrcDb, "customers", "orders")
+                               Wizard.MySQLTarget(TgtDb)
+                               ClickGridCell(Forms.Form4.DG, 1, 0)
+                               ClickGridCell(Forms.Form4.DG, 1, 1)
+                               Forms.Form4.NXTButt.PerformClick()
+                               SesId = SavedSessions.SaveInForm13("form5 options")
+                               Forms.Form14.StartButton.PerformClick()
+                               Log = Forms.Form14.LogTxt.Text
+                               Forms.Form14.FinishButt.PerformClick()
+                           End Sub,
+                           OnDialog:=Function(F)
+                                         Dim Map As Form5 = TryCast(F, Form5)
+                                         If Map Is Nothing OrElse Map.DialogResult <> DialogResult.None Then Return DialogResult.None
+                                         Assert.Equal(Map.SourceTabName.Text = "orders", Map.LoadOptFrame.Visible)
+                                         If Map.SourceTabName.Text = "customers" Then
+                                             Map.WhereTBox.Text = "balance >= 0"
+                                         Else
+                                             Map.LoadOptCombo.Text = "UPSERT"
+                                             Map.KeyDG.Rows(0).Cells("TgtKey").Value = "order_no"
+                                         End If
+                                         Map.OKButt.PerformClick()
+                                         Return DialogResult.None
+                                     End Function)
+                    Assert.Contains("2 Rows Processed. 1 Rows Updated. 1 Rows Inserted.", Log)
+                    Assert.Equal("1,3", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(id ORDER BY id) FROM customers"))
+                    Assert.Equal("10:1:pen,11:2:ink,12:3:cap", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT_WS(':', order_no, cid, item) ORDER BY order_no) FROM orders"))
+
+                    Env.MyExec(SrcDb, "UPDATE orders SET item = 'nib' WHERE ono = 11", "INSERT INTO orders VALUES (13, 3, 'pad')")
+                    Env.MyExec(TgtDb, "DELETE FROM customers")
+                    UI.Run(Sub()
+                               Env.AfterLicence()
+                               DLR = True
+                               RunScheduleSession.RunScheduleSessions(SesId)
+                               Env.AfterLicence()
+                           End Sub)
+                    Assert.Equal("1,3", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(id ORDER BY id) FROM customers"))
+                    Assert.Equal("10:1:pen,11:2:nib,12:3:cap,13:3:pad", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT_WS(':', order_no, cid, item) ORDER BY order_no) FROM orders"))
+                End Sub, "LoadOpt", "APPEND", "JustUpdate", "N", "DelRows", "N", "ConsOpt", "N", "IndOpt", "N")
+        Finally
+            SavedSessions.DeleteSaved()
+            Env.MyExec("", "DROP DATABASE IF EXISTS " & TgtDb, "DROP DATABASE IF EXISTS " & SrcDb)
+        End Try
+    End Sub
+
+    ' Form5SQL, opened from Form4SQL's grid, makes customers CREATEDROP with a WHERE condition: the
+    ' script drops and creates the table and holds only the matching rows.
+    <Fact>
+    Public Sub Form5SQLSetsCreateDropAndWhereOfTheScript()
+        SavedSessions.MakeDatabases(SrcDb, TgtDb)
+        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_form5sql.sql")
+        IO.File.Delete(Script)
+        Try
+            UI.Run(Sub()
+                       Env.AfterLicence()
+                       Wizard.Kinds(Wizard.MySQLKind, 7)
+                       Wizard.MySQLSource(SrcDb, "customers")
+                       Forms.SQLTargetFrm.SQLFName.Text = Script
+                       Forms.SQLTargetFrm.Option2.Checked = True
+                       Forms.SQLTargetFrm.NXTButt.PerformClick()
+                       ClickGridCell(Forms.Form4SQL.DG, 1, 0)
+                       Forms.Form4SQL.NXTButt.PerformClick()
+                       Wizard.Run()
+                   End Sub,
+                   OnDialog:=Function(F)
+                                 Dim Map As Form5SQL = TryCast(F, Form5SQL)
+                                 If Map Is Nothing OrElse Map.DialogResult <> DialogResult.None Then Return DialogResult.None
+                                 Map.WhereTBox.Text = "balance >= 0"
+                                 Map.LoadOptCombo.Text = "CREATEDROP"
+                                 Map.OKButt.PerformClick()
+                                 Return DialogResult.None
+                             End Function)
+            Dim Text As String = IO.File.ReadAllText(Script)
+            Assert.Matches("DROP TABLE `customers`;[\s\S]*CREATE TABLE `customers`[\s\S]*VALUES \(1,'Ann'[\s\S]*\(3,", Text)
+            Assert.DoesNotContain("O''Brien", Text)
+        Finally
+            SavedSessions.DeleteSaved()
+            Env.MyExec("", "DROP DATABASE IF EXISTS " & TgtDb, "DROP DATABASE IF EXISTS " & SrcDb)
         End Try
     End Sub
 
