@@ -1,6 +1,8 @@
 ' Stand-in for Oracle.DataAccess.Client.OracleCommand (ODP.NET): hands the SQL on to a
 ' SqliteCommand, after rewriting the few Oracle statements SQLite doesn't know. Parameters bind
-' by position, as ODP.NET does by default.
+' by position, as ODP.NET does by default. ALTER TABLE t ADD PRIMARY KEY (...) and ALTER TABLE t
+' ADD CONSTRAINT n UNIQUE (...), the forms ConstraintsIndexes sends, become the unique index SQLite
+' can hold: named n, or t_PK for the primary key.
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
@@ -119,6 +121,9 @@ Namespace Oracle.DataAccess.Client
         ' SQLite's form of Oracle's SYSDATE, the server's local time; all_tab_cols shows it as SYSDATE again.
         Friend Const SysDate As String = "datetime('now','localtime')"
 
+        ' The name of a table's primary key (TABLE_PK), declared or added; all_constraints names it so.
+        Friend Const PkSuffix As String = "_PK"
+
         ''' <summary>
         ''' Puts the SQLite form of the text on the inner command and names the parameters after the
         ''' :name placeholders, in order (placeholders inside quotes don't count).
@@ -129,6 +134,8 @@ Namespace Oracle.DataAccess.Client
             Sql = Regex.Replace(Sql, "^(\s*DROP\s+TABLE\s+.*?)\s+CASCADE\s+CONSTRAINTS\s*$", "$1", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             Sql = Regex.Replace(Sql, "^\s*CREATE\s+OR\s+REPLACE\s+VIEW\s+([^\s(]+)", "DROP VIEW IF EXISTS $1;CREATE VIEW $1", RegexOptions.IgnoreCase)
             Sql = Regex.Replace(Sql, "\bDEFAULT\s+SYSDATE\b", "DEFAULT (" & SysDate & ")", RegexOptions.IgnoreCase)
+            Sql = Regex.Replace(Sql, "^\s*ALTER\s+TABLE\s+(\S+)\s+ADD\s+PRIMARY\s+KEY\s*\(", "CREATE UNIQUE INDEX ${1}" & PkSuffix & " ON $1 (", RegexOptions.IgnoreCase)
+            Sql = Regex.Replace(Sql, "^\s*ALTER\s+TABLE\s+(\S+)\s+ADD\s+CONSTRAINT\s+(\S+)\s+UNIQUE\s*\(", "CREATE UNIQUE INDEX $2 ON $1 (", RegexOptions.IgnoreCase)
             Inner.CommandText = Sql
 
             Dim Pos As Integer = 0

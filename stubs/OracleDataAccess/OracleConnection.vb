@@ -1,7 +1,12 @@
 ' Stand-in for Oracle.DataAccess.Client.OracleConnection (ODP.NET). "Data Source=NAME" opens the
 ' SQLite file NAME.db in the folder named by DL_ORACLE_STUB_DIR (default: the temp folder),
 ' creating it when missing. The Oracle dictionary views the program reads (cat, all_tab_cols,
-' all_views) are made as TEMP views over SQLite's own catalogue.
+' all_views, and all_constraints / all_cons_columns / all_indexes / all_ind_columns for
+' ConstraintsIndexes) are made as TEMP views over SQLite's own catalogue, with only the columns
+' the program selects and filters on. The key views follow each table's primary key (named
+' TABLE_PK), its UNIQUE constraints (under the names SQLite gives their indexes) and its other
+' indexes; an index made by a statement, even one OracleCommand makes for ALTER TABLE ... ADD,
+' is an index, not a constraint.
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -95,7 +100,20 @@ Namespace Oracle.DataAccess.Client
                 Replace(Objects, " WHERE ", " JOIN pragma_table_info(m.name, 'main') c WHERE ") & ";" &
                 "CREATE TEMP VIEW IF NOT EXISTS all_views AS SELECT " & OwnerLit & " AS OWNER, upper(m.name) AS VIEW_NAME," &
                 " trim(substr(m.sql, instr(upper(replace(replace(replace(m.sql, char(13), ' '), char(10), ' '), char(9), ' ')), ' AS ') + 4), ' ' || char(9, 10, 13)) AS TEXT" &
-                " FROM main.sqlite_master m WHERE m.type = 'view'"
+                " FROM main.sqlite_master m WHERE m.type = 'view';"
+            ' The primary key's own index is left out of all_indexes; a UNIQUE constraint's index is
+            ' listed under the constraint's name, as in Oracle.
+            Dim PkCols As String = Replace(Objects, " WHERE ", " JOIN pragma_table_info(m.name, 'main') c WHERE ") & " AND c.pk > 0"
+            Dim Indexes As String = Replace(Objects, " WHERE ", " JOIN pragma_index_list(m.name, 'main') l WHERE ")
+            Dim IndCols As String = Replace(Indexes, " WHERE ", " JOIN pragma_index_info(l.name, 'main') i WHERE ")
+            Cmd.CommandText &=
+                "CREATE TEMP VIEW IF NOT EXISTS all_constraints AS SELECT " & OwnerLit & " AS OWNER, upper(m.name) || '" & OracleCommand.PkSuffix & "' AS CONSTRAINT_NAME, 'P' AS CONSTRAINT_TYPE, upper(m.name) AS TABLE_NAME" & PkCols &
+                " UNION SELECT " & OwnerLit & ", upper(l.name), 'U', upper(m.name)" & Indexes & " AND l.origin = 'u';" &
+                "CREATE TEMP VIEW IF NOT EXISTS all_cons_columns AS SELECT " & OwnerLit & " AS OWNER, upper(m.name) || '" & OracleCommand.PkSuffix & "' AS CONSTRAINT_NAME, upper(c.name) AS COLUMN_NAME, c.pk AS POSITION" & PkCols &
+                " UNION ALL SELECT " & OwnerLit & ", upper(l.name), upper(i.name), i.seqno + 1" & IndCols & " AND l.origin = 'u';" &
+                "CREATE TEMP VIEW IF NOT EXISTS all_indexes AS SELECT " & OwnerLit & " AS OWNER, upper(l.name) AS INDEX_NAME, CASE l.""unique"" WHEN 1 THEN 'UNIQUE' ELSE 'NONUNIQUE' END AS UNIQUENESS," &
+                " " & OwnerLit & " AS TABLE_OWNER, upper(m.name) AS TABLE_NAME" & Indexes & " AND l.origin <> 'pk';" &
+                "CREATE TEMP VIEW IF NOT EXISTS all_ind_columns AS SELECT " & OwnerLit & " AS INDEX_OWNER, upper(l.name) AS INDEX_NAME, upper(i.name) AS COLUMN_NAME, i.seqno + 1 AS COLUMN_POSITION" & IndCols & " AND l.origin <> 'pk'"
             Cmd.ExecuteNonQuery()
             Cmd.Dispose()
         End Sub

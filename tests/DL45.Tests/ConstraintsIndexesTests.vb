@@ -23,7 +23,7 @@ Public Class ConstraintsIndexesTests
     End Sub
 
     ''' <summary>The table's keys, as "name[ unique](columns)" in name order.</summary>
-    Private Function Keys(ByVal Db As String, ByVal Tab As String) As String
+    Friend Shared Function Keys(ByVal Db As String, ByVal Tab As String) As String
         Return If(Env.MyScalar(Db, "SELECT GROUP_CONCAT(k ORDER BY k SEPARATOR ' ') FROM (SELECT CONCAT(INDEX_NAME, IF(MIN(NON_UNIQUE) = 0, ' unique', ''), '(', GROUP_CONCAT(COLUMN_NAME ORDER BY SEQ_IN_INDEX), ')') k" &
                                    " FROM information_schema.STATISTICS WHERE TABLE_SCHEMA = '" & Db & "' AND TABLE_NAME = '" & Tab & "' GROUP BY INDEX_NAME) s").ToString, "")
     End Function

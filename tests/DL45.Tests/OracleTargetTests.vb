@@ -13,7 +13,7 @@ Public Class OracleTargetTests
         Env.AfterLicence()
         Env.InstallRepo()
         Env.MyExec("", "DROP DATABASE IF EXISTS " & Src)
-        Env.MyExec(Src, "CREATE TABLE customers (id int NOT NULL PRIMARY KEY, name varchar(20), city varchar(20), born date, score decimal(6,2))",
+        Env.MyExec(Src, "CREATE TABLE customers (id int NOT NULL PRIMARY KEY, name varchar(20), city varchar(20), born date, score decimal(6,2), CONSTRAINT uq_name UNIQUE (name))",
                    "CREATE TABLE orderlines (orderno int NOT NULL, lineno int NOT NULL, qty int, PRIMARY KEY (orderno, lineno))",
                    "INSERT INTO customers VALUES (1,'Ann','Oslo','1990-01-02',1.5),(2,'Bob','Rome',NULL,2.25),(3,'Cy','Lima','2001-12-31',NULL)",
                    "INSERT INTO orderlines SELECT seq, 1, seq * 2 FROM seq_1_to_70")
@@ -68,7 +68,8 @@ Public Class OracleTargetTests
         DropOracle(Service)
     End Sub
 
-    ' A first run creates the tables with Oracle types and inserts through the command builder;
+    ' A first run creates the tables with Oracle types, inserts through the command builder and
+    ' makes the source's primary and unique keys;
     ' later runs load directly (OracleBulkCopy) after DELETE, and after DROP into the recreated table.
     <Fact>
     Public Sub CreateInsertAndDirectLoad()
@@ -82,6 +83,7 @@ Public Class OracleTargetTests
                 Assert.Equal("ID:Number,NAME:Varchar2(20),CITY:Varchar2(20),BORN:Date,SCORE:Number", Ora("SELECT column_name, data_type FROM all_tab_cols WHERE table_name='CUSTOMERS' ORDER BY column_id"))
                 Assert.Equal("1:Ann:Oslo:1990-01-02:1.5,2:Bob:Rome::2.25,3:Cy:Lima:2001-12-31:", Ora("SELECT * FROM customers ORDER BY id"))
                 Assert.Equal("70:4970", Ora("SELECT count(*), sum(qty) FROM orderlines"))
+                Assert.Equal("CUSTOMERS_PK:ID,ORDERLINES_PK:ORDERNO,ORDERLINES_PK:LINENO,UQ_NAME:NAME", Ora("SELECT i.index_name, c.column_name FROM all_indexes i JOIN all_ind_columns c ON c.index_name = i.index_name WHERE i.uniqueness = 'UNIQUE' ORDER BY 1, c.column_position"))
 
                 DL45.My.MySettings.Default.LoadOpt = "DELETE"
                 Log = Session(True)
@@ -96,7 +98,7 @@ Public Class OracleTargetTests
                 Assert.Contains("customers Table dropped", Log)
                 Assert.Equal("5", Ora("SELECT count(*) FROM all_tab_cols WHERE table_name='CUSTOMERS'"))
                 Assert.Equal("1:Ann:Oslo:1990-01-02:1.5,2:Bob:Rome::2.25,3:Cy:Lima:2001-12-31:", Ora("SELECT * FROM customers ORDER BY id"))
-            End Sub, "LoadOpt", "APPEND", "TruncDel", "D", "ImpDefVal", "N", "ConsOpt", "N", "IndOpt", "N", "DLRowBatchSize", 1000)
+            End Sub, "LoadOpt", "APPEND", "TruncDel", "D", "ImpDefVal", "N", "ConsOpt", "Y", "IndOpt", "Y", "DLRowBatchSize", 1000)
         Finish()
     End Sub
 

@@ -13,7 +13,10 @@ Friend Module Wizard
         End Get
     End Property
 
-    ''' <summary>Sets My.Settings values (name, value, name, value …) for the body, and puts the old ones back.</summary>
+    ''' <summary>
+    ''' Sets My.Settings values (name, value, name, value …) for the body, and puts the old ones back,
+    ''' also in the saved settings, which the wizard's screens save during the body.
+    ''' </summary>
     Public Sub WithSettings(ByVal Body As Action, ByVal ParamArray NameValues() As Object)
         Dim S As DL45.My.MySettings = DL45.My.MySettings.Default
         Dim Old As New Dictionary(Of String, Object)
@@ -27,6 +30,7 @@ Friend Module Wizard
             For Each Name As String In Old.Keys
                 S(Name) = Old(Name)
             Next
+            S.Save()
         End Try
     End Sub
 

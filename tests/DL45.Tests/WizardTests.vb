@@ -26,7 +26,7 @@ Public Class WizardTests
                 "DROP VIEW IF EXISTS emp_v", "DROP TABLE IF EXISTS emp", "DROP TABLE IF EXISTS dept",
                 "CREATE TABLE dept (dept_id NUMBER(4) PRIMARY KEY, dname VARCHAR2(20))",
                 "CREATE TABLE emp (emp_name VARCHAR2(30), emp_id NUMBER(6) PRIMARY KEY, salary NUMBER(8,2), hired DATE)",
-                "CREATE VIEW emp_v AS SELECT emp_id, emp_name FROM emp",
+                "CREATE INDEX emp_name_ix ON emp (emp_name)", "CREATE VIEW emp_v AS SELECT emp_id, emp_name FROM emp",
                 "INSERT INTO dept VALUES (10, 'Sales')", "INSERT INTO dept VALUES (20, 'Research')",
                 "INSERT INTO emp VALUES ('Ann', 1, 1234.5, '2020-01-02 00:00:00')",
                 "INSERT INTO emp VALUES ('Bob', 2, 99.25, '2021-03-04 00:00:00')",
@@ -126,14 +126,15 @@ Public Class WizardTests
     End Sub
 
     ' The whole Oracle-source session: Form6 -> MySQLDest -> Form4 (columns, types and keys read
-    ' from the stand-in) -> Next -> the run as Form14 starts it.
+    ' from the stand-in) -> Next -> the run as Form14 starts it, with constraints and indexes on:
+    ' the target gets EMP's primary key and index.
     <Fact>
     Public Sub OracleToMySQLCopiesTwoTables()
         Env.InstallRepo()
         MakeOracleSource()
         Env.MyExec("", "DROP DATABASE IF EXISTS " & TgtDb, "CREATE DATABASE " & TgtDb)
         Try
-            UI.Run(Sub()
+            Wizard.WithSettings(Sub() UI.Run(Sub()
                        Env.AfterLicence()
                        SDB = "ORACLE"
                        DDB_Renamed = "MySQL"
@@ -148,10 +149,11 @@ Public Class WizardTests
                        Forms.Form4.NXTButt.PerformClick()
                        Wizard.Run()
                        Assert.DoesNotContain("Error", Forms.Form14.LogTxt.Text)
-                   End Sub)
+                   End Sub), "ConsOpt", "Y", "IndOpt", "Y")
             Assert.Empty(UI.Messages)
             Assert.Equal("Sales,Research", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(DNAME ORDER BY DEPT_ID) FROM DEPT"))
             Assert.Equal("Ann 1234.50 2020-01-02|Bob 99.25 2021-03-04|Cy", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT_WS(' ', EMP_NAME, SALARY, DATE(HIRED)) ORDER BY EMP_ID SEPARATOR '|') FROM EMP"))
+            Assert.Equal("EMP_NAME_IX(EMP_NAME) PRIMARY unique(EMP_ID)", ConstraintsIndexesTests.Keys(TgtDb, "EMP"))
         Finally
             Env.MyExec("", "DROP DATABASE IF EXISTS " & TgtDb)
         End Try
