@@ -242,7 +242,7 @@ Friend Class Form1
                 DOpt(7).Visible = True
             ElseIf TgtNum = 0 Then
                 DOpt(8).Visible = True
-            ElseIf TgtNum = 5 Then
+            ElseIf TgtNum = 4 Then
                 DOpt(5).Visible = True
             End If
             If SrcNum = 3 Then

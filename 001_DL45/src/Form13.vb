@@ -58,8 +58,8 @@ Friend Class Form13
         End Try
         Form14.SesLogFname = LogFName.Text
         Form14.Show()
-        ' Closed rather than kept hidden: Form14's Finish closes Form1 and Form4 only, so a hidden
-        ' Form13 would show this session's name and log file to the next edited session.
+        ' Closed rather than kept hidden: Form14's Finish closes Form1, Form4 and Form4SQL only, so
+        ' a hidden Form13 would show this session's name and log file to the next edited session.
         Me.Close()
     End Sub
 
@@ -79,7 +79,7 @@ Friend Class Form13
             "SourceType", SrcVFPDirDBC, "TargetType", IIf(DDB_Renamed = "MSSQL", MSSQLDestVer, VFPDirDBC),
             "SrcDBFPath", SrcDBFPath, "DBFPath", DBFPath, "MySQLDestDBName", MySQLDestDB,
             "FolderName", FolderName_V, "FPattern", FPattern, "FRename", FRename, "LogFileName", LogFName.Text,
-            "RowBatchSize", GetDLRowBatchSize(), "DefCmdTimeout", GetCmdTimeout(), "TruncDel", TruncDel, "SaveErrRows", SaveErrRows,
+            "RowBatchSize", GetDLRowBatchSize(), "DefCmdTimeout", GetCmdTimeout(), "TruncDel", My.Settings.TruncDel, "SaveErrRows", SaveErrRows,
             "MSSQL_Bulk", GetMSSQL_Bulk(), "MSSQL_CodePage", GetMSSQL_CodePage(), "MSSQL_WorkDir", GetMSSQL_WorkDir(),
             "MSSQLIdIns", EnableMSSQLIdIns, "MySQL_Bulk", GetMySQL_Bulk(), "MySQL_BulkLoad", UseMySQLBulkMode,
             "MySQL_FKChecking", MySQLFKCheck, "Ora_Bulk", UseOraBulkMode, "IsTgtSQLDump", IIf(SQLDump, "Y", "N")}

@@ -38,6 +38,7 @@ Friend Class Form14
             Me.Close()
             Form1.Close()
             Form4.Close()
+            Form4SQL.Close()
         End If
 
     End Sub
@@ -61,6 +62,7 @@ Friend Class Form14
         Else
             Form1.Close()
             Form4.Close()
+            Form4SQL.Close()
         End If
     End Sub
 

@@ -262,7 +262,7 @@ L0:
                                 ' \N is the marker MySQL bulk loading reads as NULL.
                                 parms(FldPos) = "\N"
                             Else
-                                parms(FldPos) = Trim(SRcDR.Item(FldPos))
+                                parms(FldPos) = Replace(Trim(SRcDR.Item(FldPos)), "\", "\\")
                             End If
                         Case "System.Date", "System.DateTime", "System.TimeStamp", "System.Time"
                             If IsDBNull(SRcDR.Item(FldPos)) = False Then

@@ -425,7 +425,7 @@ L0:
                                 Case "BIT", "LOGICAL"
                                     StmtT = "(1)"
                                 Case Else
-                                    StmtT = "(" & Trim(Str(SDCols(Pos).SWidth)) & "," & Trim(Str(SDCols(Pos).SScale)) & ")"
+                                    If SDCols(Pos).SWidth <> 0 Then StmtT = "(" & Trim(Str(SDCols(Pos).SWidth)) & "," & Trim(Str(SDCols(Pos).SScale)) & ")"
                             End Select
                     End Select
 

@@ -44,6 +44,23 @@ Public Class DeclarationsTests
         Assert.Equal({"MySQL=MYSQL", "MS SQL Server=MSSQL", "MS Access=ACCESS", "Oracle=ORACLE", "Foxpro/DBF Files=FOXPRO", "CSV/Text=CSV", "CSV/Text (Folder Polling)=TEXTPOLL"}, Names)
     End Sub
 
+    ' An individual edition with an MS SQL target (database 4) shows Form1's MS SQL script option.
+    <Fact>
+    Public Sub IndividualEditionShowsMSSQLScriptOption()
+        Dim Shown As Boolean
+        UI.Run(Sub()
+                   Env.AfterLicence()
+                   IsIndEdition = True
+                   SrcNum = 3
+                   TgtNum = 4
+                   Wizard.F.MDIForm1.Show()
+                   Wizard.F.MDIForm1.mCreateNewSes.PerformClick()
+                   Shown = Wizard.F.Form1.DOpt(5).Visible
+               End Sub)
+        Env.AfterLicence()
+        Assert.True(Shown)
+    End Sub
+
     ' The key columns of a MySQL source table, in the table's column order.
     <Fact>
     Public Sub PrimaryKeyColumnsOfAMySQLTable()

@@ -60,6 +60,7 @@ Public Class LoadOptionsTests
                 DL45.My.MySettings.Default.TruncDel = "T"
                 Log = Wizard.MySQLSession(Src, Both, Tgt)
                 Assert.Contains("Existing Rows truncated succesfully from table orderlines", Log)
+                Assert.Equal("T", RepScalar("select TruncDel from sessions where SessionID=" & FSesId))
                 Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8", Lines())
 
                 Env.MyExec(Tgt, "ALTER TABLE customers ADD extra int")
@@ -123,7 +124,7 @@ Public Class LoadOptionsTests
     Public Sub BulkLoaderAndForeignKeyChecks()
         Source("INSERT INTO orderlines VALUES (7,1,1)",
                "CREATE TABLE big (id int NOT NULL PRIMARY KEY, name varchar(20), amount decimal(10,2), made datetime)",
-               "INSERT INTO big SELECT seq, concat('n', seq), seq / 4, '2024-01-02 03:04:05' FROM seq_1_to_2500")
+               "INSERT INTO big SELECT seq, concat('C:\\temp\\new', seq), seq / 4, '2024-01-02 03:04:05' FROM seq_1_to_2500")
         Env.MyExec(Tgt, "CREATE TABLE customers (id int NOT NULL PRIMARY KEY, name varchar(20), city varchar(20))",
                    "CREATE TABLE orderlines (orderno int NOT NULL, lineno int NOT NULL, qty int, PRIMARY KEY (orderno, lineno), FOREIGN KEY (orderno) REFERENCES customers(id))")
         Dim Log As String = ""
@@ -132,7 +133,7 @@ Public Class LoadOptionsTests
                 Log = Wizard.MySQLSession(Src, {"big", "customers", "orderlines"}, Tgt, BulkLoad:=True, NoFKChecks:=True)
                 Assert.Contains("Using Bulk Load Method.", Log)
                 Assert.Equal("2500", Rows("select count(*) from big"))
-                Assert.Equal("625.00:2024-01-02 03:04:05", Rows("select concat(amount,':',made) from big where id=2500"))
+                Assert.Equal("C:\temp\new2500:625.00:2024-01-02 03:04:05", Rows("select concat(name,':',amount,':',made) from big where id=2500"))
                 Assert.Equal("1:1:5,1:2:6,2:1:7,3:1:8,7:1:1", Lines())
 
                 Env.MyExec(Tgt, "DELETE FROM orderlines", "DELETE FROM customers")

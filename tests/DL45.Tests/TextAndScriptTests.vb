@@ -277,6 +277,59 @@ Public Class TextAndScriptTests
         Env.MyExec("", "DROP DATABASE " & SrcDB)
     End Sub
 
+    ' A MySQL TINYINT(1) column (width 0) becomes a bare NUMBER in the Oracle script.
+    <Fact>
+    Public Sub ZeroWidthColumnIsBareNumberInOracleScript()
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Env.MyExec("dl15_script_src", "DROP TABLE IF EXISTS stock", "CREATE TABLE stock (in_stock tinyint(1))")
+        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dl15_script_ora.sql")
+        UI.Run(Sub()
+                   Wizard.Kinds(Wizard.MySQLKind, 8)
+                   Wizard.MySQLSource("dl15_script_src", "stock")
+                   P.Forms.SQLTargetFrm.SQLFName.Text = Script
+                   P.Forms.SQLTargetFrm.Option2.Checked = True
+                   P.Forms.SQLTargetFrm.NXTButt.PerformClick()
+                   P.Forms.Form4SQL.NXTButt.PerformClick()
+                   Wizard.Run("")
+               End Sub)
+        Env.AfterLicence()
+        Assert.Contains("in_stock NUMBER" & vbLf & ");", IO.File.ReadAllText(Script))
+        Env.MyExec("", "DROP DATABASE dl15_script_src")
+    End Sub
+
+    ' A script session edited from Form15 and finished, then a new script session of one table in
+    ' the same run: the new session is saved with that table's columns, not the edited session's.
+    <Fact>
+    Public Sub NewScriptSessionAfterAnEditedOneSavesItsOwnColumns()
+        Env.AfterLicence()
+        MakeDatabases("dl15_edit_src", "dl15_edit_dst")
+        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dl15_edit.sql")
+        Dim SesId, NewId As Integer
+        UI.Run(Sub() SesId = SaveSession("dl15_edit_src", "dl15_edit_dst", "dl15 edited", Script))
+        UI.Run(Sub()
+                   P.Forms.MDIForm1.Show()
+                   P.Forms.MDIForm1.mOpenSes.PerformClick()
+                   P.Forms.Form15.SesDBGrid.CurrentCell = P.Forms.Form15.SesDBGrid.Rows.Cast(Of DataGridViewRow).First(Function(R) CInt(R.Cells(0).Value) = SesId).Cells(0)
+                   P.Forms.Form15.EditButt.PerformClick()
+                   P.Forms.Form4SQL.NXTButt.PerformClick()
+                   SaveInForm13("dl15 edited")
+                   P.Forms.Form14.StartButton.PerformClick()
+                   P.Forms.Form14.FinishButt.PerformClick()
+                   Wizard.Kinds(Wizard.MySQLKind, 7)
+                   Wizard.MySQLSource("dl15_edit_src", "orders")
+                   P.Forms.SQLTargetFrm.SQLFName.Text = Script
+                   P.Forms.SQLTargetFrm.NXTButt.PerformClick()
+                   P.Forms.Form4SQL.NXTButt.PerformClick()
+                   NewId = SaveInForm13("dl15 new")
+               End Sub)
+        Env.AfterLicence()
+        Assert.Equal(3L, CLng(RepScalar("select count(*) from srcdcols where SessionID=" & NewId)))
+        DeleteSaved()
+        IO.File.Delete(Script)
+        Env.MyExec("", "DROP DATABASE dl15_edit_src", "DROP DATABASE dl15_edit_dst")
+    End Sub
+
     ' The trial edition's row limit (as MyMain leaves it) stops the text file and the MySQL
     ' script after 50 rows, with the edition's message and the upgrade button.
     <Fact>
