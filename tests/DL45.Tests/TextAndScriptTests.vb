@@ -282,11 +282,11 @@ Public Class TextAndScriptTests
     Public Sub ZeroWidthColumnIsBareNumberInOracleScript()
         Env.AfterLicence()
         Env.InstallRepo()
-        Env.MyExec("dl15_script_src", "DROP TABLE IF EXISTS stock", "CREATE TABLE stock (in_stock tinyint(1))")
-        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dl15_script_ora.sql")
+        Env.MyExec("dlt_zerowidth_src", "DROP TABLE IF EXISTS stock", "CREATE TABLE stock (in_stock tinyint(1))")
+        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_script_zerowidth.sql")
         UI.Run(Sub()
                    Wizard.Kinds(Wizard.MySQLKind, 8)
-                   Wizard.MySQLSource("dl15_script_src", "stock")
+                   Wizard.MySQLSource("dlt_zerowidth_src", "stock")
                    P.Forms.SQLTargetFrm.SQLFName.Text = Script
                    P.Forms.SQLTargetFrm.Option2.Checked = True
                    P.Forms.SQLTargetFrm.NXTButt.PerformClick()
@@ -295,7 +295,7 @@ Public Class TextAndScriptTests
                End Sub)
         Env.AfterLicence()
         Assert.Contains("in_stock NUMBER" & vbLf & ");", IO.File.ReadAllText(Script))
-        Env.MyExec("", "DROP DATABASE dl15_script_src")
+        Env.MyExec("", "DROP DATABASE dlt_zerowidth_src")
     End Sub
 
     ' A script session edited from Form15 and finished, then a new script session of one table in
@@ -303,31 +303,31 @@ Public Class TextAndScriptTests
     <Fact>
     Public Sub NewScriptSessionAfterAnEditedOneSavesItsOwnColumns()
         Env.AfterLicence()
-        MakeDatabases("dl15_edit_src", "dl15_edit_dst")
-        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dl15_edit.sql")
+        MakeDatabases("dlt_editscript_src", "dlt_editscript_dst")
+        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_editscript.sql")
         Dim SesId, NewId As Integer
-        UI.Run(Sub() SesId = SaveSession("dl15_edit_src", "dl15_edit_dst", "dl15 edited", Script))
+        UI.Run(Sub() SesId = SaveSession("dlt_editscript_src", "dlt_editscript_dst", "script edited", Script))
         UI.Run(Sub()
                    P.Forms.MDIForm1.Show()
                    P.Forms.MDIForm1.mOpenSes.PerformClick()
                    P.Forms.Form15.SesDBGrid.CurrentCell = P.Forms.Form15.SesDBGrid.Rows.Cast(Of DataGridViewRow).First(Function(R) CInt(R.Cells(0).Value) = SesId).Cells(0)
                    P.Forms.Form15.EditButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
-                   SaveInForm13("dl15 edited")
+                   SaveInForm13("script edited")
                    P.Forms.Form14.StartButton.PerformClick()
                    P.Forms.Form14.FinishButt.PerformClick()
                    Wizard.Kinds(Wizard.MySQLKind, 7)
-                   Wizard.MySQLSource("dl15_edit_src", "orders")
+                   Wizard.MySQLSource("dlt_editscript_src", "orders")
                    P.Forms.SQLTargetFrm.SQLFName.Text = Script
                    P.Forms.SQLTargetFrm.NXTButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
-                   NewId = SaveInForm13("dl15 new")
+                   NewId = SaveInForm13("script new")
                End Sub)
         Env.AfterLicence()
         Assert.Equal(3L, CLng(RepScalar("select count(*) from srcdcols where SessionID=" & NewId)))
         DeleteSaved()
         IO.File.Delete(Script)
-        Env.MyExec("", "DROP DATABASE dl15_edit_src", "DROP DATABASE dl15_edit_dst")
+        Env.MyExec("", "DROP DATABASE dlt_editscript_src", "DROP DATABASE dlt_editscript_dst")
     End Sub
 
     ' The trial edition's row limit (as MyMain leaves it) stops the text file and the MySQL
