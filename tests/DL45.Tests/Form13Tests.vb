@@ -71,12 +71,7 @@ Public Class Form13Tests
         MyExec(Dst, "TRUNCATE TABLE customers", "TRUNCATE TABLE orders")
         RepScalar("update sessions set LastRunDate=NULL where SessionID=" & SesId)
 
-        UI.Run(Sub()
-                   Env.AfterLicence()
-                   DLR = True
-                   RunScheduleSession.RunScheduleSessions(SesId)
-                   Env.AfterLicence()
-               End Sub)
+        RunAsCommandLine(SesId)
         Assert.Equal(1L, CLng(MyScalar(Dst, "SELECT id FROM customers")))
         Assert.Equal(2L, CLng(MyScalar(Dst, "SELECT COUNT(*) FROM orders")))
         Assert.Equal(Today, CDate(RepScalar("select LastRunDate from sessions where SessionID=" & SesId)).Date)
@@ -98,9 +93,7 @@ Public Class Form13Tests
                    Env.AfterLicence()
                    Forms.MDIForm1.Show()
                    Forms.Form15.Show()
-                   For Each Row As DataGridViewRow In Forms.Form15.SesDBGrid.Rows
-                       If CInt(Row.Cells(0).Value) = SesId Then Forms.Form15.SesDBGrid.CurrentCell = Row.Cells(0)
-                   Next
+                   Forms.Form15.SesDBGrid.CurrentCell = SessionListTests.RowOf(SesId).Cells(0)
                    Forms.Form15.EditButt.PerformClick()
                    Forms.Form4.NXTButt.PerformClick()
                    Assert.Equal("form13 edit", Forms.Form13.SesName.Text)
@@ -131,12 +124,7 @@ Public Class Form13Tests
         Assert.Equal("UNIX", RepScalar("select LineBreak from SQLDumpSessions where SessionID=" & SesId))
         Assert.Equal("Y", RepScalar("select IsTgtSQLDump from sessions where SessionID=" & SesId))
         IO.File.Delete(Script)
-        UI.Run(Sub()
-                   Env.AfterLicence()
-                   DLR = True
-                   RunScheduleSession.RunScheduleSessions(SesId)
-                   Env.AfterLicence()
-               End Sub)
+        RunAsCommandLine(SesId)
         Assert.Contains("'ink'", IO.File.ReadAllText(Script))
     End Sub
 

@@ -59,6 +59,16 @@ Public Module SavedSessions
         Return SaveInForm13(Name)
     End Function
 
+    ''' <summary>The saved session run as the command line runs it (DLR set, no output window).</summary>
+    Public Sub RunAsCommandLine(ByVal SesId As Integer)
+        UI.Run(Sub()
+                   Env.AfterLicence()
+                   DLR = True
+                   RunScheduleSession.RunScheduleSessions(SesId)
+                   Env.AfterLicence()
+               End Sub)
+    End Sub
+
     ''' <summary>The first column of the first row of Sql on the repository.</summary>
     Public Function RepScalar(ByVal Sql As String) As Object
         Dim Rep As New DLClass

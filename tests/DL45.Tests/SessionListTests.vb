@@ -27,7 +27,7 @@ Public Class SessionListTests
         MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Dst)
     End Sub
 
-    Private Shared Function RowOf(ByVal SesId As Integer) As DataGridViewRow
+    Friend Shared Function RowOf(ByVal SesId As Integer) As DataGridViewRow
         Return Forms.Form15.SesDBGrid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(R) CInt(R.Cells(0).Value) = SesId)
     End Function
 
@@ -261,12 +261,7 @@ Public Class SessionListTests
         Assert.Equal("orders", RepScalar("select group_concat(SourceTableName) from dltabs where SessionID=" & SesId))
         Assert.Equal("0,1,2", RepScalar("select group_concat(Pos) from (select Pos from srcdcols where TName='orders' and SessionID=" & SesId & " order by Pos)"))
         Assert.Equal(3L, CLng(RepScalar("select count(*) from srcdcols where SessionID=" & SesId)))
-        UI.Run(Sub()
-                   Env.AfterLicence()
-                   DLR = True
-                   RunScheduleSession.RunScheduleSessions(SesId)
-                   Env.AfterLicence()
-               End Sub)
+        RunAsCommandLine(SesId)
         Assert.Equal(2L, CLng(MyScalar(Dst, "SELECT COUNT(*) FROM orders")))
         Assert.Equal(0L, CLng(MyScalar(Dst, "SELECT COUNT(*) FROM information_schema.TABLES WHERE TABLE_SCHEMA='" & Dst & "' AND TABLE_NAME='customers'")))
     End Sub

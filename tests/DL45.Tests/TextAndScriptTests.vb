@@ -310,7 +310,7 @@ Public Class TextAndScriptTests
         UI.Run(Sub()
                    P.Forms.MDIForm1.Show()
                    P.Forms.MDIForm1.mOpenSes.PerformClick()
-                   P.Forms.Form15.SesDBGrid.CurrentCell = P.Forms.Form15.SesDBGrid.Rows.Cast(Of DataGridViewRow).First(Function(R) CInt(R.Cells(0).Value) = SesId).Cells(0)
+                   P.Forms.Form15.SesDBGrid.CurrentCell = SessionListTests.RowOf(SesId).Cells(0)
                    P.Forms.Form15.EditButt.PerformClick()
                    P.Forms.Form4SQL.NXTButt.PerformClick()
                    SaveInForm13("script edited")

@@ -336,12 +336,7 @@ Public Class WizardTests
 
                     Env.MyExec(SrcDb, "UPDATE orders SET item = 'nib' WHERE ono = 11", "INSERT INTO orders VALUES (13, 3, 'pad')")
                     Env.MyExec(TgtDb, "DELETE FROM customers")
-                    UI.Run(Sub()
-                               Env.AfterLicence()
-                               DLR = True
-                               RunScheduleSession.RunScheduleSessions(SesId)
-                               Env.AfterLicence()
-                           End Sub)
+                    SavedSessions.RunAsCommandLine(SesId)
                     Assert.Equal("1,3", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(id ORDER BY id) FROM customers"))
                     Assert.Equal("10:1:pen,11:2:nib,12:3:cap,13:3:pad", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT_WS(':', order_no, cid, item) ORDER BY order_no) FROM orders"))
                 End Sub, "LoadOpt", "APPEND", "JustUpdate", "N", "DelRows", "N", "ConsOpt", "N", "IndOpt", "N")
