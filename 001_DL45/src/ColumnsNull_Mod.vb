@@ -46,7 +46,9 @@ Module ColumnsNull_Mod
             DT = Conn.GetSchema("columns")
             Rdr = DT.CreateDataReader
             While Rdr.Read
-                SetColNullAttr(STabs(Pos).TabId, Rdr("column_name"), Rdr("is_nullable"), IIf(IsDBNull(Rdr("column_default")), "", Rdr("column_default")), Pos)
+                If Convert.ToString(Rdr("table_name")) = STabs(Pos).TableName Then
+                    SetColNullAttr(STabs(Pos).TabId, Rdr("column_name"), Rdr("is_nullable"), IIf(IsDBNull(Rdr("column_default")), "", Rdr("column_default")), Pos)
+                End If
             End While
             If Not Rdr.IsClosed Then Rdr.Close()
         Else
@@ -102,7 +104,11 @@ Module ColumnsNull_Mod
                         DT = Conn.GetSchema("Columns")
                         Rdr = DT.CreateDataReader
                         While Rdr.Read
-                            SetColNullAttr(STabs(Pos).TabId, Rdr("column_name"), Rdr("is_nullable"), IIf(IsDBNull(Rdr("column_default")), "", Rdr("column_default")), Pos)
+                            ' The schema lists the columns of every table, so only rows of this
+                            ' table are used.
+                            If Convert.ToString(Rdr("table_name")) = STabs(Pos).TableName Then
+                                SetColNullAttr(STabs(Pos).TabId, Rdr("column_name"), Rdr("is_nullable"), IIf(IsDBNull(Rdr("column_default")), "", Rdr("column_default")), Pos)
+                            End If
                         End While
                         If Not Rdr.IsClosed Then Rdr.Close()
                     End If
@@ -362,8 +368,8 @@ L0:
         Next Count
     End Sub
     ''' <summary>
-    ''' Copies seed and increment of SQL Server identity columns into DefAttr. Any error jumps to L0
-    ''' and returns without logging.
+    ''' Copies seed and increment of SQL Server identity columns into DefAttr. Any error jumps to L0,
+    ''' is logged, and the reader and connection are closed.
     ''' </summary>
     Private Sub Get_MSSQL_Identity_Cols(ByVal TabId As Integer, ByVal Pos As Integer)
         On Error GoTo L0
@@ -392,6 +398,13 @@ L0:
         NMLog = Nothing
         Exit Sub
 L0:
+        If SQLDump = False Then
+            SetLogTxt("E", vbCrLf & "Error occurred in retrieving Identity Columns" & vbCrLf & Err.Description)
+        Else
+            SetLogTxtSQL("E", vbCrLf & "Error occurred in retrieving Identity Columns" & vbCrLf & Err.Description)
+        End If
+        If MyReader IsNot Nothing AndAlso MyReader.IsClosed = False Then MyReader.Close()
+        If NMLog IsNot Nothing Then NMLog.CloseConnection()
     End Sub
     ''' <summary>
     ''' Returns the target MySQL version as a number, or 0.0 when it cannot be determined.
@@ -423,7 +436,9 @@ L0:
                 End If
                 NMLog.CloseConnection()
             Catch ex As Exception
-
+                SetLogTxt("E", vbCrLf & "Error occurred in retrieving target MySQL version" & vbCrLf & ex.Message)
+                If MyReader IsNot Nothing AndAlso MyReader.IsClosed = False Then MyReader.Close()
+                NMLog.CloseConnection()
             End Try
         End If
     End Function
