@@ -76,21 +76,24 @@ Public Class DBBrowser
                 lasttable = f
             End If
 
-            Dim dtx As DataTable
+            Dim dtx As DataTable = Nothing
             Dim o As New DLClass
             o.OpenConnection(CnStr, ConnType, "")
             ' Each table gets its own connection and a select of all rows, only to read its column
             ' schema.
-            Dim dr As IDataReader = o.GetReader("select * from " & rs & dt.Rows(i).Item("table_name").ToString & le)
-            dtx = o.GetDLSchema(dr)
+            Dim dr As IDataReader = Nothing
+            dr = o.GetReader("select * from " & rs & dt.Rows(i).Item("table_name").ToString & le)
+            If dr IsNot Nothing Then dtx = o.GetDLSchema(dr)
 
 
-            For ix As Integer = 0 To dtx.Rows.Count - 1
-                lastcolumn = dtx.Rows(ix).Item("FieldName").ToString
+            If dtx IsNot Nothing Then
+                For ix As Integer = 0 To dtx.Rows.Count - 1
+                    lastcolumn = dtx.Rows(ix).Item("FieldName").ToString
 
-                tvn3 = tvn2.Nodes.Add("Column", lastcolumn, 2, 2)
-            Next
-            dtx.Dispose()
+                    tvn3 = tvn2.Nodes.Add("Column", lastcolumn, 2, 2)
+                Next
+            End If
+            If dtx IsNot Nothing Then dtx.Dispose()
             o.CloseConnection()
             o = Nothing
         Next
@@ -139,6 +142,8 @@ ErrorHandler:
 ErrorHandler:
         Cursor = Cursors.Default
         MsgBox(Err.Description)
+        If dr IsNot Nothing Then dr.Close()
+        If obj IsNot Nothing Then obj.CloseConnection()
     End Sub
 
     Private Sub Tv1_DoubleClick(sender As Object, e As EventArgs) Handles Tv1.DoubleClick
