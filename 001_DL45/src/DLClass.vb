@@ -403,7 +403,7 @@ Public Class DLClass
                 Else
                     SetNS = NS
                 End If
-            Case "Char", "Text", "Varchar"
+            Case "Char", "Text", "VarChar"
                 MDName = DTName
                 SetW = W
                 SetNP = 0
@@ -440,7 +440,7 @@ Public Class DLClass
                 SetW = W
                 SetNP = 0
                 SetNS = 0
-            Case "LongVarchar", "LongWChar", "LongVarWChar"
+            Case "LongVarChar", "LongWChar", "LongVarWChar"
                 MDName = "Memo"
                 SetW = 0
                 SetNP = 0
@@ -803,22 +803,22 @@ Public Class DLClass
     ''' </summary>
     Public Sub CloseConnection()
         Try
-            If ConnMethod = "OLEDB" Then
+            If UCase(ConnMethod) = "OLEDB" Then
                 If Not OleCn Is Nothing Then
                     OleCn.Close()
                     OleCn.Dispose()
                 End If
-            ElseIf ConnMethod = "ODBC" Then
+            ElseIf UCase(ConnMethod) = "ODBC" Then
                 If Not OdbcCn Is Nothing Then
                     OdbcCn.Close()
                     OdbcCn.Dispose()
                 End If
-            ElseIf ConnMethod = "MYSQLNET" Then
+            ElseIf UCase(ConnMethod) = "MYSQLNET" Then
                 If Not MyCn Is Nothing Then
                     MyCn.Close()
                     MyCn.Dispose()
                 End If
-            ElseIf ConnMethod = "ODAC" Then
+            ElseIf UCase(ConnMethod) = "ODAC" Then
                 If Not OraCn Is Nothing Then
                     OraCn.Close()
                     OraCn.Dispose()
