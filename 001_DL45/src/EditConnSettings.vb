@@ -125,6 +125,8 @@ Public Class EditConnSettings
         TgtGroupBox.Text = "( Target Connection String (" & DDB1 & ") )"
         Exit Sub
 L0:     MsgBox(Err.Description)
+        If DataReader1 IsNot Nothing AndAlso Not DataReader1.IsClosed Then DataReader1.Close()
+        dloader.CloseConnection()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -134,7 +136,7 @@ L0:     MsgBox(Err.Description)
     End Sub
 
     Private Sub SrcConnTB_TextChanged(sender As Object, e As EventArgs) Handles SrcConnTB.TextChanged
-        If SrcConnTB.Text <> OldSrcConnStr Then
+        If SrcConnTB.Text <> OldSrcConnStr Or TgtConnTB.Text <> OldTgtConnStr Then
             OK_Button.Enabled = True
         Else
             OK_Button.Enabled = False
@@ -142,7 +144,7 @@ L0:     MsgBox(Err.Description)
     End Sub
 
     Private Sub TgtConnTB_TextChanged(sender As Object, e As EventArgs) Handles TgtConnTB.TextChanged
-        If TgtConnTB.Text <> OldTgtConnStr Then
+        If TgtConnTB.Text <> OldTgtConnStr Or SrcConnTB.Text <> OldSrcConnStr Then
             OK_Button.Enabled = True
         Else
             OK_Button.Enabled = False
