@@ -86,6 +86,7 @@ Private Sub LoadFoxTables(ByRef dbConn As String)
             Label6.ForeColor = ColorTranslator.FromOle(RGB(50, 200, 40))
             Label6.Text = "Connect Success"
         frmWait.Close()
+        sourceConnection.Dispose()
         Exit Sub
 ErrorHandler:
         frmWait.Close()
@@ -102,6 +103,7 @@ ErrorHandler:
         Else
                 MsgBox(Err.Description, MsgBoxStyle.Critical, "Stop")
         End If
+        If Not sourceConnection Is Nothing Then sourceConnection.Dispose()
     End Sub
     Private Sub Form10_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
         CenterForm(Me)
