@@ -336,13 +336,12 @@ L0:
             For LS = 0 To UBound(AllString)
                 If ChkNames.CheckState = System.Windows.Forms.CheckState.Checked Then
                     DG.Columns.Add("Col" & LS, AllString(LS))
-                    DG.Rows.Add(1)
                     CNames(LS) = ChopQ(AllString(LS), TextQ)
                 Else
                     ' F1, F2, ... are the names the text driver gives columns when there is no
                     ' header row.
                     DG.Columns.Add("Col" & LS, "F" & VB.Trim(Str(LS + 1)))
-                    DG.Rows.Add(1)
+                    If LS = 0 Then DG.Rows.Add(1)
                     CNames(LS) = "F" & VB.Trim(Str(LS + 1))
                     DG.Rows(0).Cells(LS).Value = ChopQ(AllString(LS), TextQ)
                 End If
@@ -443,15 +442,14 @@ LError:
                     ' ColHeader holds a CheckState value, so only 1 (Checked) gives True.
                     PrintLine(FNumber, "ColNameHeader=" & IIf(TxtTabs(i).ColHeader = 1, "True", "False"))
                     PrintLine(FNumber, IIf(GuessDatatypesChk.CheckState = System.Windows.Forms.CheckState.Checked, "MaxScanRows=25", "MaxScanRows=0"))
-                    ' The qualifier line follows the TQ combo as it stands now, not each file's
-                    ' TextQualifier. Index 0 (double quote) writes no TextDelimiter line, and a
-                    ' typed value is written as typed.
-                    If TQ.SelectedIndex = 1 Then
+                    ' The qualifier line follows each file's TextQualifier. A double quote writes
+                    ' no TextDelimiter line, and a typed value is written as typed.
+                    If TxtTabs(i).TextQualifier = "'" Then
                         PrintLine(FNumber, "TextDelimiter=""'""")
-                    ElseIf TQ.SelectedIndex = 2 Then
+                    ElseIf TxtTabs(i).TextQualifier = "" Then
                         PrintLine(FNumber, "TextDelimiter=""""")
-                    ElseIf TQ.SelectedIndex = -1 And TQ.Text <> DQ Then
-                        PrintLine(FNumber, "TextDelimiter=""" & TQ.Text & """")
+                    ElseIf TxtTabs(i).TextQualifier <> DQ Then
+                        PrintLine(FNumber, "TextDelimiter=""" & TxtTabs(i).TextQualifier & """")
                     End If
                     ' ANSI writes no CharacterSet line; 65001 is the UTF-8 code page.
                     If CharSetCombo.Text = "UTF8" Then
