@@ -176,8 +176,10 @@ Friend Class Form11Poll
         Exit Sub
 Err1:
         MsgBox(Err.Description)
-        oStream.Close()
-        oStream.Dispose()
+        If oStream IsNot Nothing Then
+            oStream.Close()
+            oStream.Dispose()
+        End If
 
     End Sub
 
@@ -213,13 +215,12 @@ Err1:
             For i = 0 To UBound(mArr)
 
                 If ChkNames.CheckState = CheckState.Checked Then
-                    DG.Columns.Add("Col" & CStr(i), mArr(i))
-                    DG.Rows.Add(1)
+                    DG.Columns.Add("Col" & CStr(i), ChopQ(mArr(i), TextQ))
                     CNames(i) = ChopQ(mArr(i), TextQ)
                 Else
 
                     DG.Columns.Add("Col" & CStr(i), "F" & Trim(Str(i + 1)))
-                    DG.Rows.Add(1)
+                    If i = 0 Then DG.Rows.Add(1)
                     CNames(i) = "F" & Trim(Str(i + 1))
                     DG.Rows(0).Cells(i).Value = ChopQ(mArr(i), TextQ)
                 End If
