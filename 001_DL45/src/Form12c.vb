@@ -206,9 +206,10 @@ Friend Class Form12c
             Exit Sub
         End If
 
-        ' A double quote is refused and DDFormat keeps its previous value.
+        ' A double quote is refused and the box is cleared.
         If OthFormat.Text = """" Then
             MsgBox("Invalid Delimiting Character", MsgBoxStyle.Critical, "Stop")
+            OthFormat.Text = ""
             Exit Sub
         End If
         DDFormat = OthFormat.Text
