@@ -12,6 +12,7 @@ Friend Class Form15
     Private Sub DelAll_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles DelAllButt.Click
         On Error GoTo Err_
         Dim ans As Short
+        Dim RepCon As DLClass
         If Val(Label4.Text) <= 0 Then
             MsgBox("No Session Exist to Delete", MsgBoxStyle.OkOnly, "Delete Session")
             Exit Sub
@@ -19,7 +20,6 @@ Friend Class Form15
         ans = MsgBox("Are you sure you want to Delete All Sessions", MsgBoxStyle.YesNo, "Delete All Sessions?")
         If ans = vbYes Then
             Dim Cmd As DbCommand
-            Dim RepCon As DLClass
             RepCon = New DLClass
             RepCon.OpenConnection(RepConnection, "SQLCE", "SQLCompact")
             Cmd = RepCon.GetCommand2()
@@ -33,6 +33,8 @@ Friend Class Form15
             Cmd.ExecuteNonQuery()
             Cmd.CommandText = "delete from sessions"
             Cmd.ExecuteNonQuery()
+            RepCon.CloseConnection()
+            RepCon = Nothing
             ' Kill raises an error when nothing matches the pattern, which would jump to Err_
             ' after the rows are already deleted, so the check comes first.
             If Dir$(DLLogFolder & "\" & "*.log") <> "" Then
@@ -48,6 +50,7 @@ Friend Class Form15
         End If
         Exit Sub
 Err_:
+        If Not RepCon Is Nothing Then RepCon.CloseConnection()
         MsgBox("Sessions Cannot be deleted" & vbCrLf & Err.Description, MsgBoxStyle.Critical, "Error")
     End Sub
 
@@ -146,6 +149,7 @@ Err_:
         Dim SesText As String
         Dim SesId As Integer
         Dim LogFile As String
+        Dim RepCon As DLClass
         On Error GoTo Err_
         If Val(Label4.Text) <= 0 Then
             MsgBox("No Session Exist to Delete", MsgBoxStyle.OkOnly, "Delete Session")
@@ -175,7 +179,6 @@ Err_:
         End If
         If ans = vbYes Then
             Dim Cmd As DbCommand
-            Dim RepCon As DLClass
             Dim aRow As DataGridViewRow
             RepCon = New DLClass
             RepCon.OpenConnection(RepConnection, "SQLCE", "SQLCompact")
@@ -205,6 +208,8 @@ Err_:
                     Kill(LogFile)
                 End If
             Next
+            RepCon.CloseConnection()
+            RepCon = Nothing
             ' SesId still holds the last row processed, which is the only row when one is
             ' selected.
             If SesDBGrid.SelectedRows.Count = 1 Then
@@ -220,6 +225,7 @@ Err_:
         End If
         Exit Sub
 Err_:
+        If Not RepCon Is Nothing Then RepCon.CloseConnection()
         MsgBox("Session Cannot be deleted" & vbCrLf & Err.Description, MsgBoxStyle.Critical, "Error")
     End Sub
 
