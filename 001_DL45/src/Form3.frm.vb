@@ -75,7 +75,7 @@ Friend Class Form3
 		If VFPODBCDrvList.Items.Count > 0 Then
 			VFPODBCDrvList.SelectedIndex = 0
 		End If
-		VFPODBCDrvList.Enabled = True
+		VFPODBCDrvList.Enabled = False
 		
 		'Add Foxpro DSN List to Combo Box
 		
