@@ -1052,9 +1052,9 @@ EpN1:
             Scols(X).TabName = ScolBkp(X).TabName
         Next
 
-        ' Cnt is where appending starts: index 0 when Scols holds only one slot, otherwise one
+        ' Cnt is where appending starts: index 0 when no other table kept a column, otherwise one
         ' past its end.
-        If UBound(Scols) = 0 Then
+        If K = 0 Then
             Cnt = UBound(Scols)
         Else
             Cnt = UBound(Scols) + 1
@@ -1065,13 +1065,21 @@ EpN1:
 
                 If SDB = "ORACLE" Then
                     SrcTab = STabs(i).TableName
-                    SqlStr = "SELECT * FROM " & STabs(i).OwnName & "." & STabs(i).TableName & " WHERE 1=2"
+                    If Len(Trim(STabs(i).OwnName)) = 0 Then
+                        SqlStr = "SELECT * FROM " & STabs(i).TableName & " WHERE 1=2"
+                    Else
+                        SqlStr = "SELECT * FROM " & STabs(i).OwnName & "." & STabs(i).TableName & " WHERE 1=2"
+                    End If
                 ElseIf SDB = "MySQL" Then
                     SrcTab = STabs(i).TableName
                     SqlStr = "SELECT * FROM `" & STabs(i).TableName & "` WHERE 1=2"
                 ElseIf SDB = "MSSQL" Then
                     SrcTab = STabs(i).TableName
-                    SqlStr = "SELECT * FROM [" & STabs(i).OwnName & "].[" & STabs(i).TableName & "] WHERE 1=2"
+                    If Len(STabs(i).OwnName) = 0 Then
+                        SqlStr = "SELECT * FROM [" & STabs(i).TableName & "] WHERE 1=2"
+                    Else
+                        SqlStr = "SELECT * FROM [" & STabs(i).OwnName & "].[" & STabs(i).TableName & "] WHERE 1=2"
+                    End If
                 ElseIf SDB = "TEXT" Or SDB = "TEXTPOLL" Then
                     SqlStr = "SELECT * FROM [" & STabs(i).TableName & "]"
                 Else
@@ -1119,13 +1127,15 @@ BPN:
         Call CopySrcArrayToDestArray_ForIndTable(TabID)
 
         ' Unlike LoadColumns, no primary key lookup is done here. The keys become the first column
-        ' on each side, and only the second key slot is cleared.
+        ' on each side, and the other key slots are cleared.
         For X = 0 To UBound(STabs)
             If STabs(X).TabId <> TabID Then GoTo BPN1
             For i = 0 To UBound(Scols)
                 If Scols(i).TabId = STabs(X).TabId Then
                     STabs(X).SCName1 = Scols(i).Name
                     STabs(X).SCName2 = ""
+                    STabs(X).SCName3 = ""
+                    STabs(X).SCName4 = ""
                     Exit For
                 End If
             Next
@@ -1137,6 +1147,8 @@ BPN1:
                 If Dcols(i).TabId = STabs(X).TabId Then
                     STabs(X).DCName1 = Dcols(i).Name
                     STabs(X).DCName2 = ""
+                    STabs(X).DCName3 = ""
+                    STabs(X).DCName4 = ""
                     Exit For
                 End If
             Next
@@ -1164,6 +1176,7 @@ ErrHandler:
         Else
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Stop")
         End If
+        DLMethods.CloseConnection()
         Exit Sub
     End Sub
     Private Sub DestTabExist_ForIndTable_Old(ByVal TabID As Short)
@@ -1222,7 +1235,7 @@ BPN1:
         For J = 0 To DestTable.Rows.Count - 1
             For i = 0 To UBound(STabs)
                 If DDB_Renamed = "ORACLE" Then
-                    If UCase(DestTable.Rows(J).Item("Table_Name").ToString) = UCase(Trim(ToOracle(DTabs(i).TableName))) Then
+                    If UCase(DestTable.Rows(J).Item("Table_Name").ToString) = UCase(Trim(ToOracle(DTabs(i).TableName))) And STabs(i).TabId = TabID Then
                         STabs(i).LoadOpt = DefLoadOpt
                         DTabs(i).LoadOpt = DefLoadOpt
                         DTabs(i).FirstTimeLoadOpt = ""
@@ -1231,7 +1244,7 @@ BPN1:
                         STabs(i).TableExists = True
                     End If
                 Else
-                    If UCase(DestTable.Rows(J).Item("Table_Name").ToString) = UCase(Trim(DTabs(i).TableName)) Then
+                    If UCase(DestTable.Rows(J).Item("Table_Name").ToString) = UCase(Trim(DTabs(i).TableName)) And STabs(i).TabId = TabID Then
                         STabs(i).LoadOpt = DefLoadOpt
                         DTabs(i).LoadOpt = DefLoadOpt
                         DTabs(i).FirstTimeLoadOpt = ""
@@ -1293,8 +1306,9 @@ BPN1:
             Dcols(i).TabId = DColsBkp(i).TabId
             Dcols(i).TabName = DColsBkp(i).TabName
         Next
-        ' X is where appending starts, on the same rule as Cnt in LoadColumns_ForIndTable.
-        If UBound(Dcols) = 0 Then
+        ' X is where appending starts: index 0 when no other table kept a column, otherwise one
+        ' past its end.
+        If X = 0 Then
             X = UBound(Dcols)
         Else
             X = UBound(Dcols) + 1
@@ -1365,6 +1379,7 @@ BPN1:
             End If
 BPN:
         Next
+        DLMethods.CloseConnection()
     End Sub
     ''' <summary>
     ''' Rebuilds the SDCols rows of one table after its target changed. Rows of other tables keep
@@ -1424,9 +1439,9 @@ BPN:
             SDCols(i).SWidth = SDColsBkp(i).SWidth
             SDCols(i).TName = SDColsBkp(i).TName
         Next
-        ' X is where appending starts: index 0 when SDCols holds only one slot, otherwise one past
-        ' its end.
-        If UBound(SDCols) = 0 Then
+        ' X is where appending starts: index 0 when no other table kept a column, otherwise one
+        ' past its end.
+        If X = 0 Then
             X = UBound(SDCols)
         Else
             X = UBound(SDCols) + 1
@@ -1547,14 +1562,15 @@ ErrHandler:
         Return False
     End Function
     ''' <summary>
-    ''' Removes one table by name from STabs, DTabs and SDCols, comparing against each array's own
-    ''' name field. TabId values are not renumbered, so afterwards TabId no longer equals the array
+    ''' Removes one table by name from STabs, and the entries with its TabId from DTabs and
+    ''' SDCols. TabId values are not renumbered, so afterwards TabId no longer equals the array
     ''' index; match on TabId, not position. If every table is removed, each array keeps one blank
     ''' entry instead of becoming empty.
     ''' </summary>
     Private Sub DeleteTableFromArray(ByVal TableNameToRemove As String)
         Dim DLTabsBkp1(0), DLTabsBkp2(0) As DLTabs
         Dim i, X As Integer
+        Dim RemovedIds As String = ","
         X = 0
         For i = 0 To UBound(STabs)
             If STabs(i).TableName <> TableNameToRemove Then
@@ -1586,11 +1602,13 @@ ErrHandler:
                 DLTabsBkp2(X).TextQualifier = STabs(i).TextQualifier
                 DLTabsBkp2(X).WhereCond = STabs(i).WhereCond
                 X = X + 1
+            Else
+                RemovedIds = RemovedIds & STabs(i).TabId & ","
             End If
         Next
         X = 0
         For i = 0 To UBound(DTabs)
-            If DTabs(i).TableName <> TableNameToRemove Then
+            If InStr(RemovedIds, "," & DTabs(i).TabId & ",") = 0 Then
                 If X > 0 Then ReDim Preserve DLTabsBkp1(UBound(DLTabsBkp1) + 1)
                 DLTabsBkp1(X).ColHeader = DTabs(i).ColHeader
                 DLTabsBkp1(X).DCName1 = DTabs(i).DCName1
@@ -1684,7 +1702,7 @@ ErrHandler:
         Dim SDColsBkp(0) As SrcDCols
         X = 0
         For i = 0 To UBound(SDCols)
-            If SDCols(i).TName <> TableNameToRemove Then
+            If InStr(RemovedIds, "," & SDCols(i).TabId & ",") = 0 Then
                 If X > 0 Then ReDim Preserve SDColsBkp(UBound(SDColsBkp) + 1)
                 SDColsBkp(X).CPos = SDCols(i).CPos
                 SDColsBkp(X).DCCount = SDCols(i).DCCount
@@ -1746,6 +1764,7 @@ ErrHandler:
         Dim criterio(2) As String
         criterio(1) = STabs(0).OwnName
         table = conn.GetSchema("Tables", criterio)
+        conn.Close()
         Dim tsc As New Form7
         tsc.DataGridView1.DataSource = table
         tsc.Show()
