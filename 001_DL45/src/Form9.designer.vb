@@ -608,6 +608,7 @@ Partial Class Form9
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Location = New System.Drawing.Point(4, 23)
+        Me.ControlBox = False
         Me.MaximizeBox = False
         Me.Name = "Form9"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
