@@ -168,6 +168,7 @@ Friend Class MSSQLDest
             TReader.Close()
         End If
         If Not DL Is Nothing Then
+            DL.CloseConnection()
             DL = Nothing
         End If
         On Error Resume Next
@@ -355,6 +356,7 @@ ErrHand:
             TReader.Close()
         End If
         If Not DL Is Nothing Then
+            DL.CloseConnection()
             DL = Nothing
         End If
         Label2.ForeColor = Color.Black
