@@ -282,6 +282,7 @@ Friend Class MSSQLSrc
             rdr.Close()
         End If
         If DL IsNot Nothing Then
+            DL.CloseConnection()
             DL = Nothing
         End If
         Label2.ForeColor = System.Drawing.Color.Black
@@ -293,6 +294,13 @@ Friend Class MSSQLSrc
 ' again.
 ErrSub:
         Cursor = System.Windows.Forms.Cursors.Default
+        If rdr IsNot Nothing AndAlso rdr.IsClosed = False Then
+            rdr.Close()
+        End If
+        If DL IsNot Nothing Then
+            DL.CloseConnection()
+            DL = Nothing
+        End If
         MsgBox("Unable to Connect. " & _
                "Choosing the Correct SQL Server version by clicking the Checkbox on Top Right side might help." & vbNewLine & _
                Err.Description, MsgBoxStyle.Critical, "Error")
@@ -438,6 +446,7 @@ ErrSub:
         rdr.Close()
 
         If DL IsNot Nothing Then
+            DL.CloseConnection()
             DL = Nothing
         End If
         Label2.ForeColor = System.Drawing.Color.Black
@@ -451,6 +460,13 @@ ErrSub:
         ' SConn is emptied on failure, and the lists are cleared below, so a failed attempt leaves
         ' no database or table list from the previous server.
         SConn = ""
+        If rdr IsNot Nothing AndAlso rdr.IsClosed = False Then
+            rdr.Close()
+        End If
+        If DL IsNot Nothing Then
+            DL.CloseConnection()
+            DL = Nothing
+        End If
 
         MsgBox("Unable to Connect" & vbNewLine & Err.Description & vbNewLine & vbNewLine & _
         "If you are connecting to SQL Server Express Edition then Please Check SQL Express Edition Check Box and Click Connect Again", MsgBoxStyle.Critical, "Error")
