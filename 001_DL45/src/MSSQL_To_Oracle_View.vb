@@ -407,6 +407,12 @@ Module MSSQL_To_Oracle_View
                 ' Years are turned into months. For example, DATEADD(yy,2,d) becomes
                 ' ADD_MONTHS(d,2*12 ).
                 decoded = "ADD_MONTHS(" + Data + "," + MyArgs + "*12 )"
+            ElseIf Intervalas.ToLower = "week" Or Intervalas.ToLower = "wk" Or Intervalas.ToLower = "ww" Then
+                decoded = Data & " + (" & MyArgs & ")*7 "
+            ElseIf Intervalas.ToLower = "hour" Or Intervalas.ToLower = "hh" Then
+                decoded = Data & " + (" & MyArgs & ")/24 "
+            ElseIf Intervalas.ToLower = "minute" Or Intervalas.ToLower = "mi" Or Intervalas.ToLower = "n" Then
+                decoded = Data & " + (" & MyArgs & ")/1440 "
             Else
                 ' Any other interval becomes plain date arithmetic. A leading minus on the number
                 ' leaves out the " + ", so DATEADD(day,-3,d) becomes "d-3 ".
@@ -472,9 +478,9 @@ Module MSSQL_To_Oracle_View
             ElseIf Intervalas.ToUpper = "DAY" Then
                 Intervalas = "'ddd'"
             ElseIf Intervalas.ToUpper = "WEEK" Then
-                Intervalas = "'w'"
+                Intervalas = "'ww'"
             ElseIf Intervalas.ToUpper = "WEEKDAY" Then
-                Intervalas = "'w'"
+                Intervalas = "'fmDay'"
             End If
 
             ' Intervals that are not in the list are passed through unchanged as the format
@@ -539,9 +545,9 @@ Module MSSQL_To_Oracle_View
             ElseIf Intervalas.ToUpper = "DAY" Then
                 Intervalas = "'dd'"
             ElseIf Intervalas.ToUpper = "WEEK" Then
-                Intervalas = "'w'"
+                Intervalas = "'ww'"
             ElseIf Intervalas.ToUpper = "WEEKDAY" Then
-                Intervalas = "'W'"
+                Intervalas = "'D'"
             End If
 
             decoded = "TO_CHAR(" + Data + "," + Intervalas + ")"
@@ -589,7 +595,7 @@ Module MSSQL_To_Oracle_View
             If IsNumeric(TopValue) Then
                 ' When PERCENT is found, seven more characters are skipped so the word is cut
                 ' along with the number.
-                If InStr(Pos1, Txt.ToUpper, "PERCENT") > 0 Then
+                If InStr(Pos1, Txt.ToUpper, "PERCENT") = Pos1 + 1 Then
                     Pos1 = Pos1 + 7
                 End If
                 ' Mid(Txt, 1, Pos + 6) keeps "SELECT " and drops everything up to Pos1. For
@@ -613,13 +619,13 @@ Module MSSQL_To_Oracle_View
         End If
 
         If Tmp1 > 0 Then
-            If Mid(Txt, Tmp1 + Len(SearchTxt) + 1, 1) = " " And (Mid(Txt, Tmp1 - 1, 1) = " " Or Mid(Txt, Tmp1 - 1, 1) = ",") Then
+            If Mid(Txt, Tmp1 + Len(SearchTxt) + 1, 1) = " " And (Tmp1 = 1 OrElse Mid(Txt, Tmp1 - 1, 1) = " " OrElse Mid(Txt, Tmp1 - 1, 1) = ",") Then
                 Tmp1 = Tmp1
             Else
                 Tmp1 = 0
             End If
         End If
 
-        Return Tmp2
+        Return Tmp1
     End Function
 End Module
