@@ -282,7 +282,7 @@ Partial Module MapValidation
                         'MSSQL
                         If DestDT = "INT" Or DestDT = "FLOAT" Or DestDT = "REAL" Or DestDT = "MONEY" Or _
                             DestDT = "SMALLINT" Or DestDT = "NUMERIC" Or DestDT = "DECIMAL" Or DestDT = "TINYINT" Or _
-                            DestDT = "SMALLMONEY" Or DestDT = "UNIQUEIDENTIFIER" Then
+                            DestDT = "SMALLMONEY" Then
                             ' Accepted numeric targets are listed in two groups. Both branches
                             ' leave the result unchanged, so the split only separates SQL Server
                             ' types from the rest.
