@@ -278,13 +278,13 @@ Module Module1
             Case "Currency" : DT_String = "Currency"
             Case "Date", "DBDate", "DBTime" : DT_String = "DateTime"
             Case "DBTimeStamp" : DT_String = "DateTime"
-            Case "Double", "VarNumeric", "GUID" : DT_String = "Double"
+            Case "Double", "VarNumeric" : DT_String = "Double"
             Case "Integer", "SmallInt", "UnsignedTinyInt", "TinyInt", "UnsignedInt" : DT_String = "Integer"
             Case "Boolean" : DT_String = "Logical"
-            Case "LongVarChar", "LongVarWChar" : DT_String = "Memo"
+            Case "LongVarChar", "LongVarWChar", "GUID" : DT_String = "Memo"
             Case "LongVarBinary" : DT_String = "General"
             Case "Binary", "VarBinary" : DT_String = "General"
-            Case "Single" : DT_String = "Integer" 'Single data type is Not supported in FOxpro, Only Double
+            Case "Single" : DT_String = "Double" 'Single data type is Not supported in FOxpro, Only Double
         End Select
 
         GetFoxDtype = DT_String
@@ -336,7 +336,7 @@ Module Module1
             Case "LongVarBinary", "Image" : DT_String = "LongBLOB"
             Case "Binary" : DT_String = "BLOB"
             Case "VarBinary" : DT_String = "LongBLOB"
-            Case "Single" : DT_String = "Integer"
+            Case "Single" : DT_String = "Float"
             Case "Decimal" : DT_String = "Decimal"
         End Select
 
@@ -681,7 +681,7 @@ ErrPos:
     End Sub
 
     Public Sub ShowDLHelp()
-        ShellExecute(1, "open", "DLHelp.chm", "", My.Application.Info.DirectoryPath, 1)
+        ShellExecute(1, "open", DLHelpFile, "", My.Application.Info.DirectoryPath, 1)
     End Sub
     Public Sub Go_Back_To_Source_Form()
         If IsODBCSrc Then
