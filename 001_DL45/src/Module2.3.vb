@@ -146,7 +146,7 @@ Partial Module Module2
                     End Select
                 ElseIf TOpt = "O" Then
                     Select Case UCase(Trim(GetTgtDatatype(SDCols(Pos).SOrgDtype, SDCols(Pos).GenericDatatype)))
-                        Case "DATE", "DATETIME", "BIT", "DECIMAL", "FLOAT", "IMAGE"
+                        Case "DATE", "DATETIME", "BIT", "FLOAT", "IMAGE"
                             GtWidth = ""
                         Case "INT", "MONEY", "NTEXT", "REAL", "SMALLDATETIME", "SMALLINT", "SMALLMONEY", "TEXT", "BIGINT"
                             GtWidth = ""
@@ -154,7 +154,7 @@ Partial Module Module2
                             GtWidth = ""
                         Case "CHAR", "VARCHAR", "VARBINARY", "NCHAR", "NVARCHAR", "BINARY"
                             GtWidth = "(" & Trim(Str(SDCols(Pos).SWidth)) & ")"
-                        Case "NUMERIC"
+                        Case "DECIMAL", "NUMERIC"
                             If SDCols(Pos).SWidth > 0 Then
                                 GtWidth = "(" & IIf(SDCols(Pos).SWidth > 38, 38, SDCols(Pos).SWidth) & "," & SDCols(Pos).SScale & ")"
                             Else
@@ -189,7 +189,7 @@ Partial Module Module2
                                 Else
                                     ' When this scale is at least the width, only the width is
                                     ' emitted.
-                                    If SDCols(Pos).SScale >= SDCols(Pos).DWidth Then
+                                    If SDCols(Pos).DScale >= SDCols(Pos).DWidth Then
                                         GtWidth = "(" & SDCols(Pos).DWidth & ")"
                                     Else
                                         GtWidth = "(" & SDCols(Pos).DWidth & "," & IIf(SDCols(Pos).DScale > 20, 20, SDCols(Pos).DScale) & ")"
