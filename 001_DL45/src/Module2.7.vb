@@ -28,7 +28,8 @@ Partial Module Module2
 
         Dim FTDr As System.Data.Common.DbDataReader
 
-        Dim tCmd As System.Data.Common.DbCommand
+        Dim tCmd As System.Data.Common.DbCommand = Nothing
+        Dim tConn11 As DLClass = Nothing
 
         Dim FTSql As String
         FTSql = ""
@@ -47,14 +48,16 @@ Partial Module Module2
             SetLogTxt("T", vbCrLf & "Droping referencing Foreign Key constraints")
             Do While FTDr.Read
                 FTSql = " ALTER TABLE `" & FTDr(0) & "`.`" & FTDr(1) & "` DROP FOREIGN KEY `" & FTDr(2) & "`"
-                Dim tConn11 As New DLClass
+                tConn11 = New DLClass
                 ' Each ALTER runs on its own connection because the first one is still busy with
                 ' the open reader over the key list.
                 tConn11.OpenConnection(DConn, DConnType, DDB_Renamed)
                 tCmd = tConn11.GetCommand(FTSql)
                 tCmd.ExecuteNonQuery()
                 tCmd.Dispose()
+                tCmd = Nothing
                 tConn11.CloseConnection()
+                tConn11 = Nothing
             Loop
 
         End If
@@ -66,7 +69,9 @@ Partial Module Module2
 L0:
         ' An error stops the loop, and any keys not yet dropped stay in place.
         SetLogTxt("E", vbCrLf & "Error in dropping Referencing Foreign keys." & vbCrLf & Err.Description)
-        If Not FTDr.IsClosed Then FTDr.Close()
+        If tCmd IsNot Nothing Then tCmd.Dispose()
+        If tConn11 IsNot Nothing Then tConn11.CloseConnection()
+        If FTDr IsNot Nothing AndAlso Not FTDr.IsClosed Then FTDr.Close()
         tConn1.CloseConnection()
 
     End Sub
@@ -85,21 +90,27 @@ L0:
         ' A relationship has one row per column pair, so distinct yields one ALTER per constraint.
         ' szObject is the referencing table.
         FTSql = "select distinct szRelationship,szObject from MsysRelationships where szReferencedObject='" & Replace(TabName, "'", "''") & "'"
-        FTDr = tConn1.GetReader(FTSql)
-        If FTDr.HasRows Then
-            SetLogTxt("T", vbCrLf & "Droping referencing Foreign Key constraints")
-            Do While FTDr.Read
-                FTSql = " ALTER TABLE `" & FTDr.Item(1) & "` DROP CONSTRAINT [" & FTDr.Item(0) & "]"
-                tCmd = tConn1.GetCommand(FTSql)
-                tCmd.ExecuteNonQuery()
-                tCmd.Dispose()
+        Try
+            FTDr = tConn1.GetReader(FTSql)
+            If FTDr.HasRows Then
+                SetLogTxt("T", vbCrLf & "Droping referencing Foreign Key constraints")
+                Do While FTDr.Read
+                    FTSql = " ALTER TABLE `" & FTDr.Item(1) & "` DROP CONSTRAINT [" & FTDr.Item(0) & "]"
+                    tCmd = tConn1.GetCommand(FTSql)
+                    Try
+                        tCmd.ExecuteNonQuery()
+                    Finally
+                        tCmd.Dispose()
+                    End Try
 
-            Loop
+                Loop
 
-        End If
+            End If
 
-        If Not FTDr.IsClosed Then FTDr.Close()
-        tConn1.CloseConnection()
+        Finally
+            If FTDr IsNot Nothing AndAlso Not FTDr.IsClosed Then FTDr.Close()
+            tConn1.CloseConnection()
+        End Try
 
     End Sub
 
@@ -138,17 +149,20 @@ L0:
         Dim tCommand As OleDbCommand
         ' Search datatable's primary key column.
         InList = FWdTab.Select("PK_Table_Name='" & Replace(TabName, "'", "''") & "'")
-        For Each row As DataRow In InList
+        Try
+            For Each row As DataRow In InList
 
-            SetLogTxt("T", vbCrLf & "Droping Referencing Foreign Keys")
+                SetLogTxt("T", vbCrLf & "Droping Referencing Foreign Keys")
 
-            sCommand = "Alter Table " & sBracketStart & row("FK_Table_Name") & sBracketEnd & " Drop CONSTRAINT " & sBracketStart & row("FK_Name") & sBracketEnd
-            tCommand = sourceConnection.CreateCommand()
-            tCommand.CommandText = sCommand
-            tCommand.ExecuteNonQuery()
+                sCommand = "Alter Table " & sBracketStart & row("FK_Table_Name") & sBracketEnd & " Drop CONSTRAINT " & sBracketStart & row("FK_Name") & sBracketEnd
+                tCommand = sourceConnection.CreateCommand()
+                tCommand.CommandText = sCommand
+                tCommand.ExecuteNonQuery()
 
-        Next
-        If sourceConnection IsNot Nothing Then sourceConnection.Close()
+            Next
+        Finally
+            If sourceConnection IsNot Nothing Then sourceConnection.Close()
+        End Try
 
     End Sub
 
