@@ -134,6 +134,7 @@ Module Module5
         'It exists in the Key. Delete the existing value and then insert the new one
         Temp = Left(Temp, Len(Temp) - 2)
         NLoc = InStr(VLoc, Temp, vbCr)  'Find the start of the next variable
+        If NLoc = 0 Then NLoc = Len(Temp) + 1
         ' Left keeps text up to the vbLf, and the old value is dropped up to the next vbCr.
         Temp = Left(Temp, VLoc) & PutVariable & "=" & PutValue & Mid(Temp, NLoc)
 
