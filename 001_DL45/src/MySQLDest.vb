@@ -219,6 +219,12 @@ L0:
             MySQLDBCombo.Items.Clear()
         End If
 
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then
+            dr.Close()
+        End If
+        If cmd IsNot Nothing Then
+            cmd.Dispose()
+        End If
         If Connection.State <> ConnectionState.Closed Then
             Connection.Close()
         End If
