@@ -203,6 +203,8 @@ Friend Class MySQLSrc
                 myCom.CommandText = "show full tables where table_type like 'VIEW'"
             Else
                 MsgBox("Please Check either Show Tables or Show Views Checkbox")
+                myCom.Dispose()
+                ncon1.Dispose()
                 Exit Sub
             End If
 
@@ -236,6 +238,17 @@ Friend Class MySQLSrc
 ErrorHandler:
         MsgBox("Unable to show list of Tables/Views" & vbCrLf & Err.Description, MsgBoxStyle.Critical, "Error")
         ConnectSuccess = False
+        If RS IsNot Nothing Then
+            If RS.IsClosed = False Then
+                RS.Close()
+            End If
+        End If
+        If myCom IsNot Nothing Then
+            myCom.Dispose()
+        End If
+        If ncon1 IsNot Nothing Then
+            ncon1.Dispose()
+        End If
 
         Label2.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
         Label2.Text = "Connection Error"
