@@ -25,6 +25,7 @@ Module Ora_To_MSSQLView
     While IsDeCodeExisting(NewText)
       NVLpos = Mid(NewText, 1, InStr(LCase(NewText), "decode") - 1)
       DeCodeTxt = GetDeCode(NewText, "decode", Pos)
+      If Pos = 0 Then Exit While
       OtherPart = Mid(NewText, Pos + 1)
       ' Each pass splices one converted DECODE between the text before the first "decode" and
       ' everything after Pos.
@@ -121,7 +122,8 @@ Module Ora_To_MSSQLView
     While DeCodePos > 0
       If DeCodePos > 0 Then
         DeCodePosBack = DeCodePos
-        OraDeCode = GetDeCode(Txt, "TO_CHAR", PLSQLAfterDeC)
+        OraDeCode = GetDeCode(Mid(Txt, DeCodePos), "TO_CHAR", PLSQLAfterDeC)
+        PLSQLAfterDeC += DeCodePos - 1
       End If
       If InStr(OraDeCode, "'") > 0 Then
         OraDeCode = ChopOraDateSymbols(OraDeCode)
@@ -149,7 +151,8 @@ Module Ora_To_MSSQLView
     While DeCodePos > 0
       If DeCodePos > 0 Then
         DeCodePosBack = DeCodePos
-        OraDeCode = GetDeCode(Txt, "TO_DATE", PLSQLAfterDeC)
+        OraDeCode = GetDeCode(Mid(Txt, DeCodePos), "TO_DATE", PLSQLAfterDeC)
+        PLSQLAfterDeC += DeCodePos - 1
       End If
       If InStr(OraDeCode, "'") > 0 Then
         OraDeCode = ChopOraDateSymbols(OraDeCode)
@@ -181,9 +184,9 @@ Module Ora_To_MSSQLView
       Dim AfterSecond As String = ""
       FirstSeparPos = InStr(Pos + 1, Txt, "'")
       If FirstSeparPos > 0 Then
-        ' Pos - 2 drops the one character before the opening quote, so "(col,'YYYY')" yields
+        ' The comma and any spaces before the opening quote are dropped, so "(col,'YYYY')" yields
         ' "col)".
-        BeforeFirst = Mid(Txt, 1, Pos - 2)
+        BeforeFirst = Mid(Txt, 1, Pos - 1).TrimEnd().TrimEnd(","c)
         AfterSecond = Mid(Txt, FirstSeparPos + 1, Len(Txt) - 1)
         PomTxt = BeforeFirst + AfterSecond
       End If
