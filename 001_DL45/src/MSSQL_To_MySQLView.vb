@@ -76,7 +76,7 @@ Module MSSQL_To_MySQLView
         MySQLViewTxtArg = Replace(MySQLViewTxtArg, "dbo.", "", , , CompareMethod.Text)
 
         'восстановление всех конвертаций CONVERT в CAST, если они не связаны с типами данных
-        MySQLViewTxtArg = Replace(MySQLViewTxtArg, "c#onvert", "convert")
+        MySQLViewTxtArg = Ora_to_MySQL_View.RestoreHashedName(MySQLViewTxtArg, "c#onvert")
 
         Return MySQLViewTxtArg
     End Function

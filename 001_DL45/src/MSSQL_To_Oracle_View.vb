@@ -84,12 +84,12 @@ Module MSSQL_To_Oracle_View
         ' This removes "dbo." in any case everywhere, string literals included.
         PostTxt = Replace(PostTxt, "dbo.", "", , , CompareMethod.Text)
         ''ToRemove "#", inserted to passed convert(), case() functions
-        PostTxt = Replace(PostTxt, "c#onvert", "convert")
-        PostTxt = Replace(PostTxt, "c#ase", "case")
-        PostTxt = Replace(PostTxt, "t#hen", "then")
-        PostTxt = Replace(PostTxt, "w#hen", "when")
-        PostTxt = Replace(PostTxt, "e#lse", "else")
-        PostTxt = Replace(PostTxt, "e#nd", "end")
+        PostTxt = Ora_to_MySQL_View.RestoreHashedName(PostTxt, "c#onvert")
+        PostTxt = Ora_to_MySQL_View.RestoreHashedName(PostTxt, "c#ase")
+        PostTxt = Ora_to_MySQL_View.RestoreHashedName(PostTxt, "t#hen")
+        PostTxt = Ora_to_MySQL_View.RestoreHashedName(PostTxt, "w#hen")
+        PostTxt = Ora_to_MySQL_View.RestoreHashedName(PostTxt, "e#lse")
+        PostTxt = Ora_to_MySQL_View.RestoreHashedName(PostTxt, "e#nd")
 
 
         'raliavimas CR/LF su RTRIM

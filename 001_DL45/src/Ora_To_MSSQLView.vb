@@ -101,10 +101,10 @@ Module Ora_To_MSSQLView
 
     ' The "#" spellings do not match the searches above. Restoring them any earlier would let
     ' those loops convert them.
-    ResultStr = Replace(ResultStr, "d#ecode", "decode")
-    ResultStr = Replace(ResultStr, "t#o_number", "to_number")
-    ResultStr = Replace(ResultStr, "t#o_char", "to_char")
-    ResultStr = Replace(ResultStr, "t#o_date", "to_date")
+    ResultStr = RestoreHashedName(ResultStr, "d#ecode")
+    ResultStr = RestoreHashedName(ResultStr, "t#o_number")
+    ResultStr = RestoreHashedName(ResultStr, "t#o_char")
+    ResultStr = RestoreHashedName(ResultStr, "t#o_date")
     ResultStr = RemoveOwnName(ResultStr)
     ' Every SYSDATE is replaced, in any case and anywhere in the text.
     ResultStr = Replace(ResultStr, "SYSDATE", "GETDATE()", 1, , CompareMethod.Text)

@@ -21,10 +21,11 @@ Module Ora_to_MySQL_View
         ChangeFuncNameToHash(OraView, "to_date")
 
         ' Each pass replaces the first unquoted decode call with ConvertDecode's output and loops
-        ' until none remains outside literals.
+        ' until none remains outside literals or the first one found has no balanced brackets.
         Do While IsDeCodeExisting(OraView)
             LeftPart = Mid(OraView, 1, InStr(LCase(OraView), "decode") - 1)
             FguresInBrace = GetDeCode(OraView, "decode", EndPos)
+            If EndPos = 0 Then Exit Do
             RightPart = Mid(OraView, EndPos + 1)
             ConvertedView = LeftPart & ConvertDecode(FguresInBrace) & RightPart
             OraView = ConvertedView
@@ -103,10 +104,10 @@ Module Ora_to_MySQL_View
 
         'sysdate
         ConvertedView = Replace(ConvertedView, "SYSDATE", "NOW()", , , vbTextCompare)
-        ConvertedView = Replace(ConvertedView, "d#ecode", "decode")
-        ConvertedView = Replace(ConvertedView, "t#o_number", "to_number")
-        ConvertedView = Replace(ConvertedView, "t#o_char", "to_char")
-        ConvertedView = Replace(ConvertedView, "t#o_date", "to_date")
+        ConvertedView = RestoreHashedName(ConvertedView, "d#ecode")
+        ConvertedView = RestoreHashedName(ConvertedView, "t#o_number")
+        ConvertedView = RestoreHashedName(ConvertedView, "t#o_char")
+        ConvertedView = RestoreHashedName(ConvertedView, "t#o_date")
         ConvertedView = RemoveOwnName(ConvertedView)
         OraToMySQLView = ConvertedView
         ' -----------------------------------------------------------------------------------------------
@@ -127,6 +128,7 @@ Module Ora_to_MySQL_View
         Dim Parts(0) As String
         Dim n As Integer = 0
         Dim j As Integer = 1
+        Dim Depth As Integer = 0
 
         Do Until j > Len(Txt)
             OneChar = Mid(Txt, j, 1)
@@ -141,7 +143,7 @@ Module Ora_to_MySQL_View
                     InQuotes = True
                 End If
             ElseIf OneChar = Delimiter Then
-                If InQuotes Then
+                If InQuotes Or Depth > 0 Then
                     OnePart = OnePart & OneChar
                 Else
                     ' Parts grows by one slot per delimiter; the slot after the last delimiter is
@@ -153,9 +155,9 @@ Module Ora_to_MySQL_View
                 End If
             ElseIf Mid(UCase(Txt), j, 5) = "ROUND" And Not InQuotes Then
                 Dim RoundEnd As Integer = 0
-                ' The whole ROUND call, up to its matching brace, becomes one part so the commas
-                ' between its arguments are not split on.
-                OnePart = "ROUND" & GetDeCode(Mid(Txt, j), "round", RoundEnd) & ")"
+                ' The whole ROUND call, up to its matching brace, is added to the current part so
+                ' the commas between its arguments are not split on.
+                OnePart = OnePart & "ROUND" & GetDeCode(Mid(Txt, j), "round", RoundEnd)
                 If RoundEnd > 0 Then
                     ' RoundEnd counts from j, so j + RoundEnd - 1 is the closing brace in Txt and
                     ' the step below moves past it. With no closing brace, scanning stops.
@@ -163,6 +165,12 @@ Module Ora_to_MySQL_View
                 Else
                     j = Len(Txt)
                 End If
+            ElseIf OneChar = "(" And Not InQuotes Then
+                Depth = Depth + 1
+                OnePart = OnePart & OneChar
+            ElseIf OneChar = ")" And Not InQuotes Then
+                Depth = Depth - 1
+                OnePart = OnePart & OneChar
             Else
                 OnePart = OnePart & OneChar
             End If
@@ -171,7 +179,7 @@ Module Ora_to_MySQL_View
 
         ' A part that is only the closing brace of the list is not stored.
         If OnePart.Length > 0 And OnePart <> ")" Then
-            If Mid(OnePart, Len(OnePart), 1) = ")" Then OnePart = Mid(OnePart, 1, Len(OnePart) - 1)
+            If Depth < 0 And Mid(OnePart, Len(OnePart), 1) = ")" Then OnePart = Mid(OnePart, 1, Len(OnePart) - 1)
             Parts(n) = OnePart
         End If
         MySplit = Parts
@@ -263,11 +271,24 @@ Module Ora_to_MySQL_View
             ReDim Preserve ExprBtwnBrace(i)
             LeftArr(i) = Mid(Txt, 1, InStr(LCase(Txt), "decode") - 1)
             ExprArr(i) = GetDeCode(Txt, "decode", p(i))
+            If p(i) = 0 And i > 0 Then
+                ReDim Preserve ExprArr(i - 1)
+                Exit Do
+            End If
             RightArr(i) = Mid(Txt, p(i) + 1)
             Txt = LeftArr(i) & ExprArr(i) & RightArr(i)
             i = i + 1
             ReDim Preserve LeftArr(i)
         Loop
+
+        ' Only a chain of calls each nested in the one before is folded here; a call beside
+        ' another stays as decode text for the caller's next pass.
+        For i = 1 To UBound(ExprArr)
+            If InStr(LCase(ExprArr(i - 1)), LCase("decode" & ExprArr(i))) = 0 Then
+                ReDim Preserve ExprArr(i - 1)
+                Exit For
+            End If
+        Next
 
         Dim ExpArr(UBound(ExprArr)) As String  ' reverse array of decodes
 
@@ -334,12 +355,12 @@ Module Ora_to_MySQL_View
         If Mid(Txt, 1, 1) = "(" Then
             Txt = Mid(Txt, 2, Len(Txt))
         End If
-        If Mid(Txt, Len(Txt) - 1, 1) = ")" Then
+        If Mid(Txt, Len(Txt), 1) = ")" Then
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
         Dim ParamArr() As String ' prints parts of sub
-        ' MySplit cuts a trailing ")" from the last part, so the closing brace still on Txt does
-        ' not end up in the last value.
+        ' The closing brace of the list is cut above, so MySplit keeps a balanced trailing ")"
+        ' in the last value.
         ParamArr = MySplit(Txt, ",")
 
         ' Check what argument will be ELSE 
@@ -400,7 +421,7 @@ Module Ora_to_MySQL_View
 
                     T1 = Mid(Txt, 1, position - 1)
                     T2 = Mid(Txt, position + Len(FuncName), Len(Txt))
-                    S = Mid(FuncName, 1, 1) & "#" & Mid(FuncName, 2, Len(FuncName))
+                    S = Mid(Txt, position, 1) & "#" & Mid(Txt, position + 1, Len(FuncName) - 1)
                     Txt = T1 & S & T2
 
                 End If
@@ -454,7 +475,7 @@ Module Ora_to_MySQL_View
             End If
             ' If an operator MM then convert to mysql dateformat
             If InStr(TxtC2D, "'") > 0 Then
-                TxtC2D = ConvertDateSymbolsOra2MySQL(TxtC2D)
+                TxtC2D = Mid(TxtC2D, 1, InStr(TxtC2D, "'") - 1) & ConvertDateSymbolsOra2MySQL(Mid(TxtC2D, InStr(TxtC2D, "'")))
                 TxtC2D = "DATE_FORMAT" & TxtC2D
                 Dim Txt1 As String = ""
                 Dim Txt2 As String = ""
@@ -483,7 +504,7 @@ Module Ora_to_MySQL_View
             End If
             ' If an operator MM then convert to mysql dateformat
             If InStr(TxtC2D, "'") > 0 Then
-                TxtC2D = ConvertDateSymbolsOra2MySQL(TxtC2D)
+                TxtC2D = Mid(TxtC2D, 1, InStr(TxtC2D, "'") - 1) & ConvertDateSymbolsOra2MySQL(Mid(TxtC2D, InStr(TxtC2D, "'")))
                 TxtC2D = "STR_TO#_DATE" & TxtC2D  ' STR_TO_DATE replaced to STR_TO#_DATE due to Replace(Txt,...)
                 ' below , where "STR_TO_DATE" contains "to_date"
                 Dim Txt1 As String = ""
@@ -503,7 +524,7 @@ Module Ora_to_MySQL_View
 
     Public Function ConvertDateSymbolsOra2MySQL(ByVal FunTxt As String) As String
         ' Order matters: "yyyy" must come before "yy" and "HH24" before "HH", or they would become
-        ' "%y%y" and "%H24". Matching is case-sensitive, so mixed case such as "Mon" is not
+        ' "%y%y" and "%h24". Matching is case-sensitive, so mixed case such as "Mon" is not
         ' converted.
         FunTxt = Replace(FunTxt, "dd", "%d")
         FunTxt = Replace(FunTxt, "DD", "%d")
@@ -517,9 +538,11 @@ Module Ora_to_MySQL_View
         FunTxt = Replace(FunTxt, "YY", "%y")
         FunTxt = Replace(FunTxt, "RR", "%y")
         FunTxt = Replace(FunTxt, "rr", "%y")
+        FunTxt = Replace(FunTxt, "HH12", "%h")
+        FunTxt = Replace(FunTxt, "hh12", "%h")
         FunTxt = Replace(FunTxt, "HH24", "%H")
         FunTxt = Replace(FunTxt, "hh24", "%H")
-        FunTxt = Replace(FunTxt, "HH", "%H")
+        FunTxt = Replace(FunTxt, "HH", "%h")
         FunTxt = Replace(FunTxt, "hh", "%h")
         FunTxt = Replace(FunTxt, "mi", "%i")
         FunTxt = Replace(FunTxt, "MI", "%i")
@@ -563,5 +586,15 @@ Module Ora_to_MySQL_View
             End If
         End If
         RemoveOwnName = result
+    End Function
+
+    ' Removes the "#" after the first letter of each marked name, keeping the letters' case.
+    Public Function RestoreHashedName(ByVal Txt As String, ByVal HashedName As String) As String
+        Dim p As Integer = InStr(1, Txt, HashedName, vbTextCompare)
+        Do While p > 0
+            Txt = Mid(Txt, 1, p) & Mid(Txt, p + 2)
+            p = InStr(p + 1, Txt, HashedName, vbTextCompare)
+        Loop
+        RestoreHashedName = Txt
     End Function
 End Module

@@ -73,10 +73,10 @@ Module mysql_to_mssql_view
 
         NewFKTxt = RemoveJoinCommasForMSSQL(NewFKTxt)
 
-        ' Restores only the exact lowercase spelling "c#onvert", since the compare is binary. It
+        ' Restores "c#onvert" in any case, keeping the letters' case. It
         ' must stay the last pass, because "c#onvert(" is not matched by the CONVERT( search in
         ' Convert2Cast.
-        NewFKTxt = Replace(NewFKTxt, "c#onvert", "convert", 1, -1, CompareMethod.Binary)
+        NewFKTxt = Ora_to_MySQL_View.RestoreHashedName(NewFKTxt, "c#onvert")
         Return NewFKTxt
     End Function
 

@@ -110,7 +110,7 @@ Module mysql_to_oracle_view
         sConvertedTxt = RemoveMySQLLimit(sConvertedTxt)
         sConvertedTxt = RemoveJoinCommas(sConvertedTxt)
         ' Runs after all other passes, turning "c#onvert" back into "convert".
-        sConvertedTxt = Replace(sConvertedTxt, "c#onvert", "convert")
+        sConvertedTxt = RestoreHashedName(sConvertedTxt, "c#onvert")
 
         Return sConvertedTxt
 
