@@ -3,6 +3,10 @@ Public Class PostGSrc
     Dim Isinitializing As Boolean
     Private TempSConn As String = ""
     Private pos As Point
+
+    Friend Shared Function QuoteConnValue(ByVal value As String) As String
+        Return """" & value.Replace("""", """""") & """"
+    End Function
     Public Sub New()
         Isinitializing = True
         InitializeComponent()
@@ -72,9 +76,9 @@ Public Class PostGSrc
             ' Option1 is the "Windows" choice and uses integrated security with no password.
             ' Option2 is the "Server" choice and sends PassTbox.
             If Option1.Checked = True Then
-                SConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & UserTBox.Text & ";Integrated Security=true;" & ";Timeout=" & connTimeout & ";CommandTimeout=" & connTimeout & SslStr
+                SConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & QuoteConnValue(UserTBox.Text) & ";Integrated Security=true;" & ";Timeout=" & connTimeout & ";CommandTimeout=" & connTimeout & SslStr
             ElseIf Option2.Checked = True Then
-                SConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & UserTBox.Text & ";Password=" & PassTbox.Text & ";" & ";Timeout=" & connTimeout & ";CommandTimeout=" & connTimeout & SslStr
+                SConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & QuoteConnValue(UserTBox.Text) & ";Password=" & QuoteConnValue(PassTbox.Text) & ";" & ";Timeout=" & connTimeout & ";CommandTimeout=" & connTimeout & SslStr
             End If
             Try
                 ' SConn has no Database, so the database list is read through the postgres
@@ -92,6 +96,7 @@ Public Class PostGSrc
                 Label2.Text = "Connected Successfully"
                 Label2.ForeColor = Color.ForestGreen
             Catch ex As Exception
+                PGconn.Close()
                 Label2.Text = "Error in connecting"
                 Label2.ForeColor = Color.Red
                 PostGDBCombo.Items.Clear()
@@ -116,8 +121,8 @@ Public Class PostGSrc
         ' Rebuilt from SConn on every call, so a reconnect or an SSL change carries into the table
         ' list.
         TempSConn = SConn & ";Database=" & PostGDBCombo.Text
+        Dim PGconn As New Npgsql.NpgsqlConnection
         Try
-            Dim PGconn As New Npgsql.NpgsqlConnection
             PGconn.ConnectionString = TempSConn
             PGconn.Open()
             Dim PGCMD As String = ""
@@ -133,6 +138,7 @@ Public Class PostGSrc
                 ' The table list was already cleared above, so it stays empty until a box is
                 ' checked again.
                 MsgBox("Please select either Show Tables or Show Views or both")
+                PGconn.Dispose()
                 Exit Sub
             End If
             Dim GetPGTables As New Npgsql.NpgsqlCommand(PGCMD, PGconn)
@@ -142,6 +148,9 @@ Public Class PostGSrc
             PostGSrcTables.Items.Clear()
             If GetPGTablesRs.HasRows = False Then
                 MsgBox("No Tables / Views found in the selected database")
+                GetPGTablesRs.Close()
+                GetPGTables.Dispose()
+                PGconn.Dispose()
                 Exit Sub
             End If
             Do While GetPGTablesRs.Read = True
@@ -158,6 +167,7 @@ Public Class PostGSrc
             Label2.ForeColor = Color.ForestGreen
             Label2.Text = "Connected Successfully"
         Catch ex As Exception
+            PGconn.Dispose()
             MsgBox("Error in listing tables" & vbNewLine & vbNewLine & ex.Message)
             Label2.ForeColor = Color.Red
             Label2.Text = "Connection Error"
