@@ -67,9 +67,9 @@ Public Class PostgreSQLDest
             End If
             ' Windows authentication sends Integrated Security and leaves out the password.
             If Option1.Checked = True Then
-                DConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & UserTBox.Text & ";Integrated Security=true;;Timeout=" & ConnTimeOut & ";CommandTimeout=" & ConnTimeOut & ssl
+                DConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & PostGSrc.QuoteConnValue(UserTBox.Text) & ";Integrated Security=true;;Timeout=" & ConnTimeOut & ";CommandTimeout=" & ConnTimeOut & ssl
             ElseIf Option2.Checked = True Then
-                DConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & UserTBox.Text & ";Password=" & PassTbox.Text & ";;Timeout=" & ConnTimeOut & ";CommandTimeout=" & ConnTimeOut & ssl
+                DConn = "Host=" & SrvTBox.Text & ";Port=" & PortTBox.Text & ";User Id=" & PostGSrc.QuoteConnValue(UserTBox.Text) & ";Password=" & PostGSrc.QuoteConnValue(PassTbox.Text) & ";;Timeout=" & ConnTimeOut & ";CommandTimeout=" & ConnTimeOut & ssl
             End If
 
             Try
@@ -98,6 +98,8 @@ Public Class PostgreSQLDest
                 PostGDBCombo.Text = ""
                 MsgBox("Error in connecting to PostgreSQL" & vbCrLf & vbCrLf & ex.Message)
 
+            Finally
+                connection.Dispose()
             End Try
         Catch ex As Exception
             Label2.Text = "Error in connecting"
