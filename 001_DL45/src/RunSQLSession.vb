@@ -94,7 +94,7 @@ Friend Module RunSQLSession
 
             Dim Status As Boolean
             Dim CreateTabStatus As Boolean
-            Dim InsRowStatus As Boolean
+            Dim InsRowStatus As Boolean = False
             Dim DelRowsStatus As Boolean
 
             ' CREATEDROP creates only after the DROP was written. DELETE inserts into the existing
@@ -671,6 +671,7 @@ L0:
         ErCnt = 0
         Do While DR.Read()
 
+            ErCnt = ErCnt + 1
             ImpRowCheck = True
             FldValue = InsStatement
 
@@ -828,7 +829,7 @@ L13:
         Else
             SetLogTxtSQL("E", vbCrLf & "Aborting Loading Rows for Table :" & STabs(Pos).TableName & " As Errors Exceeded 50 Allowed")
 
-            If Not DR.IsClosed Then DR.Close()
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
 
             If Not SDClass Is Nothing Then
                 SDClass.CloseConnection()
@@ -1116,7 +1117,7 @@ L13:
         Else
             SetLogTxtSQL("E", vbCrLf & "Aborting Generation of Rows for Table :" & STabs(Pos).TableName & " As Errors Exceeded 50 Allowed")
 
-            If Not DR.IsClosed Then DR.Close()
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
 
             If Not SDClass Is Nothing Then
                 SDClass.CloseConnection()
