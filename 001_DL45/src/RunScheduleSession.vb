@@ -380,6 +380,7 @@ errhand:
             Next
         End If
         RSRdr.Close()
+        RSClass.CloseConnection()
 
         If SDB = "TEXTPOLL" Then
             LoadSTabsWithFnames(SesCode)
@@ -465,8 +466,10 @@ errhand:
                     FileName = IIf(IsDBNull(RSRdr("FileName")), "", RSRdr("FileName"))
                     SFormat = RSRdr("SFormat")
                     STabs(I).DelimChar = SFormat
-                    STabs(I).TextQualifier = RSRdr("TextQ")
-                    If RSRdr("TextQ") = "DQ" Then
+                    STabs(I).TextQualifier = IIf(IsDBNull(RSRdr("TextQ")), "", RSRdr("TextQ"))
+                    If IsDBNull(RSRdr("TextQ")) Then
+                        TextQ = ""
+                    ElseIf RSRdr("TextQ") = "DQ" Then
                         TextQ = Chr(34)
                     ElseIf RSRdr("TextQ") = "'" Then
                         TextQ = "'"
