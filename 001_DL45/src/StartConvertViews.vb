@@ -45,7 +45,7 @@ Partial Class StartConvertViews
 
         ' Enabled before the run so the user can stop it and so FormClosing treats the form as
         ' busy. StartViewsConversion runs on the UI thread and returns only when all views are
-        ' processed.
+        ' processed or a confirmed Cancel stops it before the next view.
         CNCLButt.Enabled = True
         StartViewsConversion()
 
@@ -116,6 +116,11 @@ Partial Class StartConvertViews
         ' relies on.
         For jCtr As Integer = 0 To UBound(STabs)
 
+            ' Lets a pending Cancel click be handled, then stops before the next view if it was
+            ' confirmed.
+            My.Application.DoEvents()
+            If CancelSession = True Then GoTo CloseAll
+
             'Reading DDL of the View
             STSql = "select object_definition(object_id),name from sys.objects where type='v' and lower(name)=lower('" & Replace(STabs(jCtr).TableName, "'", "''") & "')"
             MR = SLoadEx.GetReader(STSql)
@@ -125,6 +130,7 @@ Partial Class StartConvertViews
             ' that fail for any other reason are logged once and never retried.
             ViewSuccesful(jCtr) = True
             SrcView = MR(0).ToString()
+            MR.Close()
 
             If DDB_Renamed = "MySQL" Then
 
@@ -227,6 +233,9 @@ Partial Class StartConvertViews
         For nCtr As Integer = 0 To UBound(STabs)
             If ViewSuccesful(nCtr) = False Then
 
+                My.Application.DoEvents()
+                If CancelSession = True Then GoTo CloseAll
+
                 STSql = "select object_definition(object_id),name from sys.objects where type='v' and lower(name)=lower('" & Replace(STabs(nCtr).TableName, "'", "''") & "')"
                 MR = SLoadEx.GetReader(STSql)
                 MR.Read()
@@ -234,6 +243,7 @@ Partial Class StartConvertViews
                 ' SrcView holds only the last view of the first pass, so the definition is read
                 ' again from the source.
                 SrcView = MR(0).ToString()
+                MR.Close()
 
                 If DDB_Renamed = "MySQL" Then
 
@@ -286,7 +296,7 @@ Partial Class StartConvertViews
                         cDbCmd.ExecuteNonQuery()
                         SetViewsLogTxt("T", vbCrLf & "View " & STabs(nCtr).TableName & " Created Successfully")
                     Catch ex As Exception
-                        ShowErrMessage(ex.Message, SrcView, TgtView, False)
+                        ShowErrMessage(ex.Message, SrcView, TgtView, True)
                     End Try
                     cDbCmd.Dispose()
 
@@ -329,6 +339,9 @@ CloseAll:
 
         For jCtr As Integer = 0 To UBound(STabs)
 
+            My.Application.DoEvents()
+            If CancelSession = True Then GoTo CloseAll
+
             'Reading DDL of the View
             STSql = "select text from all_views where lower(view_name)=lower('" & Replace(STabs(jCtr).TableName, "'", "''") & "') and lower(owner)=lower('" & Replace(STabs(jCtr).OwnName, "'", "''") & "')"
             MR = SLoadEx.GetReader(STSql)
@@ -339,6 +352,7 @@ CloseAll:
             ' choice and the view name are built here. The name is used as stored in STabs,
             ' without the owner.
             SrcView = IIf(OverWriteChkBox.Checked, "CREATE OR REPLACE VIEW ", "CREATE VIEW ") & STabs(jCtr).TableName & " AS " & MR(0).ToString()
+            MR.Close()
 
             If DDB_Renamed = "MySQL" Then
 
@@ -427,12 +441,16 @@ CloseAll:
 
             If ViewSuccesful(nCtr) = False Then
 
+                My.Application.DoEvents()
+                If CancelSession = True Then GoTo CloseAll
+
                 'Reading DDL of the View
                 STSql = "select text from all_views where lower(view_name)=lower('" & Replace(STabs(nCtr).TableName, "'", "''") & "') and lower(owner)=lower('" & Replace(STabs(nCtr).OwnName, "'", "''") & "')"
                 MR = SLoadEx.GetReader(STSql)
                 MR.Read()
 
                 SrcView = IIf(OverWriteChkBox.Checked, "CREATE OR REPLACE VIEW ", "CREATE VIEW ") & STabs(nCtr).TableName & " AS " & MR(0).ToString()
+                MR.Close()
 
                 If DDB_Renamed = "MySQL" Then
 
@@ -525,6 +543,9 @@ CloseAll:
         SLoadEx.OpenConnection(SConn, SConnType, "")
 
         For jCtr As Integer = 0 To UBound(STabs)
+
+            My.Application.DoEvents()
+            If CancelSession = True Then GoTo CloseAll
 
             'Reading DDL of the View
             STSql = "SHOW CREATE VIEW `" & Replace(STabs(jCtr).TableName, "`", "``") & "`"
@@ -637,6 +658,9 @@ CloseAll:
 
             If ViewSuccesful(nCtr) = False Then
 
+                My.Application.DoEvents()
+                If CancelSession = True Then GoTo CloseAll
+
                 'Reading DDL of the View
                 STSql = "SHOW CREATE VIEW `" & Replace(STabs(nCtr).TableName, "`", "``") & "`"
                 MR = SLoadEx.GetReader(STSql)
@@ -702,7 +726,7 @@ CloseAll:
                         cDbCmd.ExecuteNonQuery()
                         SetViewsLogTxt("T", vbCrLf & "View " & STabs(nCtr).TableName & " Created Successfully")
                     Catch ex As Exception
-                        ShowErrMessage(ex.Message, SrcView, TgtView, False)
+                        ShowErrMessage(ex.Message, SrcView, TgtView, True)
                     End Try
                     cDbCmd.Dispose()
 
