@@ -315,7 +315,7 @@ Module UPSERT
             If UCase(PMType(FldName)) = "BIT" Or UCase(PMType(FldName)) = "BOOLEAN" Then
                 pX2.DbType = DbType.Boolean
             ElseIf UCase(PMType(FldName)) = "IMAGE" Then  ' use a seciify type
-                pX2.DbType = DbType.Decimal  ' should be a blob
+                pX2.DbType = DbType.Binary  ' blob
             End If
             DChkCmd.Parameters.Add(pX1)
             DUpdCmd.Parameters.Add(pX2)
@@ -394,7 +394,7 @@ Module UPSERT
                             End If
                         End If
                     Case Else
-                        Col2Val = SrcCnt.Item(STabs(Pos).SCName2)    ' else it will be string
+                        Col2Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName2)), "NULL", SrcCnt.Item(STabs(Pos).SCName2))    ' else it will be string
                 End Select
             End If
             If Len(STabs(Pos).SCName3) > 0 Then
@@ -421,7 +421,7 @@ Module UPSERT
                             End If
                         End If
                     Case Else
-                        Col3Val = SrcCnt.Item(STabs(Pos).SCName3)    ' else it will be string
+                        Col3Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName3)), "NULL", SrcCnt.Item(STabs(Pos).SCName3))    ' else it will be string
                 End Select
             End If
             If Len(STabs(Pos).SCName4) > 0 Then
@@ -448,7 +448,7 @@ Module UPSERT
                             End If
                         End If
                     Case Else
-                        Col4Val = SrcCnt.Item(STabs(Pos).SCName4)    ' else it will be string
+                        Col4Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName4)), "NULL", SrcCnt.Item(STabs(Pos).SCName4))    ' else it will be string
                 End Select
             End If
 
@@ -608,8 +608,8 @@ Module UPSERT
                                     DChkCmd.Parameters.Item(FldName).Value = SrcCnt.GetInt64(FldName)
                                     DUpdCmd.Parameters.Item(FldName).Value = SrcCnt.GetInt64(FldName)
                                 Else
-                                    DChkCmd.Parameters.Item(FldName).Value = Nothing
-                                    DUpdCmd.Parameters.Item(FldName).Value = Nothing
+                                    DChkCmd.Parameters.Item(FldName).Value = DBNull.Value
+                                    DUpdCmd.Parameters.Item(FldName).Value = DBNull.Value
                                 End If
                             Else
                                 If SrcCnt.GetFieldType(FldName).FullName = "System.Byte[]" Then
@@ -622,6 +622,9 @@ Module UPSERT
                                             DChkCmd.Parameters.Item(FldName).Value = SrcCnt.Item(FldName)
                                             DUpdCmd.Parameters.Item(FldName).Value = SrcCnt.Item(FldName)
                                         End If
+                                    Else
+                                        DChkCmd.Parameters.Item(FldName).Value = DBNull.Value
+                                        DUpdCmd.Parameters.Item(FldName).Value = DBNull.Value
                                     End If
                                 Else
                                     DChkCmd.Parameters.Item(FldName).Value = SrcCnt.Item(FldName)
@@ -715,6 +718,8 @@ Module UPSERT
 
         End If
 
+        If Not SrcCnt Is Nothing AndAlso Not SrcCnt.IsClosed Then SrcCnt.Close()
+        If Not SrcTabDC Is Nothing Then SrcTabDC.CloseConnection()
         If Not DBCnt Is Nothing Then DBCnt.CloseConnection()
         If Not SrcCnRs Is Nothing Then SrcCnRs.CloseConnection()
         SetLogTxt("T", vbCrLf & Str(RowCount) & " Rows Processed. " & UpdateCount & IIf(UCase(STabs(Pos).LoadOpt) = "UPSERT", " Rows Updated. ", " Rows Skipped. ") & SkipCount & IIf(UCase(STabs(Pos).LoadOpt) = "UPSERT" And UCase(STabs(Pos).JustUpdate) = "Y", " Rows Not Found.", " Rows Inserted."))
@@ -735,6 +740,10 @@ L40:
         ErrCount = ErrCount + 1
         If ErrCount >= STabs(Pos).ErrAllowed Then
             SetLogTxt("E", vbCrLf & "Aborting Loading Rows for Table :" & STabs(Pos).TableName & " As Errors Exceeded " & STabs(Pos).ErrAllowed & " Allowed")
+            If Not Icmd Is Nothing Then Icmd.CommandText = Replace(Icmd.CommandText, "] ON", "] OFF")
+            CloseQuietly(RecExists, DBCnt)
+            CloseQuietly(SrcCnt, SrcCnRs)
+            CloseQuietly(Nothing, SrcTabDC, Icmd)
         Else
             Resume Next
         End If
@@ -1010,7 +1019,7 @@ L40:
                             End If
                         End If
                     Case Else
-                        Col2Val = DBCount.Item(STabs(Pos).DCName2)    ' else it will be string
+                        Col2Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName2)), "NULL", DBCount.Item(STabs(Pos).DCName2))    ' else it will be string
                 End Select
             End If
             If Len(STabs(Pos).DCName3) > 0 Then
@@ -1037,7 +1046,7 @@ L40:
                             End If
                         End If
                     Case Else
-                        Col3Val = DBCount.Item(STabs(Pos).DCName3)    ' else it will be string
+                        Col3Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName3)), "NULL", DBCount.Item(STabs(Pos).DCName3))    ' else it will be string
                 End Select
             End If
             If Len(STabs(Pos).DCName4) > 0 Then
@@ -1064,10 +1073,14 @@ L40:
                             End If
                         End If
                     Case Else
-                        Col4Val = DBCount.Item(STabs(Pos).DCName4)    ' else it will be string
+                        Col4Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName4)), "NULL", DBCount.Item(STabs(Pos).DCName4))    ' else it will be string
                 End Select
             End If
             CountSQL = ""
+            Col1CName = STabs(Pos).SCName1
+            Col2CName = STabs(Pos).SCName2
+            Col3CName = STabs(Pos).SCName3
+            Col4CName = STabs(Pos).SCName4
             If Len(STabs(Pos).SCName4) > 0 Then
                 If SDB = "ACCESS" Then
                     CountSQL = "select count(*) from [" & STabs(Pos).TableName & "] WHERE [" & Col1CName & "]=" & Col1Val & " AND [" & Col2CName & "]=" & Col2Val & " AND [" & Col3CName & "]=" & Col3Val & " AND [" & Col4CName & "]=" & Col4Val
@@ -1166,6 +1179,10 @@ L40:
             RecExists = SrcCnRs.GetReader(CountSQL)
             RecExists.Read()
             RowsProcessed = RowsProcessed + 1
+            Col1CName = STabs(Pos).DCName1
+            Col2CName = STabs(Pos).DCName2
+            Col3CName = STabs(Pos).DCName3
+            Col4CName = STabs(Pos).DCName4
             If (RecExists.Item(0) = 0) Then  ' Means the Row Not Exists in source table ( but there in dest table) so delete 
                 If Len(STabs(Pos).DCName4) > 0 Then
                     If DDB_Renamed = "ACCESS" Then
@@ -1308,13 +1325,16 @@ L40:
         ErrCount = ErrCount + 1
         If ErrCount >= STabs(Pos).ErrAllowed Then
             SetLogTxt("E", vbCrLf & "Aborting Loading Rows for Table :" & STabs(Pos).TableName & " As Errors Exceeded " & STabs(Pos).ErrAllowed & " Allowed")
+            CloseQuietly(RecExists, SrcCnRs)
+            CloseQuietly(DBCount, SrcTabDC)
+            CloseQuietly(Nothing, DBCnt)
         Else
             Resume Next
         End If
     End Sub
     Public Function removeIdCol(txt As String, col1 As String) As String
         Dim i1, i2 As Integer
-        i1 = InStr(txt.ToUpper, UCase(col1))
+        i1 = InStr(txt.ToUpper, "[" & UCase(col1) & "]=")
         If i1 > 0 Then
             i2 = 0
             For i = i1 To Len(txt)
@@ -1326,7 +1346,7 @@ L40:
                     Exit For
                 End If
             Next
-            txt = Mid(txt, 1, i1 - 2) & Mid(txt, i2 + 1, Len(txt))
+            txt = Mid(txt, 1, i1 - 1) & Mid(txt, i2 + 1, Len(txt))
             i1 = InStr(txt.ToUpper, "WHERE")
             If i1 > 0 Then
                 For i = i1 - 1 To 1 Step -1
@@ -1343,4 +1363,18 @@ L40:
         End If
         Return txt
     End Function
+    Private Sub CloseQuietly(Rdr As DbDataReader, Cn As DLClass, Optional Cmd As DbCommand = Nothing)
+        Try
+            If Not Cmd Is Nothing Then Cmd.ExecuteNonQuery()
+        Catch
+        End Try
+        Try
+            If Not Rdr Is Nothing AndAlso Not Rdr.IsClosed Then Rdr.Close()
+        Catch
+        End Try
+        Try
+            If Not Cn Is Nothing Then Cn.CloseConnection()
+        Catch
+        End Try
+    End Sub
 End Module
