@@ -62,6 +62,7 @@ Friend Class ViewTables
         Next
 
         DL.CloseConnection()
+        DL = Nothing
 
         'Make entries in Srcdcols continuous
 
@@ -100,6 +101,10 @@ Friend Class ViewTables
         Exit Sub
 
 err_Renamed:
+        If Not Reader Is Nothing Then Reader.Close()
+        If Not DV Is Nothing Then DV.CloseConnection()
+        If Not dbcommand Is Nothing Then dbcommand.Dispose()
+        If Not DL Is Nothing Then DL.CloseConnection()
         MsgBox("Error in deleting tables from Session" & vbCrLf & Err.Description)
     End Sub
 
@@ -137,6 +142,8 @@ err_Renamed:
         Exit Sub
 
 err_Handler:
+        If Not Reader2 Is Nothing Then Reader2.Close()
+        If Not dv2 Is Nothing Then dv2.CloseConnection()
 
         MsgBox("Error getting tables in the selected Session" & vbCrLf & Err().Description, MsgBoxStyle.Critical, "Error")
     End Sub
