@@ -21,6 +21,7 @@ Public Class clsMenuRenderer
         MyBase.OnRenderToolStripBackground(e)
         Dim bg As New LinearGradientBrush(e.AffectedBounds, Color.DarkSlateGray, Color.LightGray, LinearGradientMode.Horizontal)
         e.Graphics.FillRectangle(bg, e.AffectedBounds)
+        bg.Dispose()
     End Sub
 
     Protected Overrides Sub OnRenderImageMargin(e As ToolStripRenderEventArgs)
@@ -48,6 +49,11 @@ Public Class clsMenuRenderer
         e.Graphics.FillRectangle(mBrush, BorderRect)
         e.Graphics.FillRectangle(WhiteBrush, WhiteRect)
         e.Graphics.DrawRectangle(MenuBorder, border)
+        mBackground.Dispose()
+        mBrush.Dispose()
+        WhiteBrush.Dispose()
+        submenuBG.Dispose()
+        MenuBorder.Dispose()
 
     End Sub
 
@@ -65,6 +71,8 @@ Public Class clsMenuRenderer
             e.Graphics.FillRectangle(borderBrush, CheckOuterRect)
             e.Graphics.FillRectangle(bgBrush, CheckInnerRect)
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
+            borderBrush.Dispose()
+            bgBrush.Dispose()
         Else
             Dim outerRect As New Rectangle(3, 1, 20, 20)
             Dim rect1 As New Rectangle(4, 2, 18, 18)
@@ -74,6 +82,8 @@ Public Class clsMenuRenderer
             e.Graphics.FillRectangle(mBorderBrush, outerRect)
             e.Graphics.FillRectangle(bgBrush, rect1)
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
+            mBorderBrush.Dispose()
+            bgBrush.Dispose()
         End If
 
     End Sub
@@ -89,6 +99,8 @@ Public Class clsMenuRenderer
 
         e.Graphics.FillRectangle(mBorderBrush, BorderRect)
         e.Graphics.FillRectangle(WhiteBrush, WhiteRect)
+        mBorderBrush.Dispose()
+        WhiteBrush.Dispose()
     End Sub
 
     Protected Overrides Sub OnRenderArrow(e As ToolStripArrowRenderEventArgs)
@@ -113,6 +125,8 @@ Public Class clsMenuRenderer
                 ' on every side.
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, clsColors.clrToolstripBtn_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, Color.White)
+                bg.Dispose()
+                SelectedBorderBrush.Dispose()
 
                 e.Item.ForeColor = Color.White
 
@@ -124,6 +138,8 @@ Public Class clsMenuRenderer
 
                 e.Graphics.FillRectangle(bg, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 6, clsColors.clrSelectedBG_Border)
+                bg.Dispose()
+                SelectedBorderBrush.Dispose()
 
                 e.Item.ForeColor = Color.Black
 
@@ -140,14 +156,16 @@ Public Class clsMenuRenderer
                 e.Graphics.FillRectangle(bg, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, clsColors.clrSelectedBG_Drop_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, Color.White)
+                bg.Dispose()
+                SelectedBorderBrush.Dispose()
 
                 e.Item.ForeColor = Color.White
             End If
         End If
 
-        ' This check does not test Enabled, and it runs last. Any selected item is filled with
-        ' LightSteelBlue over whatever was painted above.
-        If e.Item.Selected Then
+        ' This check runs last and only for disabled items, which get no styling above. A selected
+        ' disabled item is filled with LightSteelBlue.
+        If Not e.Item.Enabled AndAlso e.Item.Selected Then
             Dim itemRect As New Rectangle(Point.Empty, e.Item.Size)
             e.Graphics.FillRectangle(Brushes.LightSteelBlue, itemRect)
             e.Graphics.DrawRectangle(Pens.Beige, 1, 0, itemRect.Width - 2, itemRect.Height - 1)
