@@ -230,6 +230,7 @@ Partial Class Form4
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Location = New System.Drawing.Point(3, 22)
+		Me.ControlBox = False
 		Me.MinimizeBox = False
 		Me.Name = "Form4"
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
