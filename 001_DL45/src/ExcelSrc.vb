@@ -140,6 +140,7 @@ GetInfoErr:
         Else
             MsgBox("Error in connecting to Excel" & vbCrLf & Err.Description)
         End If
+        If Not SrcCon Is Nothing Then SrcCon.Dispose()
 
     End Sub
 
