@@ -179,7 +179,7 @@ Partial Module MapValidation
             Case "MSSQL"
                 Select Case UCase(Trim(SDT))
                     ' Accepted destinations are split over two branches that both leave DstrDT
-                    ' unchanged, numeric types in the first (UNIQUEIDENTIFIER included) and
+                    ' unchanged, numeric types in the first and
                     ' character types in the second.
                     Case "INTEGER", "DOUBLE", "LONG", "SINGLE", "CURRENCY"
                         'Exact numerics	
@@ -217,7 +217,7 @@ Partial Module MapValidation
                         'real	
                         '-3.40E + 38 to 3.40E + 38
 
-                        If DestDT = "BIGINT" Or DestDT = "INT" Or DestDT = "FLOAT" Or DestDT = "REAL" Or DestDT = "MONEY" Or DestDT = "SMALLINT" Or DestDT = "NUMERIC" Or DestDT = "DECIMAL" Or DestDT = "TINYINT" Or DestDT = "SMALLMONEY" Or DestDT = "UNIQUEIDENTIFIER" Then
+                        If DestDT = "BIGINT" Or DestDT = "INT" Or DestDT = "FLOAT" Or DestDT = "REAL" Or DestDT = "MONEY" Or DestDT = "SMALLINT" Or DestDT = "NUMERIC" Or DestDT = "DECIMAL" Or DestDT = "TINYINT" Or DestDT = "SMALLMONEY" Then
                             DstrDT = DstrDT
 
                         ElseIf DestDT = "TEXT" Or DestDT = "CHAR" Or DestDT = "NCHAR" Or DestDT = "NVARCHAR" Or DestDT = "VARCHAR" Or DestDT = "NTEXT" Then

@@ -207,7 +207,7 @@ Partial Module MapValidation
                         Select Case DDT1
                             ' Numeric sources are accepted by this list or by the text list below.
                             ' Any other SQL Server type is rejected.
-                            Case "BIGINT", "INT", "FLOAT", "REAL", "MONEY", "SMALLINT", "NUMERIC", "DECIMAL", "TINYINT", "SMALLMONEY", "UNIQUEIDENTIFIER"
+                            Case "BIGINT", "INT", "FLOAT", "REAL", "MONEY", "SMALLINT", "NUMERIC", "DECIMAL", "TINYINT", "SMALLMONEY"
                                 FoxproSrcMapping = FoxproSrcMapping
                             Case "TEXT", "CHAR", "NCHAR", "NVARCHAR", "VARCHAR", "NTEXT"
                                 FoxproSrcMapping = FoxproSrcMapping

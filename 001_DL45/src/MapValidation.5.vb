@@ -197,12 +197,12 @@ Partial Module MapValidation
                             validstring = validstring & vbNewLine + "Invalid Datatype Mapping." & vbNewLine + "Src Col Name :" + SCN + vbNewLine + "Dest Col Name:" + DCN + vbNewLine + "Source Datatype:" + SDT + vbNewLine + "Dest. Datatype:" + DDT
                         End If
                 End Select
-            ' For SQL Server, numeric sources are accepted into numeric types, UNIQUEIDENTIFIER,
+            ' For SQL Server, numeric sources are accepted into numeric types
             ' or the text types listed in the ElseIf.
             Case "MSSQL"
                 Select Case UCase(Trim(SDT))
                     Case "BIT", "TINYINT", "SMALLINT", "MEDIUMINT", "BIGINT", "INTEGER", "FLOAT", "DOUBLE", "DECIMAL", "INT", "UNSIGNEDINT"
-                        If uddt = "BIGINT" Or uddt = "INT" Or uddt = "FLOAT" Or uddt = "REAL" Or uddt = "MONEY" Or uddt = "SMALLINT" Or uddt = "NUMERIC" Or uddt = "DECIMAL" Or uddt = "TINYINT" Or uddt = "SMALLMONEY" Or uddt = "UNIQUEIDENTIFIER" Or uddt = "BIT" Then
+                        If uddt = "BIGINT" Or uddt = "INT" Or uddt = "FLOAT" Or uddt = "REAL" Or uddt = "MONEY" Or uddt = "SMALLINT" Or uddt = "NUMERIC" Or uddt = "DECIMAL" Or uddt = "TINYINT" Or uddt = "SMALLMONEY" Or uddt = "BIT" Then
                             validstring = validstring
                         ElseIf uddt = "TEXT" Or uddt = "CHAR" Or uddt = "NCHAR" Or uddt = "NVARCHAR" Or uddt = "VARCHAR" Or uddt = "NTEXT" Then
                             validstring = validstring
