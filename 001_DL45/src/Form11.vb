@@ -335,7 +335,7 @@ L0:
             ReDim CNames(UBound(AllString))
             For LS = 0 To UBound(AllString)
                 If ChkNames.CheckState = System.Windows.Forms.CheckState.Checked Then
-                    DG.Columns.Add("Col" & LS, AllString(LS))
+                    DG.Columns.Add("Col" & LS, ChopQ(AllString(LS), TextQ))
                     CNames(LS) = ChopQ(AllString(LS), TextQ)
                 Else
                     ' F1, F2, ... are the names the text driver gives columns when there is no
