@@ -180,6 +180,35 @@ Public Class RepositoryToolsTests
         End Try
     End Sub
 
+    ' A view whose base table is dropped fails its select: it gets no column nodes and one error,
+    ' and the next table gets its own columns.
+    <Fact>
+    Public Sub DBBrowserGivesBrokenViewNoColumns()
+        Env.AfterLicence()
+        Const Db As String = "dlt_tools_badview"
+        Env.MyExec(Db, "CREATE TABLE b (x int)", "CREATE VIEW a_bad AS SELECT x FROM b", "CREATE TABLE t_one (id int, name varchar(20))", "CREATE VIEW t_zbad AS SELECT x FROM b", "DROP TABLE b")
+        Dim Columns As New List(Of String)
+        Try
+            UI.Run(Sub()
+                       DConn = Env.MyConnStr(Db)
+                       DConnType = "MYSQLNET"
+                       DDB_Renamed = "MySQL"
+                       Forms.Form14.Show()
+                       Forms.Form14.HLPButt.PerformClick()
+                       Dim B As DBBrowser = Application.OpenForms.OfType(Of DBBrowser).Single()
+                       For Each N As TreeNode In B.Tv1.Nodes("Root").Nodes
+                           Columns.AddRange(N.Nodes.Cast(Of TreeNode).Select(Function(C) N.Text & "." & C.Text))
+                       Next
+                       GetType(ToolStripItem).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(B.ErrLabel2, {EventArgs.Empty})
+                   End Sub)
+            Assert.Equal({"t_one.id", "t_one.name"}, Columns.ToArray())
+            Assert.Equal(2, UI.Messages.Single().Split({"Error is Loading Tables and Columns"}, StringSplitOptions.None).Length - 1)
+        Finally
+            Env.AfterLicence()
+            Env.MyExec("", "DROP DATABASE IF EXISTS `" & Db & "`")
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Mono's registry keeps HKLM in files under MONO_REGISTRY_PATH (default /etc/mono/registry); the
     ''' tests point it at a fresh folder (Mono takes the folder at this process's first registry
