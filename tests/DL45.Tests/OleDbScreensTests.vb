@@ -102,4 +102,68 @@ Public Class OleDbScreensTests
         Assert.Equal("Connect to MS SQL Server Destination first", MSSQLDestMsgs(1))
         Env.MyExec("", "DROP DATABASE " & TextAndScriptTests.SrcDB)
     End Sub
+
+    ''' <summary>The preview grid's data rows (Form11's grid also has the row for a new entry).</summary>
+    Private Shared Function DataRows(ByVal DG As DataGridView) As Integer
+        Return DG.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow)
+    End Function
+
+    ''' <summary>A user's click on a check box (which has no PerformClick): it toggles and raises Click.</summary>
+    Private Shared Sub ClickBox(ByVal Box As CheckBox)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {EventArgs.Empty})
+    End Sub
+
+    ' Text files: a 2-line file previews one row with its header line and two without; each file's
+    ' Schema.ini section gets its own qualifier (a.txt single quote, b.txt double quote, shown last).
+    <Fact>
+    Public Sub TextFilesPreviewOneRowPerLineAndKeepEachFilesQualifier()
+        Env.AfterLicence()
+        Dim Dir As String = TextAndScriptTests.NewFolder("dlt_oledb_qualifier")
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "a.txt"), "id,name" & vbCrLf & "1,'Ann'" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "b.txt"), "id,name" & vbCrLf & "1,""Bob""" & vbCrLf)
+        Dim Rows As New List(Of Integer)
+        Assert.Empty(Check(6, 6, Function() P.Forms.Form11, Sub()
+                                                                 With P.Forms.Form11
+                                                                     .FolderName.Text = Dir
+                                                                     .FileExtCombo.SelectedIndex = 0
+                                                                     .FilesList.SelectedIndex = .FilesList.Items.IndexOf("a.txt")
+                                                                     Rows.Add(DataRows(.DG))
+                                                                     ClickBox(.ChkNames)
+                                                                     Rows.Add(DataRows(.DG))
+                                                                     .TQ.SelectedIndex = 1
+                                                                     .FilesList.SelectedIndex = .FilesList.Items.IndexOf("b.txt")
+                                                                     .FilesList.SetItemChecked(0, True)
+                                                                     .FilesList.SetItemChecked(1, True)
+                                                                     .NXTBUTT.PerformClick()
+                                                                 End With
+                                                             End Sub))
+        Assert.Equal({1, 2}, Rows)
+        Dim Ini As String = IO.File.ReadAllText(IO.Path.Combine(Dir, "Schema.ini"))
+        Assert.Contains("TextDelimiter=""'""", Ini.Substring(Ini.IndexOf("[a.txt]")).Split("["c)(1))
+        Assert.DoesNotContain("TextDelimiter", Ini.Substring(Ini.IndexOf("[b.txt]")).Split("["c)(1))
+    End Sub
+
+    ' Text polling: a 2-line file previews two rows without the header option and one with it; a
+    ' missing file shows the error message only.
+    <Fact>
+    Public Sub TextPollingPreviewsOneRowPerLineAndReportsAMissingFile()
+        Env.AfterLicence()
+        Dim Dir As String = TextAndScriptTests.NewFolder("dlt_oledb_poll")
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "people.csv"), "id,name" & vbCrLf & "1,Ann" & vbCrLf)
+        Dim Rows As New List(Of Integer)
+        Dim Msgs() As String = Check(7, 6, Function() P.Forms.Form11Poll, Sub()
+                                                                              With P.Forms.Form11Poll
+                                                                                  .TxtFile.Text = IO.Path.Combine(Dir, "people.csv")
+                                                                                  .TextPreview.Text = "x"
+                                                                                  .TQ.SelectedIndex = 1
+                                                                                  Rows.Add(DataRows(.DG))
+                                                                                  ClickBox(.ChkNames)
+                                                                                  Rows.Add(DataRows(.DG))
+                                                                                  .TxtFile.Text = IO.Path.Combine(Dir, "missing.csv")
+                                                                                  .TQ.SelectedIndex = 0
+                                                                              End With
+                                                                          End Sub)
+        Assert.Equal({2, 1}, Rows)
+        Assert.StartsWith("Could not find file", Msgs.Single())
+    End Sub
 End Class
