@@ -87,8 +87,13 @@ Partial Module Module2
         SQry = VB.Left(SQry, VB.Len(SQry) - 1)
 
         If SDB = "ORACLE" Then
-            SQry = SQry & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
-            SQry1 = SQry1 & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
+            If Len(Trim(STabs(Pos).OwnName)) = 0 Then
+                SQry = SQry & " FROM " & STabs(Pos).TableName
+                SQry1 = SQry1 & " FROM " & STabs(Pos).TableName
+            Else
+                SQry = SQry & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
+                SQry1 = SQry1 & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
+            End If
         ElseIf SDB = "MySQL" Then
             SQry = SQry & " FROM `" & STabs(Pos).OwnName & "`.`" & STabs(Pos).TableName & "`"
             SQry1 = SQry1 & " FROM `" & STabs(Pos).OwnName & "`.`" & STabs(Pos).TableName & "`"
