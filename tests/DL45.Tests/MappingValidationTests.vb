@@ -93,6 +93,43 @@ Public Class MappingValidationTests
         Env.MyExec("", "DROP DATABASE IF EXISTS " & Src, "DROP DATABASE IF EXISTS " & Tgt)
     End Sub
 
+    ' people's target is changed in Form4's grid to the existing persons. The other table keeps its
+    ' columns even when it has only one (tags), and after Skip Existing Tables the other table (pets)
+    ' still loads into its own target.
+    <Fact>
+    Public Sub RenamedTargetLeavesTheOtherTableWhole()
+        Const RSrc As String = "dlt_mapval_ren_src", RTgt As String = "dlt_mapval_ren_tgt"
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Env.MyExec("", "DROP DATABASE IF EXISTS " & RSrc, "DROP DATABASE IF EXISTS " & RTgt)
+        Env.MyExec(RSrc, "CREATE TABLE people (id int NOT NULL PRIMARY KEY, name varchar(20))", "CREATE TABLE pets (id int NOT NULL PRIMARY KEY, kind varchar(10))",
+                   "CREATE TABLE tags (tag varchar(10))", "INSERT INTO people VALUES (1,'Ann'),(2,'Bob')",
+                   "INSERT INTO pets VALUES (1,'cat'),(2,'dog'),(3,'emu')", "INSERT INTO tags VALUES ('red'),('blue')")
+        Env.MyExec(RTgt, "CREATE TABLE persons (id int, name varchar(20))")
+        Try
+            Wizard.WithSettings(
+                Sub()
+                    For Each Other As String In {"tags", "pets"}
+                        UI.Run(Sub()
+                                   Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
+                                   Wizard.MySQLSource(RSrc, "people", Other)
+                                   Wizard.MySQLTarget(RTgt)
+                                   Wizard.F.Form4.DG.Rows(0).Cells("TgtTab").Value = "persons"
+                                   If Other = "pets" Then Wizard.F.Form4.Button2.PerformClick()
+                                   Wizard.F.Form4.NXTButt.PerformClick()
+                                   Wizard.Run()
+                               End Sub)
+                    Next
+                End Sub, "LoadOpt", "APPEND", "DLRowBatchSize", 1000)
+            Assert.Equal("red,blue", Env.MyScalar(RTgt, "select group_concat(tag) from tags"))
+            Assert.Equal("1:Ann,2:Bob", Env.MyScalar(RTgt, "select group_concat(concat(id,':',name) order by id) from persons"))
+            Assert.Equal("1:cat,2:dog,3:emu", Env.MyScalar(RTgt, "select group_concat(concat(id,':',kind) order by id) from pets"))
+        Finally
+            Env.AfterLicence()
+            Env.MyExec("", "DROP DATABASE IF EXISTS " & RSrc, "DROP DATABASE IF EXISTS " & RTgt)
+        End Try
+    End Sub
+
     ' An existing Oracle table with a NUMBER column for a source varchar: the Oracle rules report
     ' it, and Ignore + Yes goes on to load.
     <Fact>
