@@ -159,13 +159,14 @@ Public Class WizardTests
         End Try
     End Sub
 
-    ' Form5, opened from Form4's grid, renames a target column and changes another's type; Next
-    ' keeps the change in SDCols and the run creates and fills the table that way.
+    ' Form5, opened from Form4's grid, renames a target column, changes another's type and a
+    ' decimal's width and scale; Next keeps the change in SDCols and the run creates and fills the
+    ' table that way.
     <Fact>
     Public Sub Form5ChangesTargetColumnsThatTheLoadCreates()
         Env.InstallRepo()
-        Env.MyExec(SrcDb, "DROP TABLE IF EXISTS items", "CREATE TABLE items (id INT PRIMARY KEY, name VARCHAR(20), qty INT)",
-                   "INSERT INTO items VALUES (1, 'pen', 5), (2, 'ink', 7)")
+        Env.MyExec(SrcDb, "DROP TABLE IF EXISTS items", "CREATE TABLE items (id INT PRIMARY KEY, name VARCHAR(20), qty INT, price DECIMAL(10,8))",
+                   "INSERT INTO items VALUES (1, 'pen', 5, 1.23456789), (2, 'ink', 7, 0.5)")
         Env.MyExec("", "DROP DATABASE IF EXISTS " & TgtDb, "CREATE DATABASE " & TgtDb)
         Dim Opened As Boolean = False
         Try
@@ -197,14 +198,18 @@ Public Class WizardTests
                                          Row.Cells("TgtWidth").Value = "60"
                                      ElseIf Row.Cells("SrcCol").Value = "qty" Then
                                          Row.Cells("TgtType").Value = "BigInt"
+                                     ElseIf Row.Cells("SrcCol").Value = "price" Then
+                                         Row.Cells("TgtWidth").Value = "6"
+                                         Row.Cells("TgtScale").Value = "2"
                                      End If
                                  Next
                                  Map.OKButt.PerformClick()
                                  Return DialogResult.None
                              End Function)
             Assert.Empty(UI.Messages)
-            Assert.Equal("id:int,full_name:varchar(60),qty:bigint", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT(COLUMN_NAME, ':', DATA_TYPE, IFNULL(CONCAT('(', CHARACTER_MAXIMUM_LENGTH, ')'), '')) ORDER BY ORDINAL_POSITION) FROM information_schema.COLUMNS WHERE TABLE_SCHEMA='" & TgtDb & "' AND TABLE_NAME='items'"))
-            Assert.Equal("pen 5,ink 7", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT(full_name, ' ', qty) ORDER BY id) FROM items"))
+            Assert.Equal("id:int,full_name:varchar(60),qty:bigint,price:decimal", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT(COLUMN_NAME, ':', DATA_TYPE, IFNULL(CONCAT('(', CHARACTER_MAXIMUM_LENGTH, ')'), '')) ORDER BY ORDINAL_POSITION) FROM information_schema.COLUMNS WHERE TABLE_SCHEMA='" & TgtDb & "' AND TABLE_NAME='items'"))
+            Assert.Equal("pen 5 1.23,ink 7 0.50", Env.MyScalar(TgtDb, "SELECT GROUP_CONCAT(CONCAT_WS(' ', full_name, qty, price) ORDER BY id) FROM items"))
+            Assert.Equal("decimal(6,2)", Env.MyScalar(TgtDb, "SELECT COLUMN_TYPE FROM information_schema.COLUMNS WHERE TABLE_SCHEMA='" & TgtDb & "' AND TABLE_NAME='items' AND COLUMN_NAME='price'"))
         Finally
             Env.MyExec("", "DROP DATABASE IF EXISTS " & TgtDb, "DROP DATABASE IF EXISTS " & SrcDb)
         End Try
