@@ -351,6 +351,42 @@ Public Class WizardTests
         End Try
     End Sub
 
+    ' Form5 makes pets, whose target exists, DELETE; then people's target is changed in Form4's grid
+    ' to the existing persons. pets keeps DELETE, so its target holds only the source rows.
+    <Fact>
+    Public Sub Form5LoadOptionOfATableStaysWhenAnotherTargetChanges()
+        Const OSrc As String = "dlt_wizard_opt_src", OTgt As String = "dlt_wizard_opt_tgt"
+        Env.InstallRepo()
+        Env.MyExec("", "DROP DATABASE IF EXISTS " & OSrc, "DROP DATABASE IF EXISTS " & OTgt)
+        Env.MyExec(OSrc, "CREATE TABLE people (id INT PRIMARY KEY, name VARCHAR(20))", "CREATE TABLE pets (id INT PRIMARY KEY, kind VARCHAR(10))",
+                   "INSERT INTO people VALUES (1, 'Ann'), (2, 'Bob')", "INSERT INTO pets VALUES (1, 'cat'), (2, 'dog'), (3, 'emu')")
+        Env.MyExec(OTgt, "CREATE TABLE persons (id INT, name VARCHAR(20))", "CREATE TABLE pets (id INT, kind VARCHAR(10))", "INSERT INTO pets VALUES (9, 'old')")
+        Try
+            Wizard.WithSettings(Sub() UI.Run(Sub()
+                       Env.AfterLicence()
+                       Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
+                       Wizard.MySQLSource(OSrc, "people", "pets")
+                       Wizard.MySQLTarget(OTgt)
+                       ClickGridCell(Forms.Form4.DG, 1, 1)
+                       Forms.Form4.DG.Rows(0).Cells("TgtTab").Value = "persons"
+                       Assert.Equal("DELETE", STabs(1).LoadOpt)
+                       Forms.Form4.NXTButt.PerformClick()
+                       Wizard.Run()
+                   End Sub,
+                   OnDialog:=Function(F)
+                                 Dim Map As Form5 = TryCast(F, Form5)
+                                 If Map Is Nothing OrElse Map.DialogResult <> DialogResult.None Then Return DialogResult.None
+                                 Map.LoadOptCombo.Text = "DELETE"
+                                 Map.OKButt.PerformClick()
+                                 Return DialogResult.None
+                             End Function), "LoadOpt", "APPEND", "TruncDel", "D", "ConsOpt", "N", "IndOpt", "N")
+            Assert.Equal("1:cat,2:dog,3:emu", Env.MyScalar(OTgt, "SELECT GROUP_CONCAT(CONCAT(id, ':', kind) ORDER BY id) FROM pets"))
+            Assert.Equal("1:Ann,2:Bob", Env.MyScalar(OTgt, "SELECT GROUP_CONCAT(CONCAT(id, ':', name) ORDER BY id) FROM persons"))
+        Finally
+            Env.MyExec("", "DROP DATABASE IF EXISTS " & OTgt, "DROP DATABASE IF EXISTS " & OSrc)
+        End Try
+    End Sub
+
     ' Form5SQL, opened from Form4SQL's grid, makes customers CREATEDROP with a WHERE condition: the
     ' script drops and creates the table and holds only the matching rows.
     <Fact>
