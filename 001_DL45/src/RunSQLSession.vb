@@ -923,8 +923,13 @@ L13:
         SQLQuery = Left(SQLQuery, Len(SQLQuery) - 1)
 
         If SDB = "ORACLE" Then
-            SQLQuery = SQLQuery & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
-            SQLCnt = SQLCnt & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
+            If Len(Trim(STabs(Pos).OwnName)) = 0 Then
+                SQLQuery = SQLQuery & " FROM " & STabs(Pos).TableName
+                SQLCnt = SQLCnt & " FROM " & STabs(Pos).TableName
+            Else
+                SQLQuery = SQLQuery & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
+                SQLCnt = SQLCnt & " FROM " & STabs(Pos).OwnName & "." & STabs(Pos).TableName
+            End If
         ElseIf SDB = "MySQL" Then
             SQLQuery = SQLQuery & " FROM `" & STabs(Pos).OwnName & "`.`" & STabs(Pos).TableName & "`"
             SQLCnt = SQLCnt & " FROM `" & STabs(Pos).OwnName & "`.`" & STabs(Pos).TableName & "`"
