@@ -65,6 +65,7 @@ Partial Module Module2
         For i = 0 To UBound(STabs)
 
             CancelTable = False
+            BulkSucceeded = False
             STime = Now
             Frm14.Label3.Text = "Loading Table " & i + 1 & " of " & UBound(STabs) + 1
 
