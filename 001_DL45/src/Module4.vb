@@ -177,6 +177,7 @@ L1:
         ErrCount = ErrCount + 1
         If ErrCount >= STabs(Pos).ErrAllowed Then
             SetLogTxt("E", vbCrLf & "Aborting Loading Rows for Table :" & STabs(Pos).TableName & " As Errors Exceeded " & STabs(Pos).ErrAllowed & " Allowed")
+            If Not DLM Is Nothing Then DLM.CloseConnection()
             Exit Function
         End If
 
