@@ -369,4 +369,54 @@ Public Class TextAndScriptTests
         Assert.Contains("Reached Trial Edition limit of 50 Rows", ScriptLog)
         Env.MyExec("", "DROP DATABASE " & SrcDB)
     End Sub
+
+    ' A chosen table dropped from the source before Start: the MS SQL and the MySQL script stop
+    ' that table at the error limit, and the run goes on to its end.
+    <Fact>
+    Public Sub TableGoneFromTheSourceIsAbortedInTheScript()
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Dim Db As String = "dlt_fix3_scriptgone"
+        Dim Script As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_fix3_scriptgone.sql")
+        Dim Logs As New List(Of String)
+        For Each Target As Short In {5, 7}
+            Env.MyExec(Db, "DROP TABLE IF EXISTS gone", "CREATE TABLE gone (id int)")
+            UI.Run(Sub()
+                       Wizard.Kinds(Wizard.MySQLKind, Target)
+                       Wizard.MySQLSource(Db, "gone")
+                       P.Forms.SQLTargetFrm.SQLFName.Text = Script
+                       P.Forms.SQLTargetFrm.NXTButt.PerformClick()
+                       P.Forms.Form4SQL.NXTButt.PerformClick()
+                       Env.MyExec(Db, "DROP TABLE gone")
+                       Logs.Add(Wizard.Run(""))
+                   End Sub)
+        Next
+        Env.AfterLicence()
+        Assert.Contains("Aborting Loading Rows for Table :gone", Logs(0))
+        Assert.Contains("Aborting Generation of Rows for Table :gone", Logs(1))
+        Assert.All(Logs, Sub(L) Assert.Contains("F.I.N.I.S.H", L))
+        IO.File.Delete(Script)
+        Env.MyExec("", "DROP DATABASE " & Db)
+    End Sub
+
+    ' Other with a double quote typed, then Next: the quote is refused and cleared, so Next finds
+    ' no delimiter and the wizard stays on Form12c.
+    <Fact>
+    Public Sub DoubleQuoteDelimiterIsRefusedAtNext()
+        Env.AfterLicence()
+        Env.MyExec("dlt_fix3_quote", "DROP TABLE IF EXISTS t", "CREATE TABLE t (id int)")
+        Dim Form4Shown As Boolean = True
+        UI.Run(Sub()
+                   Wizard.Kinds(Wizard.MySQLKind, 6)
+                   Wizard.MySQLSource("dlt_fix3_quote", "t")
+                   P.Forms.Form12c.FName.Text = IO.Path.GetTempPath()
+                   P.Forms.Form12c.Option1(3).Checked = True
+                   P.Forms.Form12c.OthFormat.Text = """"
+                   P.Forms.Form12c.NXTBUTT.PerformClick()
+                   Form4Shown = P.Forms.Form4.Visible
+               End Sub)
+        Assert.False(Form4Shown)
+        Assert.EndsWith(": Please enter Delimiting Characater", UI.Messages.Last())
+        Env.MyExec("", "DROP DATABASE dlt_fix3_quote")
+    End Sub
 End Class
