@@ -238,4 +238,33 @@ Public Class LoadOptionsTests
         Assert.Equal("0", Rows("select count(*) from information_schema.tables where table_schema='" & Tgt & "' and table_name='customers'"))
         Finish()
     End Sub
+
+    ' UPSERT into existing tables, deleting target rows missing from the source: a NULL BLOB after
+    ' a non-NULL one stays NULL, and orders, whose target key order_no is paired with the source's
+    ' ono (as Form5 sets it), loses its row 99.
+    <Fact>
+    Public Sub UpsertKeepsNullBlobAndDeletesWithTheTargetKeyName()
+        Dim S As String = "dlt_fix3_upsert_src", T As String = "dlt_fix3_upsert_tgt"
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Env.MyExec("", "DROP DATABASE IF EXISTS " & S, "DROP DATABASE IF EXISTS " & T)
+        Env.MyExec(S, "CREATE TABLE photos (id int PRIMARY KEY, pic blob)", "INSERT INTO photos VALUES (1,'abc'),(2,NULL)",
+                   "CREATE TABLE orders (ono int PRIMARY KEY, item varchar(20))", "INSERT INTO orders VALUES (10,'pen'),(11,'ink')")
+        Env.MyExec(T, "CREATE TABLE photos (id int PRIMARY KEY, pic blob)",
+                   "CREATE TABLE orders (order_no int PRIMARY KEY, item varchar(20))", "INSERT INTO orders VALUES (10,'old'),(99,'gone')")
+        Wizard.WithSettings(
+            Sub()
+                UI.Run(Sub()
+                           Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
+                           Wizard.MySQLSource(S, "photos", "orders")
+                           Wizard.MySQLTarget(T)
+                           STabs(Array.FindIndex(STabs, Function(X) X.TableName = "orders")).DCName1 = "order_no"
+                           Wizard.F.Form4.NXTButt.PerformClick()
+                           Wizard.Run()
+                       End Sub)
+            End Sub, "LoadOpt", "UPSERT", "DelRows", "Y", "JustUpdate", "N")
+        Assert.Equal("1:abc,2:NULL", Env.MyScalar(T, "select group_concat(concat(id,':',ifnull(cast(pic as char),'NULL')) order by id) from photos"))
+        Assert.Equal("10:pen,11:ink", Env.MyScalar(T, "select group_concat(concat(order_no,':',item) order by order_no) from orders"))
+        Env.MyExec("", "DROP DATABASE " & S, "DROP DATABASE " & T)
+    End Sub
 End Class
