@@ -87,4 +87,39 @@ Public Class DeclarationsTests
         Assert.Equal("03-07-2024 14:05:09", Microsoft.VisualBasic.Compatibility.VB6.Format(#3/7/2024 2:05:09 PM#, "mm-dd-yyyy hh:nn:ss"))
         Assert.Equal("07_Mar_24_14_5_09", Microsoft.VisualBasic.Compatibility.VB6.Format(#3/7/2024 2:05:09 PM#, "dd_mmm_yy_hh_m_ss"))
     End Sub
+
+    ' A polling session's table stored with no text qualifier (NULL) and two matching files: each
+    ' file gets its table entry, with an empty qualifier.
+    <Fact>
+    Public Sub PollingTableWithNullQualifierTakesEveryFile()
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Dim Folder As String = TextAndScriptTests.NewFolder("dlt_fix3_poll")
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "a.csv"), "id" & vbLf & "1")
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "b.csv"), "id" & vbLf & "2")
+        Dim Rep As New DLClass
+        Rep.OpenConnection(RepConnection, "SQLCE")
+        Dim Cmd As IDbCommand = Rep.GetCommand("insert into sessions (SessionName, SourceDBName, TargetDBName, SourceConnStr, TargetConnStr, SConnType, DConnType, SrcDBFPath, DBFPath, FPattern, FRename, FolderName, MSSQL_Bulk, MSSQL_CodePage, MSSQL_WorkDir, RowBatchSize, MySQLDestDBName) values ('polling test', 'TEXTPOLL', 'MySQL', 's', 'd', 'OLEDB', 'MYSQLNET', '', '', '*.csv', '', @f, 'N', 'ACP', '', 100, '')")
+        Dim P As IDbDataParameter = Cmd.CreateParameter()
+        P.ParameterName = "@f"
+        P.Value = Folder
+        Cmd.Parameters.Add(P)
+        Cmd.ExecuteNonQuery()
+        Dim Id As Integer = Rep.GetCommand("select max(SessionID) from sessions").ExecuteScalar()
+        Cmd = Rep.GetCommand("insert into dltabs (SessionID, TabId, SourceTableName, SourceOwnerName, DestTableName, DestOwnerName, TableExists, WhereCond, LoadOption, SFormat, TextQ, SFirstColLine) values (@id, 1, 'a.csv', '', 'polled', '', 0, '', 'APPEND', ',', NULL, 1)")
+        P = Cmd.CreateParameter()
+        P.ParameterName = "@id"
+        P.Value = Id
+        Cmd.Parameters.Add(P)
+        Cmd.ExecuteNonQuery()
+        Rep.CloseConnection()
+        SavedSessions.Saved.Add(Id)
+
+        RunScheduleSession.LoadSessInfo(Id)
+        RunScheduleSession.LoadTabInfo(Id)
+
+        SavedSessions.DeleteSaved()
+        Assert.Equal(1, UBound(STabs))
+        Assert.Equal("", STabs(1).TextQualifier)
+    End Sub
 End Class
