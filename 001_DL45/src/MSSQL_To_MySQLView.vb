@@ -505,7 +505,7 @@ Module MSSQL_To_MySQLView
             ' A non-numeric count such as (10) or a variable leaves the text unchanged.
             If IsNumeric(tmpstr) Then
 
-                If InStr(keywordEndPos, Txt.ToUpper, "PERCENT") > 0 Then
+                If InStr(keywordEndPos, Txt.ToUpper, "PERCENT") = keywordEndPos + 1 Then
                     ' Seven is the length of PERCENT, which must directly follow the space after
                     ' the number.
                     keywordEndPos = keywordEndPos + 7
