@@ -66,12 +66,15 @@ Public Class StartConvertViewsSQLDump
 
         SDL.OpenConnection(SConn, SConnType, "")
         For i As Integer = 0 To UBound(STabs)
+            My.Application.DoEvents()
+            If CancelSession = True Then Exit For
             ' Single quotes are doubled so the name stays inside the literal. The match ignores
             ' case and covers only view objects ('v').
             SqlStr = "select object_definition(object_id),name from sys.objects where type='v' and lower(name)=lower('" & Replace(STabs(i).TableName, "'", "''") & "')"
             SRdr = SDL.GetReader(SqlStr)
             SRdr.Read()
             OriginalView = SRdr(0).ToString
+            SRdr.Close()
             If DDB_Renamed = "MySQL" Then
                 TargetView = MSSQLToMySQLView(OriginalView)
             ElseIf DDB_Renamed = "ORACLE" Then
@@ -95,6 +98,7 @@ Public Class StartConvertViewsSQLDump
         End If
 
         If SDL IsNot Nothing Then
+            SDL.CloseConnection()
             SDL = Nothing
         End If
 
@@ -131,11 +135,14 @@ Public Class StartConvertViewsSQLDump
 
         SDL.OpenConnection(SConn, SConnType, "")
         For i As Integer = 0 To UBound(STabs)
+            My.Application.DoEvents()
+            If CancelSession = True Then Exit For
             ' Both view name and owner must match, ignoring case. Quotes are doubled in each.
             SqlStr = "select text from all_views where lower(view_name)=lower('" & Replace(STabs(i).TableName, "'", "''") & "') and lower(owner)=lower('" & Replace(STabs(i).OwnName, "'", "''") & "')"
             SRdr = SDL.GetReader(SqlStr)
             SRdr.Read()
             OriginalView = SRdr(0).ToString
+            SRdr.Close()
             If DDB_Renamed = "MySQL" Then
                 TargetView = OraToMySQLView(OriginalView)
             ElseIf DDB_Renamed = "ORACLE" Then
@@ -157,6 +164,7 @@ Public Class StartConvertViewsSQLDump
         End If
 
         If SDL IsNot Nothing Then
+            SDL.CloseConnection()
             SDL = Nothing
         End If
 
@@ -170,6 +178,8 @@ Public Class StartConvertViewsSQLDump
 
         SDL.OpenConnection(SConn, SConnType, "")
         For i As Integer = 0 To UBound(STabs)
+            My.Application.DoEvents()
+            If CancelSession = True Then Exit For
             ' Backticks in the name are doubled so the name stays inside the quoted identifier.
             ' Column 1 of the result is the CREATE statement.
             SqlStr = "SHOW CREATE VIEW `" & Replace(STabs(i).TableName, "`", "``") & "`"
@@ -205,6 +215,7 @@ Public Class StartConvertViewsSQLDump
         End If
 
         If SDL IsNot Nothing Then
+            SDL.CloseConnection()
             SDL = Nothing
         End If
 
