@@ -101,6 +101,9 @@ Public Class ConvertViewsTests
         ' DATEDIFF and CONTAINS are rewritten; a -- comment goes.
         Assert.Equal("CREATE VIEW v AS SELECT IFNULL(e.bonus,0) AS b,CONCAT( 'Mr ' , e.last ) AS n, NOW() AS t, CAST(e.salary AS Decimal) AS s, e.hired + interval -3 day  AS h, DATE_FORMAT(e.hired,'%Y') AS y, TIMESTAMPDIFF(day,e.hired,NOW()) AS a FROM emp e " & vbLf & "WHERE e.last LIKE '%smith%'",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT ISNULL(e.bonus,0) AS b, 'Mr ' + e.last AS n, GETDATE() AS t, CONVERT(int,e.salary) AS s, DATEADD(day,-3,e.hired) AS h, DATENAME(year,e.hired) AS y, DATEDIFF(day,e.hired,GETDATE()) AS a FROM emp e -- staff only" & vbCrLf & "WHERE CONTAINS(e.last,'smith')"))
+        ' TOP n goes alone when PERCENT is only part of a later column name.
+        Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e",
+                     MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e"))
         ' STUFF ... FOR XML PATH has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names"))
@@ -118,6 +121,12 @@ Public Class ConvertViewsTests
         ' and CONTAINS are rewritten.
         Assert.Equal("CREATE VIEW v AS SELECT NVL(e.bonus,0) AS b, SYSDATE AS t, DECODE(e.dept_id,1,'one','other') AS k, TO_CHAR(e.id) AS c, TO_NUMBER(e.salary) AS s, ADD_MONTHS(e.hired,3) AS m, e.hired-3  AS h, TO_CHAR(e.hired,'yyyy') AS y FROM emp e WHERE e.last LIKE '%smith%'",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT ISNULL(e.bonus,0) AS b, GETDATE() AS t, CASE e.dept_id WHEN 1 THEN 'one' ELSE 'other' END AS k, CONVERT(varchar(10),e.id) AS c, CAST(e.salary AS int) AS s, DATEADD(month,3,e.hired) AS m, DATEADD(day,-3,e.hired) AS h, DATENAME(year,e.hired) AS y FROM emp e WHERE CONTAINS(e.last,'smith')"))
+        ' DATEADD by hours adds a fraction of a day; TOP n goes alone when PERCENT is only part of
+        ' a later column name; keywords inside literals keep their case.
+        Assert.Equal("CREATE VIEW v AS SELECT e.hired + (2)/24  AS a FROM emp e",
+                     MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT DATEADD(hour,2,e.hired) AS a FROM emp e"))
+        Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'",
+                     MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'"))
         ' STUFF ... FOR XML PATH has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names"))
@@ -135,6 +144,9 @@ Public Class ConvertViewsTests
         ' rewritten; a function name inside a literal is not.
         Assert.Equal("CREATE VIEW V_EMP AS select ifnull(e.bonus,0) b, CASE e.dept_id WHEN 1 THEN CASE e.grade WHEN 0 THEN 'z' ELSE 'nz' END ELSE 'other' END k, DATE_FORMAT(e.hired,'%Y-%m-%d %H:%i:%s') h, STR_TO_DATE(e.first,'%d/%m/%Y') d, CAST(e.code AS DECIMAL) n, NOW() t from emp e where e.note <> 'decode(x)'",
                      Ora_to_MySQL_View.OraToMySQLView("CREATE VIEW V_EMP AS select nvl(e.bonus,0) b, decode(e.dept_id,1,decode(e.grade,0,'z','nz'),'other') k, to_char(e.hired,'yyyy-mm-dd hh24:mi:ss') h, to_date(e.first,'dd/mm/yyyy') d, to_number(e.code) n, sysdate t from emp e where e.note <> 'decode(x)'"))
+        ' Two inner DECODEs, one per branch, each become a CASE inside the outer one.
+        Assert.Equal("CREATE VIEW V AS select CASE e.a WHEN 1 THEN CASE e.b WHEN 1 THEN 'x' ELSE 'y' END ELSE CASE e.c WHEN 1 THEN 'p' ELSE 'q' END END k from emp e",
+                     Ora_to_MySQL_View.OraToMySQLView("CREATE VIEW V AS select decode(e.a,1,decode(e.b,1,'x','y'),decode(e.c,1,'p','q')) k from emp e"))
         ' The (+) outer join has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW V_EMP AS select e.id, d.dname from emp e, dept d where e.dept_id = d.id(+)",
                      Ora_to_MySQL_View.OraToMySQLView("CREATE VIEW V_EMP AS select e.id, d.dname from emp e, dept d where e.dept_id = d.id(+)"))
@@ -151,9 +163,42 @@ Public Class ConvertViewsTests
         ' rewritten; a function name inside a literal is not.
         Assert.Equal("CREATE VIEW V_EMP AS select isnull(e.bonus,0) b, CASE e.dept_id WHEN 1 THEN CASE e.grade WHEN 0 THEN 'z' ELSE 'nz' END ELSE 'other' END k, CONVERT(Varchar,e.hired) h, CONVERT(DATETIME,e.first) d, CAST(e.code AS INT) n, GETDATE() t from emp e where e.note <> 'decode(x)'",
                      Ora_To_MSSQLView.OraToMSSQLView("CREATE VIEW V_EMP AS select nvl(e.bonus,0) b, decode(e.dept_id,1,decode(e.grade,0,'z','nz'),'other') k, to_char(e.hired,'yyyy-mm-dd hh24:mi:ss') h, to_date(e.first,'dd/mm/yyyy') d, to_number(e.code) n, sysdate t from emp e where e.note <> 'decode(x)'"))
+        ' A TO_CHAR with a mask is rewritten also when one without a mask comes first.
+        Assert.Equal("CREATE VIEW V AS select to_char(e.id) b, CONVERT(Varchar,e.d) c from emp e",
+                     Ora_To_MSSQLView.OraToMSSQLView("CREATE VIEW V AS select to_char(e.id) b, to_char(e.d, 'mm') c from emp e"))
         ' The (+) outer join has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW V_EMP AS select e.id, d.dname from emp e, dept d where e.dept_id = d.id(+)",
                      Ora_To_MSSQLView.OraToMSSQLView("CREATE VIEW V_EMP AS select e.id, d.dname from emp e, dept d where e.dept_id = d.id(+)"))
+    End Sub
+
+    ' A column whose name begins with "decode" is no call: both Oracle converters leave it alone,
+    ' also as a DECODE argument, and return. They run on a thread of their own so that an endless
+    ' loop fails the test instead of hanging it.
+    <Fact>
+    Public Sub OracleDecodeNamedColumnDoesNotHang()
+        AfterLicence()
+        Dim Results(3) As String
+        Dim Failure As Exception = Nothing
+        Dim T As New Threading.Thread(
+            Sub()
+                Try
+                    Results(0) = Ora_to_MySQL_View.OraToMySQLView("CREATE VIEW V AS select e.decode_flag from emp e")
+                    Results(1) = Ora_to_MySQL_View.OraToMySQLView("CREATE VIEW V AS select decode(e.a,1,e.decode_flag,0) k from emp e")
+                    Results(2) = Ora_To_MSSQLView.OraToMSSQLView("CREATE VIEW V AS select e.decode_flag from emp e")
+                    Results(3) = Ora_To_MSSQLView.OraToMSSQLView("CREATE VIEW V AS select decode(e.a,1,e.decode_flag,0) k from emp e")
+                Catch ex As Exception
+                    Failure = ex
+                End Try
+            End Sub) With {.IsBackground = True}
+        T.Start()
+        Dim Finished As Boolean = T.Join(5000)
+        If Not Finished Then T.Abort()
+        Assert.True(Finished, "the conversion did not return within 5 s")
+        Assert.Null(Failure)
+        Assert.Equal("CREATE VIEW V AS select e.decode_flag from emp e", Results(0))
+        Assert.Equal("CREATE VIEW V AS select CASE e.a WHEN 1 THEN e.decode_flag ELSE 0 END k from emp e", Results(1))
+        Assert.Equal("CREATE VIEW V AS select e.decode_flag from emp e", Results(2))
+        Assert.Equal("CREATE VIEW V AS select CASE e.a WHEN 1 THEN e.decode_flag ELSE 0 END k from emp e", Results(3))
     End Sub
 
     ' The job to a MySQL database: the view is created on the target and reads the target's tables;
