@@ -35,18 +35,32 @@ Public Class ConvertViewsTests
         F.ConvertViewsFrm.NXT.PerformClick()
     End Sub
 
-    ' MySQLSrc in view mode: connect, pick the source database, select its view, Next.
-    Private Sub PickSourceView()
+    ' MySQLSrc in view mode: connect, pick the source database, select all its views, Next.
+    Private Sub PickSourceView(Optional ByVal Db As String = SrcDb, Optional ByVal Views() As String = Nothing)
         Assert.True(F.MySQLSrc.Visible)
         F.MySQLSrc.SrvTBox.Text = MyHost
         F.MySQLSrc.PortTBox.Text = "3306"
         F.MySQLSrc.UserTBox.Text = MyUser
         F.MySQLSrc.PassTbox.Text = MyPwd
         F.MySQLSrc.ConnButt.PerformClick()
-        F.MySQLSrc.MySQLDBCombo.SelectedItem = SrcDb
-        Assert.Equal({"v_emp"}, F.MySQLSrc.MySQLSrcTables.Items.Cast(Of String).ToArray())
-        F.MySQLSrc.MySQLSrcTables.SetSelected(0, True)
+        F.MySQLSrc.MySQLDBCombo.SelectedItem = Db
+        Assert.Equal(If(Views, {"v_emp"}), F.MySQLSrc.MySQLSrcTables.Items.Cast(Of String).ToArray())
+        For I As Integer = 0 To F.MySQLSrc.MySQLSrcTables.Items.Count - 1
+            F.MySQLSrc.MySQLSrcTables.SetSelected(I, True)
+        Next
         F.MySQLSrc.NXT.PerformClick()
+    End Sub
+
+    ' MySQLDest in view mode: connect, name the target database, Next.
+    Private Sub PickTargetDatabase(ByVal Db As String)
+        Assert.True(F.MySQLDest.Visible)
+        F.MySQLDest.SrvTBox.Text = MyHost
+        F.MySQLDest.PortTBox.Text = "3306"
+        F.MySQLDest.UserTBox.Text = MyUser
+        F.MySQLDest.PassTbox.Text = MyPwd
+        F.MySQLDest.ConnButt.PerformClick()
+        F.MySQLDest.MySQLDBCombo.Text = Db
+        F.MySQLDest.NXT.PerformClick()
     End Sub
 
     ' Answers No to the run screens' "save ... before closing?" question; other boxes get OK.
@@ -215,14 +229,7 @@ Public Class ConvertViewsTests
                        AfterLicence()
                        OpenViewMode(F.ConvertViewsFrm.TgtMySQLOpt)
                        PickSourceView()
-                       Assert.True(F.MySQLDest.Visible)
-                       F.MySQLDest.SrvTBox.Text = MyHost
-                       F.MySQLDest.PortTBox.Text = "3306"
-                       F.MySQLDest.UserTBox.Text = MyUser
-                       F.MySQLDest.PassTbox.Text = MyPwd
-                       F.MySQLDest.ConnButt.PerformClick()
-                       F.MySQLDest.MySQLDBCombo.Text = TgtDb
-                       F.MySQLDest.NXT.PerformClick()
+                       PickTargetDatabase(TgtDb)
                        F.StartConvertViews.StartButton.PerformClick()
                        Assert.Contains("View v_emp Created Successfully", F.StartConvertViews.LogTxt.Text)
                        F.StartConvertViews.FinishButt.PerformClick()
@@ -233,6 +240,40 @@ Public Class ConvertViewsTests
             Assert.Equal("Smith|Sales|0.00", MyScalar(TgtDb, "SELECT CONCAT_WS('|', last, dname, bonus) FROM v_emp"))
         Finally
             MyExec("", "DROP DATABASE IF EXISTS " & SrcDb, "DROP DATABASE IF EXISTS " & TgtDb)
+        End Try
+    End Sub
+
+    ' Cancel, confirmed while the first of two views is created, stops the run before the second.
+    <Fact>
+    Public Sub CancelStopsBeforeTheNextView()
+        Const CSrc As String = "dlt_views_cancel_src", CTgt As String = "dlt_views_cancel_tgt"
+        MyExec("", "DROP DATABASE IF EXISTS " & CSrc, "DROP DATABASE IF EXISTS " & CTgt)
+        MyExec(CSrc, "CREATE TABLE emp (id INT PRIMARY KEY)", "CREATE VIEW v_a AS SELECT id FROM emp", "CREATE VIEW v_b AS SELECT id FROM emp")
+        MyExec(CTgt, "CREATE TABLE emp (id INT PRIMARY KEY)")
+        Dim Log As String = ""
+        Try
+            UI.Run(Sub()
+                       AfterLicence()
+                       OpenViewMode(F.ConvertViewsFrm.TgtMySQLOpt)
+                       PickSourceView(CSrc, {"v_a", "v_b"})
+                       PickTargetDatabase(CTgt)
+                       ' The click is queued, as a user's click is, once the first view is created.
+                       Dim Clicked As Boolean = False
+                       AddHandler F.StartConvertViews.LogTxt.TextChanged,
+                           Sub()
+                               If Clicked OrElse Not F.StartConvertViews.LogTxt.Text.Contains("Created Successfully") Then Return
+                               Clicked = True
+                               F.StartConvertViews.BeginInvoke(Sub() F.StartConvertViews.CNCLButt.PerformClick())
+                           End Sub
+                       F.StartConvertViews.StartButton.PerformClick()
+                       Log = F.StartConvertViews.LogTxt.Text
+                       F.StartConvertViews.FinishButt.PerformClick()
+                   End Sub, Function(D As Form) If(D.Text = "Cancel Loading", DialogResult.Yes, NoToSave(D)))
+            Assert.Contains("View v_a Created Successfully", Log)
+            Assert.DoesNotContain("v_b", Log)
+            Assert.Equal(0L, CLng(MyScalar(CTgt, "SELECT COUNT(*) FROM information_schema.views WHERE table_schema = DATABASE() AND table_name = 'v_b'")))
+        Finally
+            MyExec("", "DROP DATABASE IF EXISTS " & CSrc, "DROP DATABASE IF EXISTS " & CTgt)
         End Try
     End Sub
 
