@@ -30,7 +30,7 @@ Partial Module Module2
             ' In DIR mode the table is a free .dbf file under DBFPath. Brackets are added only
             ' when the name contains a space.
             If (DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR") Then
-                If InStr(CType(DTabs(Pos).TableName, String), " ") <> 0 Then
+                If InStr(DTabs(Pos).TableName, " ") <> 0 Then
 
                     sCreateSql = "Create Table [" & DBFPath & DTabs(Pos).TableName & ".dbf] ("
                 Else
@@ -38,7 +38,7 @@ Partial Module Module2
                     sCreateSql = "Create Table " & DBFPath & DTabs(Pos).TableName & ".dbf" & " ("
                 End If
 
-            ElseIf (DDB_Renamed = "FOXPRO" And VFPDirDBC = "DBC" And InStr(CType(DTabs(Pos).TableName, String), " ") <> 0) Then
+            ElseIf (DDB_Renamed = "FOXPRO" And VFPDirDBC = "DBC" And InStr(DTabs(Pos).TableName, " ") <> 0) Then
                 sCreateSql = "Create Table [" & DTabs(Pos).TableName & "] ("
             ElseIf (DDB_Renamed = "ACCESS") Then
                 sCreateSql = "Create Table [" & DTabs(Pos).TableName & "] ("
@@ -98,14 +98,14 @@ Partial Module Module2
             sCreateSql = sCreateSql & vbCr & ")"
         Else
             If (DDB_Renamed = "FOXPRO" And VFPDirDBC = "DIR") Then
-                If InStr(CType(DTabs(Pos).TableName, String), " ") <> 0 Then
+                If InStr(DTabs(Pos).TableName, " ") <> 0 Then
 
                     sCreateSql = "Create Table [" & DBFPath & DTabs(Pos).TableName & ".dbf] ("
                 Else
 
                     sCreateSql = "Create Table " & DBFPath & DTabs(Pos).TableName & ".dbf" & " ("
                 End If
-            ElseIf (DDB_Renamed = "FOXPRO" And VFPDirDBC = "DBC" And InStr(CType(DTabs(Pos).TableName, String), " ") <> 0) Then
+            ElseIf (DDB_Renamed = "FOXPRO" And VFPDirDBC = "DBC" And InStr(DTabs(Pos).TableName, " ") <> 0) Then
                 sCreateSql = "Create Table [" & DTabs(Pos).TableName & "] ("
             ElseIf (DDB_Renamed = "ACCESS") Then
                 sCreateSql = "Create Table [" & DTabs(Pos).TableName & "] ("
