@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Oracle.DataAccess.Client
 
 ''' <summary>
-''' The wizard's screens of issue 6: the Oracle source (Form6), column mapping (Form5, Form5SQL)
+''' The wizard's screens: the Oracle source (Form6), column mapping (Form5, Form5SQL)
 ''' and the data window (Form7), driven through the program's own handlers. Oracle is the stand-in
 ''' (SQLite file of the Data Source "dltwizard:1521/ORCL", user scott); MariaDB databases
 ''' dlt_wizard_src and dlt_wizard_tgt are made and dropped here.
