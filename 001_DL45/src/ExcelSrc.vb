@@ -132,7 +132,7 @@ GetInfoErr:
                     Dim Ret As Integer
                     Dim myFlag As String = "open"
                     Dim myFile As String = "https://www.microsoft.com/en-us/download/details.aspx?id=23734"
-                    Ret = ShellExecute(MDIForm1.Handle.ToInt32, myFlag, myFile, "", "", 1)
+                    Ret = ShellExecute(MDIForm1.Handle.ToInt32, myFlag, myFile, "", "", SW_SHOWNORMAL)
                 End If
             Else
                 MsgBox("Error in connecting to Excel" & vbCrLf & Err.Description)

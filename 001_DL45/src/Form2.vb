@@ -177,7 +177,7 @@ Friend Class Form2
                     msgstr += vbCrLf + vbCrLf + "Microsoft ACE OLE DB Provider 32 Bit is not installed. Please download and install Microsoft ACE 32 Bit OLEDB Provider and try again"
                     msgstr += vbCrLf + vbCrLf + "Do you want to download the Microsoft ACE OLE DB Provider 32 Bit Now?"
                     If MsgBox(msgstr, MsgBoxStyle.YesNo) = vbYes Then
-                        ShellExecute(MDIForm1.Handle.ToInt32(), "open", "https://www.microsoft.com/en-us/download/details.aspx?id=4438", "", "", 1)
+                        ShellExecute(MDIForm1.Handle.ToInt32(), "open", "https://www.microsoft.com/en-us/download/details.aspx?id=4438", "", "", SW_SHOWNORMAL)
 
                     End If
                 Else

@@ -211,7 +211,7 @@ Check_Provider_Error:
 			If MsgBox(Err.Description & vbCrLf & vbCrLf & "Visual Foxpro OLE DB Provider does not seem to be installed." & vbCrLf & "Please download and install VFP OLE DB Provider and restart Data Loader." & vbCrLf & vbCrLf & "Do you want to go to Microsoft download page now?", MsgBoxStyle.YesNo, "Stop") = MsgBoxResult.Yes Then
                 Dim lRet As Integer
                 Const sOp As String = "open"
-                lRet = ShellExecute(MDIForm1.Handle.ToInt32, sOp, "http://www.microsoft.com/download/en/details.aspx?id=14839", "", "", 1)
+                lRet = ShellExecute(MDIForm1.Handle.ToInt32, sOp, "http://www.microsoft.com/download/en/details.aspx?id=14839", "", "", SW_SHOWNORMAL)
             End If
 		Else
 			MsgBox(Err.Description, MsgBoxStyle.Critical, "Stop")
@@ -246,7 +246,7 @@ Check_Provider_Error:
 				If MsgBox(Err.Description & vbCrLf & vbCrLf & "Visual Foxpro OLE DB Provider does not seem to be installed." & vbCrLf & "Please download and install VFP OLE DB Provider and restart Data Loader." & vbCrLf & vbCrLf & "Do you want to go to Microsoft download page now?", MsgBoxStyle.YesNo, "Stop") = MsgBoxResult.Yes Then
 					Dim lRet As Integer
 					Const sOp As String = "open"
-                    lRet = ShellExecute(MDIForm1.Handle.ToInt32, sOp, "http://www.microsoft.com/download/en/details.aspx?id=14839", "", "", 1)
+                    lRet = ShellExecute(MDIForm1.Handle.ToInt32, sOp, "http://www.microsoft.com/download/en/details.aspx?id=14839", "", "", SW_SHOWNORMAL)
                 End If
 			Else
 				MsgBox(ex.Message, MsgBoxStyle.Critical)

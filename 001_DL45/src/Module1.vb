@@ -681,7 +681,7 @@ ErrPos:
     End Sub
 
     Public Sub ShowDLHelp()
-        ShellExecute(1, "open", DLHelpFile, "", My.Application.Info.DirectoryPath, 1)
+        ShellExecute(1, "open", DLHelpFile, "", My.Application.Info.DirectoryPath, SW_SHOWNORMAL)
     End Sub
     Public Sub Go_Back_To_Source_Form()
         If IsODBCSrc Then

@@ -58,7 +58,7 @@ Friend Class NavForm
         ElseIf NavChoice(2).Checked = True Then
             'Trial Tour
             ConvertViewsFlag = False
-            Call DL45.ShellExecute(DL45.MDIForm1.Handle.ToInt32, "open", "http://www.vendor-site.example/tour.htm", "", "", 1)
+            Call DL45.ShellExecute(DL45.MDIForm1.Handle.ToInt32, "open", "http://www.vendor-site.example/tour.htm", "", "", SW_SHOWNORMAL)
         End If
     End Sub
 
