@@ -40,7 +40,7 @@ Public Module Env
 
     ''' <summary>Runs the install step, which keeps an existing repository.</summary>
     Public Sub InstallRepo()
-        Dim P As Process = Process.Start(New ProcessStartInfo("bash", """" & IO.Path.Combine(RepoRoot, "001_DL45", "src", "install-repo.sh") & """") With {.UseShellExecute = False})
+        Dim P As Process = Process.Start(New ProcessStartInfo("bash", """" & IO.Path.Combine(RepoRoot, "DL45", "install-repo.sh") & """") With {.UseShellExecute = False})
         P.WaitForExit()
         Assert.Equal(0, P.ExitCode)
     End Sub

@@ -204,7 +204,7 @@ Public Class SettingsTests
         Dim Rep As String = IO.Path.Combine(IO.Path.GetTempPath(), "dlt_settings_repo.sdf")
         IO.File.Delete(Rep)
         Dim Sqlite As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Rep & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
-        Sqlite.StandardInput.Write(IO.File.ReadAllText(IO.Path.Combine(Env.RepoRoot, "001_DL45", "src", "DLRepoInit.sql")))
+        Sqlite.StandardInput.Write(IO.File.ReadAllText(IO.Path.Combine(Env.RepoRoot, "DL45", "DLRepoInit.sql")))
         Sqlite.StandardInput.Close()
         Sqlite.WaitForExit()
         Assert.Equal(0, Sqlite.ExitCode)
