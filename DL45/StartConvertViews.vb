@@ -310,9 +310,9 @@ CloseAll:
             If MR.IsClosed = False Then MR.Close()
         End If
         'Closing SourceDB and DumpDB Connection
-        If SLoadEx IsNot Nothing Then SLoadEx = Nothing
+        If SLoadEx IsNot Nothing Then SLoadEx.CloseConnection() : SLoadEx = Nothing
 
-        If DumpMap IsNot Nothing Then DumpMap = Nothing
+        If DumpMap IsNot Nothing Then DumpMap.CloseConnection() : DumpMap = Nothing
 
     End Sub
 
@@ -515,9 +515,9 @@ CloseAll:
             If MR.IsClosed = False Then MR.Close()
         End If
         'Closing SourceDB and DumpDB Connection
-        If SLoadEx IsNot Nothing Then SLoadEx = Nothing
+        If SLoadEx IsNot Nothing Then SLoadEx.CloseConnection() : SLoadEx = Nothing
 
-        If DumpMap IsNot Nothing Then DumpMap = Nothing
+        If DumpMap IsNot Nothing Then DumpMap.CloseConnection() : DumpMap = Nothing
 
     End Sub
 
@@ -740,9 +740,9 @@ CloseAll:
             If MR.IsClosed = False Then MR.Close()
         End If
         'Closing SourceDB and DumpDB Connection
-        If SLoadEx IsNot Nothing Then SLoadEx = Nothing
+        If SLoadEx IsNot Nothing Then SLoadEx.CloseConnection() : SLoadEx = Nothing
 
-        If DumpMap IsNot Nothing Then DumpMap = Nothing
+        If DumpMap IsNot Nothing Then DumpMap.CloseConnection() : DumpMap = Nothing
 
     End Sub
 
