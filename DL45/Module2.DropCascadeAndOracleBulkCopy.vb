@@ -13,8 +13,6 @@ Imports Oracle.DataAccess.Types
 Imports System.Char
 
 Imports Microsoft.SqlServer.Server
-Imports SDMFConstants
-Imports SDMFStructures
 
 
 Partial Module Module2

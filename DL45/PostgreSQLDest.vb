@@ -1,5 +1,4 @@
 Imports Npgsql
-Imports DBKernel
 
 Public Class PostgreSQLDest
     Private Isinitializing As Boolean
