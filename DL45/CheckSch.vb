@@ -110,9 +110,8 @@ er:
 
         On Error GoTo er
         Dim rc
-        ' Style 2 is AppWinStyle.MinimizedFocus. On error the message shows but the form stays
-        ' open.
-        rc = Shell(My.Application.Info.DirectoryPath & "\DataLoaderScheduler.exe", 2)
+        ' On error the message shows but the form stays open.
+        rc = Shell(My.Application.Info.DirectoryPath & "\DataLoaderScheduler.exe", AppWinStyle.MinimizedFocus)
         Label1.Text = "Data Loader is now Running"
         startit.Enabled = False
         Exit Sub

@@ -29,8 +29,7 @@ Friend Class ExcelSrc
 		Dim result As Short
 		result = MsgBox("Are you sure to cancel this session?", MsgBoxStyle.YesNo, "Confirm Cancel")
 		
-		' 6 is the Yes result of a YesNo message box.
-		If result = 6 Then
+		If result = MsgBoxResult.Yes Then
 			CloseSession()
 		End If
 	End Sub

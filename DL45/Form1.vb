@@ -26,8 +26,7 @@ Friend Class Form1
         Dim i As Integer
 
         i = MsgBox("Are you sure to cancel this session?", MsgBoxStyle.YesNo, "Confirm Cancel")
-        ' 6 is the value MsgBox returns for Yes.
-        If i = 6 Then  'Yes
+        If i = MsgBoxResult.Yes Then  'Yes
             CloseSession()
         Else                       'No
             Exit Sub

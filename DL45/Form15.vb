@@ -100,7 +100,7 @@ Err_:
     End Sub
 
     Private Sub RunButt_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles RunButt.Click
-        Dim Mode As Integer = 1
+        Dim Mode As Integer = SW_SHOWNORMAL
         Dim Ret As Integer
         Dim SesId As Integer
         Dim SessionName As String
@@ -122,7 +122,7 @@ Err_:
         If Ret = MsgBoxResult.No Then
             Exit Sub
         End If
-        ' Mode 1 opens the window normally. DLRun.exe is looked up in the application folder and
+        ' SW_SHOWNORMAL opens the window normally. DLRun.exe is looked up in the application folder and
         ' receives the ID plus ShowOutput as arguments.
         Ret = ShellExecute(Me.Handle.ToInt32(), "", "DLRun.exe", SesId & " ShowOutput", My.Application.Info.DirectoryPath, Mode)
         Exit Sub

@@ -38,8 +38,7 @@ Friend Class Form2
     Private Sub CNCL_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CNCL.Click
         Dim cmsg As Short
         cmsg = CShort(MsgBox("Are you sure to cancel this Session?", MsgBoxStyle.YesNo, "Confirm Cancel"))
-        ' 6 is the value MsgBox returns for Yes.
-        If cmsg = 6 Then CloseSession()
+        If cmsg = MsgBoxResult.Yes Then CloseSession()
     End Sub
 
     Private Sub Form2_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated

@@ -85,9 +85,9 @@ Friend Class MDIForm1
         Dim lpFile As String = "http://www.vendor.example"
         Dim lpDirectory As String = ""
         Dim lpParameters As String = ""
-        Dim nShowCmd As Integer = 1
+        Dim nShowCmd As Integer = SW_SHOWNORMAL
 
-        ' The "open" verb hands the URL to the default browser, and show command 1 opens it in a
+        ' The "open" verb hands the URL to the default browser, and SW_SHOWNORMAL opens it in a
         ' normal window.
         ShellExecute(Me.Handle.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, nShowCmd)
     End Sub
@@ -118,7 +118,7 @@ Friend Class MDIForm1
         Dim lpFile As String = "http://www.vendor-products.example/our_products.htm"
         Dim lpDirectory As String = ""
         Dim lpParameters As String = ""
-        Dim nShowCmd As Integer = 1
+        Dim nShowCmd As Integer = SW_SHOWNORMAL
 
         ShellExecute(Me.Handle.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, nShowCmd)
     End Sub
@@ -173,7 +173,7 @@ L0:
         Dim lpFile As String = "http://www.vendor.example/tour.htm"
         Dim lpDirectory As String = ""
         Dim lpParameters As String = ""
-        Dim nShowCmd As Integer = 1
+        Dim nShowCmd As Integer = SW_SHOWNORMAL
 
         ShellExecute(Me.Handle.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, nShowCmd)
     End Sub

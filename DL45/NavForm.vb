@@ -164,11 +164,11 @@ Friend Class NavForm
         iRow = 0
         Dim ColValue, ColValue1 As String
         If Not SQLAllocEnv(henv) = -1 Then
-            ' Same fetch pattern as the driver list, and 1 here is SQL_FETCH_NEXT.
-            While lRet = 0
+            ' Same fetch pattern as the driver list.
+            While lRet = SQL_SUCCESS
                 sDSN.Value = Space(1024)
                 sDRV.Value = Space(1024)
-                lRet = SQLDataSources(henv, 1, sDSN.Value, 1024, iLenDSN, sDRV.Value, 1024, iLenDescription)
+                lRet = SQLDataSources(henv, SQL_FETCH_NEXT, sDSN.Value, 1024, iLenDSN, sDRV.Value, 1024, iLenDescription)
                 ColValue = Microsoft.VisualBasic.Left(sDSN.Value, iLenDSN)
                 ColValue1 = Microsoft.VisualBasic.Left(sDRV.Value, iLenDescription)
                 If ColValue <> Space(iLenDSN) Then

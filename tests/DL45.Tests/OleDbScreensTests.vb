@@ -14,7 +14,7 @@ Public Class OleDbScreensTests
     Private Shared Function Check(ByVal Source As Integer, ByVal Target As Integer, ByVal Screen As Func(Of Form), ByVal Inputs As Action) As String()
         Dim Shown As Boolean, HasImage As Boolean
         UI.Run(Sub()
-                   If Source = 3 Then
+                   If Source = Wizard.MySQLKind Then
                        TextAndScriptTests.ChooseMySQLSource(Target)
                    Else
                        Wizard.Kinds(Source, Target)
@@ -86,13 +86,13 @@ Public Class OleDbScreensTests
 
         ' Targets, behind the MySQL source: Access, FoxPro, MS SQL.
         Assert.Equal({"Please enter the MDB File or click button to browse. If you want to connect via ODBC DSN, Please choose DSN Option"},
-                     Check(3, 1, Function() P.Forms.Form8, Sub() P.Forms.Form8.NXT.PerformClick()))
+                     Check(Wizard.MySQLKind, 1, Function() P.Forms.Form8, Sub() P.Forms.Form8.NXT.PerformClick()))
         Assert.Equal({"Either choose Directory where the files should be created or Enter VFP database filename"},
-                     Check(3, 2, Function() P.Forms.Form3, Sub()
+                     Check(Wizard.MySQLKind, 2, Function() P.Forms.Form3, Sub()
                                                                  P.Forms.Form3.FoxDir.Text = ""
                                                                  P.Forms.Form3.NXTButt.PerformClick()
                                                              End Sub))
-        Dim MSSQLDestMsgs() As String = Check(3, 4, Function() P.Forms.MSSQLDest, Sub()
+        Dim MSSQLDestMsgs() As String = Check(Wizard.MySQLKind, 4, Function() P.Forms.MSSQLDest, Sub()
                                                                                       P.Forms.MSSQLDest.SrvTBox.Text = ""
                                                                                       P.Forms.MSSQLDest.ConnButt.PerformClick()
                                                                                       P.Forms.MSSQLDest.NXT.PerformClick()

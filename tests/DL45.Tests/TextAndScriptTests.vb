@@ -78,7 +78,7 @@ Public Class TextAndScriptTests
         Dim Dir As String = NewFolder("dlt_text_fixed")
         Dim Log As String = ""
         UI.Run(Sub()
-                   Wizard.Kinds(0, 6)
+                   Wizard.Kinds(Wizard.OracleKind, 6)
                    With P.Forms.Form6
                        .OrclUsr.Text = "SCOTT"
                        .OrclPwd.Text = "tiger"
