@@ -53,10 +53,8 @@ Friend Class Form3
 	End Sub
 	
 	Private Sub Form3_Activated(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Activated
-        Dim F3 As Form
-        F3 = Me
         ' Re-centering runs on every activation, including a return from another step.
-        CenterForm(F3)
+        CenterForm(Me)
 	End Sub
 	
 	Private Sub Form3_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -392,7 +392,6 @@ Friend Class Form4
     ''' </summary>
     Function LoadColumns() As Boolean
         On Error GoTo ErrHandler
-        Dim Shash As Microsoft.VisualBasic.Collection
         Dim retval As Boolean
         Dim Connected As Boolean
         Dim UserID As String

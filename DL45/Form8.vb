@@ -62,9 +62,7 @@ Friend Class Form8
     End Sub
 
     Private Sub Form8_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
-        Dim frm As Form
-        frm = Me
-        CenterForm(frm)
+        CenterForm(Me)
     End Sub
 
     Private Sub HLP_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles HLP.Click

@@ -218,7 +218,7 @@ Partial Module Module2
                                 s2 = Format(SReader.Item(I), "yyyy-MM-dd-HH-mm-ss")
                                 Rowval = Rowval & "'" & s2 & "',"
                             Else
-                                s2 = CStr("NULL")
+                                s2 = "NULL"
                                 Rowval = Rowval & s2 & ","
                             End If
 
@@ -446,7 +446,7 @@ Partial Module Module2
                                 ' fractional seconds are dropped.
                                 dr(I) = s2
                             Else
-                                s2 = CStr("NULL")
+                                s2 = "NULL"
                                 dr(I) = SReader.Item(I)
                             End If
                         Case Else

@@ -332,14 +332,11 @@ Module Ora_to_MySQL_View
     ' returns (string)
     Function ConvertDecode(ByVal Txt As String) As String
 
-        Dim result As String = Txt
         Dim A As Integer = 0
 
         ' The caller passes only the bracketed arguments, so the keyword is put back for
         ' GetMulDecode to find.
-        result = GetMulDecode("decode" & Txt, "decode", A)
-
-        ConvertDecode = result
+        ConvertDecode = GetMulDecode("decode" & Txt, "decode", A)
     End Function
     'The result is delivered to - CaseExpArr(0)
     '

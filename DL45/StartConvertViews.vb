@@ -60,7 +60,6 @@ Partial Class StartConvertViews
         Dim ViewsConverted As Integer = 0
         Dim SecondTryMode As Boolean = False
         Dim RemoveDB As Boolean = False
-        Dim Sq As String = Chr(34)
 
         'Initilaizing Cancel Conversion Variable
         CancelSession = False

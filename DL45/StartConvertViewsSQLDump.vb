@@ -31,7 +31,6 @@ Public Class StartConvertViewsSQLDump
         Dim ErrCount As Integer = 0
         Dim SessionOK As Boolean = False
         Dim OVW As Boolean = False
-        Dim Pk As String = Chr(34)
         ' Cleared at every start so a cancel from an earlier run doesn't carry over.
         CancelSession = False
         CancelTable = False
