@@ -126,25 +126,25 @@ Public Class DLClass
             Dim x(2) As String
             x(1) = SchemaName
             If UCase(DBName) = "MYSQL" Then
-                Dim OlbcSCmd As New OdbcCommand("show tables", OdbcCn)
-                OlbcSCmd.CommandTimeout = SCmdTimeOut
-                Dim OdbcSReader As OdbcDataReader = OlbcSCmd.ExecuteReader
+                Dim OdbcSCmd As New OdbcCommand("show tables", OdbcCn)
+                OdbcSCmd.CommandTimeout = SCmdTimeOut
+                Dim OdbcSReader As OdbcDataReader = OdbcSCmd.ExecuteReader
                 L_dt.Load(OdbcSReader)
                 L_dt.Columns(0).ColumnName = "Table_Name"
                 If Not OdbcSReader.IsClosed Then
                     OdbcSReader.Close()
                 End If
-                OlbcSCmd.Dispose()
+                OdbcSCmd.Dispose()
             ElseIf UCase(DBName) = "ORACLE" Then
-                Dim OlbcSCmd As New OdbcCommand("select table_name from cat where table_type='TABLE'", OdbcCn)
-                OlbcSCmd.CommandTimeout = SCmdTimeOut
-                Dim OdbcSReader As OdbcDataReader = OlbcSCmd.ExecuteReader
+                Dim OdbcSCmd As New OdbcCommand("select table_name from cat where table_type='TABLE'", OdbcCn)
+                OdbcSCmd.CommandTimeout = SCmdTimeOut
+                Dim OdbcSReader As OdbcDataReader = OdbcSCmd.ExecuteReader
                 L_dt.Load(OdbcSReader)
                 L_dt.Columns(0).ColumnName = "Table_Name"
                 If Not OdbcSReader.IsClosed Then
                     OdbcSReader.Close()
                 End If
-                OlbcSCmd.Dispose()
+                OdbcSCmd.Dispose()
             Else
                 L_dt = OdbcCn.GetSchema("Tables", x)
             End If

@@ -309,19 +309,19 @@ L0:
         Dim LS As Integer
         Dim AllString() As String = {}
         Dim LimLen As Short
-        Dim MaxFields As Boolean
+        Dim IsValid As Boolean
 
-        MaxFields = True
+        IsValid = True
         If Init Then
             If TextQ = "" Then
                 AllString = VB.Split(TLine, SFormat)
             Else
-                MyTrim(TLine, AllString, MaxFields, SFormat)
+                SplitQuoted(TLine, AllString, IsValid, SFormat)
             End If
             If VB.Len(TextQ) = 0 Then
                 NoOfCols = UBound(AllString) + 1
             Else
-                If MaxFields Then
+                If IsValid Then
                     NoOfCols = UBound(AllString) + 1
                 Else
                     ' Only the first line decides validity. NXTButt_Click refuses to continue
@@ -354,11 +354,11 @@ L0:
             If VB.Len(TextQ) = 0 Then
                 AllString = VB.Split(TLine, SFormat)
             Else
-                MyTrim(TLine, AllString, MaxFields, SFormat)
+                SplitQuoted(TLine, AllString, IsValid, SFormat)
             End If
-            ' A line MyTrim rejects leaves its added row empty and n unchanged, so the next line
+            ' A line SplitQuoted rejects leaves its added row empty and n unchanged, so the next line
             ' writes to the same row index.
-            If Not MaxFields Then
+            If Not IsValid Then
                 Exit Sub
             End If
             ' A single-field line goes into cell 0 as read, without ChopQ.
@@ -509,15 +509,13 @@ L0:
     Private Function GetPathExt(ByVal FName As String) As String
         Dim i As Short
         Dim DPos As Short
-        Dim Fptr As String
         DPos = 0
         For i = 1 To Len(FName)
             If Mid(FName, i, 1) = "." Then DPos = i
         Next
         ' Takes the text after the last dot: "a.csv" gives "*.csv". With no dot, DPos stays 0 and
         ' the whole name follows "*.".
-        Fptr = VB.Right(FName, Len(FName) - DPos)
-        GetPathExt = "*." & Fptr
+        GetPathExt = "*." & VB.Right(FName, Len(FName) - DPos)
     End Function
 
     ''' <summary>

@@ -134,7 +134,7 @@ Friend Class Form11Poll
         ElseIf TQ.SelectedIndex = 1 Then
             TextQ = "'"
         ElseIf TQ.SelectedIndex = 2 Then
-            ' An empty TextQ makes the preview split with plain Split instead of MyTrim.
+            ' An empty TextQ makes the preview split with plain Split instead of SplitQuoted.
             TextQ = ""
         Else
             TextQ = TQ.Text
@@ -162,7 +162,7 @@ Friend Class Form11Poll
         Dim oStream As New StreamReader(TxtFile.Text)
 
         ' At most 100 preview rows. n advances only when a data row is stored, so the header line
-        ' and lines rejected by MyTrim do not count.
+        ' and lines rejected by SplitQuoted do not count.
         Do While Not oStream.EndOfStream And n < 100
             Contents = oStream.ReadLine()
             TextPreview.Text = TextPreview.Text & IIf(Len(TextPreview.Text) = 0, "", vbCrLf) & Contents
@@ -195,7 +195,7 @@ Err1:
             If TextQ = "" Then
                 mArr = Split(TLine, SFormat)
             Else
-                MyTrim(TLine, mArr, IsValid, SFormat)
+                SplitQuoted(TLine, mArr, IsValid, SFormat)
             End If
             If Len(TextQ) = 0 Then
                 NoOfCols = UBound(mArr) + 1
@@ -239,7 +239,7 @@ Err1:
             If Len(TextQ) = 0 Then
                 mArr = Split(TLine, SFormat)
             Else
-                MyTrim(TLine, mArr, IsValid, SFormat)
+                SplitQuoted(TLine, mArr, IsValid, SFormat)
             End If
 
             If Not IsValid Then
@@ -384,15 +384,13 @@ Err1:
     Private Function GetPathExt(ByVal FName As String) As String
         Dim i As Short
         Dim LastIndex As Short = 0
-        Dim TabName As String
 
         For i = 1 To Len(FName)
             If Mid(FName, i, 1) = "." Then
                 LastIndex = i
             End If
         Next i
-        TabName = Strings.Right(FName, Len(FName) - LastIndex)
-        GetPathExt = "*." & TabName
+        GetPathExt = "*." & Strings.Right(FName, Len(FName) - LastIndex)
     End Function
 
     ''' <summary>
@@ -401,15 +399,13 @@ Err1:
     Private Function GetFileName(ByVal FName As String) As String
         Dim i As Short
         Dim LastIndex As Short = 0
-        Dim TabName As String
 
         For i = 1 To Len(FName)
             If Mid(FName, i, 1) = "\" Then
                 LastIndex = i
             End If
         Next i
-        TabName = Strings.Right(FName, Len(FName) - LastIndex)
-        GetFileName = TabName
+        GetFileName = Strings.Right(FName, Len(FName) - LastIndex)
     End Function
 
     ''' <summary>

@@ -526,8 +526,8 @@ L0:
     Public Sub DropMSSQLTableCascade(ByVal OwnName As String, ByVal TabName As String)
         Dim DLCObj As DLClass
         Dim Cmd As DbCommand
-        Dim GetFK As DbDataReader = Nothing
-        Dim GetTK As DbDataReader = Nothing
+        Dim PKRdr As DbDataReader = Nothing
+        Dim FKRdr As DbDataReader = Nothing
         Dim SqlStmt As String
         'Get the Primary Key constraint of the table, then all Foreign Key constraints referencing it,
         'and drop each of them with ALTER TABLE [Owner].[Table] DROP CONSTRAINT [Constraint]
@@ -536,12 +536,12 @@ L0:
         DLCObj = New DLClass
         DLCObj.OpenConnection(DConn, DConnType, DDB_Renamed)
         Try
-            GetFK = DLCObj.GetReader("select CONSTRAINT_NAME from INFORMATION_SCHEMA.TABLE_CONSTRAINTS where TABLE_NAME='" & Replace(TabName, "'", "''") & "' AND TABLE_SCHEMA='" & Replace(OwnName, "'", "''") & "' AND CONSTRAINT_TYPE='PRIMARY KEY'")
-            ' The first Read happens before the loop, so GetFK(0) is valid on entry. The loop ends
+            PKRdr = DLCObj.GetReader("select CONSTRAINT_NAME from INFORMATION_SCHEMA.TABLE_CONSTRAINTS where TABLE_NAME='" & Replace(TabName, "'", "''") & "' AND TABLE_SCHEMA='" & Replace(OwnName, "'", "''") & "' AND CONSTRAINT_TYPE='PRIMARY KEY'")
+            ' The first Read happens before the loop, so PKRdr(0) is valid on entry. The loop ends
             ' when the next Read returns False.
-            GetFK.Read()
+            PKRdr.Read()
 
-            If GetFK.HasRows Then
+            If PKRdr.HasRows Then
                 While True
 
                     SqlStmt = "select FK.TABLE_SCHEMA, FK.TABLE_NAME,FK.CONSTRAINT_NAME from INFORMATION_SCHEMA.TABLE_CONSTRAINTS FK,"
@@ -550,31 +550,31 @@ L0:
                     SqlStmt &= "          RF.CONSTRAINT_NAME=FK.CONSTRAINT_NAME and"
                     ' Referencing keys are matched through the name of the referenced primary key
                     ' constraint.
-                    SqlStmt &= "   RF.UNIQUE_CONSTRAINT_NAME='" & Replace(CStr(GetFK(0)), "'", "''") & "'"
+                    SqlStmt &= "   RF.UNIQUE_CONSTRAINT_NAME='" & Replace(CStr(PKRdr(0)), "'", "''") & "'"
 
-                    GetTK = DLCObj.GetReader(SqlStmt)
+                    FKRdr = DLCObj.GetReader(SqlStmt)
 
-                    If GetTK.HasRows Then
+                    If FKRdr.HasRows Then
                         'do this. there may be several
                         SetLogTxt("T", vbCrLf & "Droping referencing Foreign Key constraints")
-                        While GetTK.Read
+                        While FKRdr.Read
                             ' The schema, table and constraint come from INFORMATION_SCHEMA and are
                             ' bracketed as identifiers.
-                            SqlStmt = " ALTER TABLE [" & GetTK(0) & "].[" & GetTK(1) & "] DROP CONSTRAINT [" & GetTK(2) & "]"
+                            SqlStmt = " ALTER TABLE [" & FKRdr(0) & "].[" & FKRdr(1) & "] DROP CONSTRAINT [" & FKRdr(2) & "]"
                             Cmd = DLCObj.GetCommand(SqlStmt)
                             Cmd.ExecuteNonQuery()
                             Cmd.Dispose()
                         End While
                     End If
                     ' The inner reader is closed before the next key's query opens a new one.
-                    If Not GetTK.IsClosed Then GetTK.Close()
+                    If Not FKRdr.IsClosed Then FKRdr.Close()
 
-                    If Not GetFK.Read() Then Exit While
+                    If Not PKRdr.Read() Then Exit While
                 End While
             End If
         Finally
-            If GetTK IsNot Nothing AndAlso Not GetTK.IsClosed Then GetTK.Close()
-            If GetFK IsNot Nothing AndAlso Not GetFK.IsClosed Then GetFK.Close()
+            If FKRdr IsNot Nothing AndAlso Not FKRdr.IsClosed Then FKRdr.Close()
+            If PKRdr IsNot Nothing AndAlso Not PKRdr.IsClosed Then PKRdr.Close()
             DLCObj.CloseConnection()
         End Try
 

@@ -1213,9 +1213,9 @@ L13:
         ' The log file is opened, appended and closed for every message, so each message is on
         ' disk once logged.
         If LogFname.Length > 0 Then
-            Dim SWteam As New IO.StreamWriter(LogFname, True)
-            SWteam.WriteLine(Msg)
-            SWteam.Close()
+            Dim sw As New IO.StreamWriter(LogFname, True)
+            sw.WriteLine(Msg)
+            sw.Close()
         End If
         Exit Sub
 

@@ -5,7 +5,7 @@ Module TextModule
     ''' Splits txt on DF into c; a field opening with TextQ runs to the next TextQ, so it may hold
     ''' DF and keeps its quotes. With a comma and a double quote, a,"b,c",d gives a / "b,c" / d.
     ''' </summary>
-    Public Sub MyTrim(txt As String, ByRef c() As String, ByRef SuccessFlag As Boolean, ByVal DF As String)
+    Public Sub SplitQuoted(txt As String, ByRef c() As String, ByRef SuccessFlag As Boolean, ByVal DF As String)
 
         'Parsing text string into coma separated
         ' string c() and make check it
@@ -78,11 +78,7 @@ Module TextModule
         Next UB
     End Sub
     Function ChopQ(txt As String, TxtQ As String) As String
-
-        Dim ret As String
-
-        ret = Replace(txt, TxtQ, "")
-        Return ret
+        Return Replace(txt, TxtQ, "")
     End Function
     Public Sub RetSelCols(ByRef TCols() As String, ByRef CSDCols() As SrcDCols)
         Dim COuntSel As Short
