@@ -92,8 +92,8 @@ Public Class DBBrowser
 
                     tvn3 = tvn2.Nodes.Add("Column", lastcolumn, 2, 2)
                 Next
+                dtx.Dispose()
             End If
-            If dtx IsNot Nothing Then dtx.Dispose()
             o.CloseConnection()
             o = Nothing
         Next

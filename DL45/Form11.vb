@@ -335,8 +335,8 @@ L0:
             ReDim CNames(UBound(AllString))
             For LS = 0 To UBound(AllString)
                 If ChkNames.CheckState = System.Windows.Forms.CheckState.Checked Then
-                    DG.Columns.Add("Col" & LS, ChopQ(AllString(LS), TextQ))
                     CNames(LS) = ChopQ(AllString(LS), TextQ)
+                    DG.Columns.Add("Col" & LS, CNames(LS))
                 Else
                     ' F1, F2, ... are the names the text driver gives columns when there is no
                     ' header row.

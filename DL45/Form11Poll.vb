@@ -215,8 +215,8 @@ Err1:
             For i = 0 To UBound(mArr)
 
                 If ChkNames.CheckState = CheckState.Checked Then
-                    DG.Columns.Add("Col" & CStr(i), ChopQ(mArr(i), TextQ))
                     CNames(i) = ChopQ(mArr(i), TextQ)
+                    DG.Columns.Add("Col" & CStr(i), CNames(i))
                 Else
 
                     DG.Columns.Add("Col" & CStr(i), "F" & Trim(Str(i + 1)))

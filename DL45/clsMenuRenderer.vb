@@ -118,7 +118,6 @@ Public Class clsMenuRenderer
                 ' we're a topmost item that's selected
                 Dim rect As New Rectangle(3, 2, e.Item.Width - 6, e.Item.Height - 4)
                 Dim bg As New LinearGradientBrush(rect, clsColors.clrSelectedBG_White, clsColors.clrSelectedBG_Header_Blue, LinearGradientMode.Vertical)
-                Dim SelectedBorderBrush As New SolidBrush(clsColors.clrToolstripBtn_Border)
 
                 e.Graphics.FillRectangle(bg, rect)
                 ' The inner outline uses the border colour. The white outline is 1 px further out
@@ -126,7 +125,6 @@ Public Class clsMenuRenderer
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, clsColors.clrToolstripBtn_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, Color.White)
                 bg.Dispose()
-                SelectedBorderBrush.Dispose()
 
                 e.Item.ForeColor = Color.White
 
@@ -134,12 +132,10 @@ Public Class clsMenuRenderer
                 ' we're in a dropdown and selected
                 Dim rect As New Rectangle(4, 2, e.Item.Width - 6, e.Item.Height - 4)
                 Dim bg As New LinearGradientBrush(rect, clsColors.clrSelectedBG_White, clsColors.clrSelectedBG_Blue, LinearGradientMode.Vertical)
-                Dim SelectedBorderBrush As New SolidBrush(clsColors.clrSelectedBG_Border)
 
                 e.Graphics.FillRectangle(bg, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 6, clsColors.clrSelectedBG_Border)
                 bg.Dispose()
-                SelectedBorderBrush.Dispose()
 
                 e.Item.ForeColor = Color.Black
 
@@ -151,13 +147,11 @@ Public Class clsMenuRenderer
 
                 Dim rect As New Rectangle(3, 2, e.Item.Width - 6, e.Item.Height - 4)
                 Dim bg As New LinearGradientBrush(rect, Color.LightGray, Color.SlateGray, LinearGradientMode.Vertical)
-                Dim SelectedBorderBrush As New SolidBrush(clsColors.clrSelectedBG_Drop_Border)
 
                 e.Graphics.FillRectangle(bg, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, clsColors.clrSelectedBG_Drop_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, Color.White)
                 bg.Dispose()
-                SelectedBorderBrush.Dispose()
 
                 e.Item.ForeColor = Color.White
             End If
