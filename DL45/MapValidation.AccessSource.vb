@@ -179,8 +179,7 @@ Partial Module MapValidation
             Case "MSSQL"
                 Select Case UCase(Trim(SDT))
                     ' Accepted destinations are split over two branches that both leave DstrDT
-                    ' unchanged, numeric types in the first and
-                    ' character types in the second.
+                    ' unchanged, numeric types in the first and character types in the second.
                     Case "INTEGER", "DOUBLE", "LONG", "SINGLE", "CURRENCY"
                         'Exact numerics	
                         'bigint	

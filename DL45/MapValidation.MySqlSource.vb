@@ -197,8 +197,8 @@ Partial Module MapValidation
                             validstring = validstring & vbNewLine + "Invalid Datatype Mapping." & vbNewLine + "Src Col Name :" + SCN + vbNewLine + "Dest Col Name:" + DCN + vbNewLine + "Source Datatype:" + SDT + vbNewLine + "Dest. Datatype:" + DDT
                         End If
                 End Select
-            ' For SQL Server, numeric sources are accepted into numeric types
-            ' or the text types listed in the ElseIf.
+            ' For SQL Server, numeric sources are accepted into numeric types or the text types
+            ' listed in the ElseIf.
             Case "MSSQL"
                 Select Case UCase(Trim(SDT))
                     Case "BIT", "TINYINT", "SMALLINT", "MEDIUMINT", "BIGINT", "INTEGER", "FLOAT", "DOUBLE", "DECIMAL", "INT", "UNSIGNEDINT"
