@@ -148,7 +148,7 @@ Friend Class Form9
         ORCLDSNList.Enabled = False
 
         OrclUsr.Text = My.Settings.OraTgtUserName
-        OrclPwd.Text = My.Settings.OraTgtPwd
+        OrclPwd.Text = UnprotectPwd(My.Settings.OraTgtPwd)
         HostOrIP.Text = My.Settings.OraTgtHostName
         TB_SID.Text = My.Settings.OraTgtSID
         TB_PORTNO.Text = My.Settings.OraTgtPort
@@ -178,7 +178,7 @@ Friend Class Form9
         If ValidTxt.Text = "Succesfully connected to Oracle" Then
             Try
                 My.Settings.OraTgtUserName = OrclUsr.Text
-                My.Settings.OraTgtPwd = OrclPwd.Text
+                My.Settings.OraTgtPwd = ProtectPwd(OrclPwd.Text)
                 My.Settings.OraTgtHostName = HostOrIP.Text
                 My.Settings.OraTgtSID = TB_SID.Text
                 My.Settings.OraTgtPort = TB_PORTNO.Text

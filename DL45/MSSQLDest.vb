@@ -89,7 +89,7 @@ Friend Class MSSQLDest
         Try
             SrvTBox.Text = My.Settings.MSQTgtServer
             UserTBox.Text = My.Settings.MSQTgtUserName
-            PassTbox.Text = My.Settings.MSQTgtPwd
+            PassTbox.Text = UnprotectPwd(My.Settings.MSQTgtPwd)
             If My.Settings.MSQTgtAuthentication = "Windows" Then
                 Option1.Checked = True
             Else
@@ -229,7 +229,7 @@ ErrHand:
 
             My.Settings.MSQTgtServer = SrvTBox.Text
             My.Settings.MSQTgtUserName = UserTBox.Text
-            My.Settings.MSQTgtPwd = PassTbox.Text
+            My.Settings.MSQTgtPwd = ProtectPwd(PassTbox.Text)
             If Option1.Checked Then
                 My.Settings.MSQTgtAuthentication = "Windows"
             Else

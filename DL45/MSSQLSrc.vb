@@ -125,7 +125,7 @@ Friend Class MSSQLSrc
 
             SrvTBox.Text = My.Settings.MSQSrcServer
             UserTBox.Text = My.Settings.MSQSrcUserName
-            PassTbox.Text = My.Settings.MSQSrcPwd
+            PassTbox.Text = UnprotectPwd(My.Settings.MSQSrcPwd)
             ' Any value other than "Windows" selects server login. The user and password boxes are
             ' enabled here directly because Option2's handler returns early during initialisation.
             If My.Settings.MSQSrcAuthentication = "Windows" Then
@@ -350,7 +350,7 @@ ErrSub:
             ' Choices are saved only when moving on. If saving throws, navigation still continues.
             My.Settings.MSQSrcServer = SrvTBox.Text
             My.Settings.MSQSrcUserName = UserTBox.Text
-            My.Settings.MSQSrcPwd = PassTbox.Text
+            My.Settings.MSQSrcPwd = ProtectPwd(PassTbox.Text)
             If Option1.Checked Then
                 My.Settings.MSQSrcAuthentication = "Windows"
             Else

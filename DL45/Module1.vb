@@ -809,6 +809,24 @@ ErrPos:
         DL.CloseConnection()
         Return Cols
     End Function
+    ''' <summary>
+    ''' The connection screens keep their saved password encrypted for the current user. A value
+    ''' that does not decrypt, such as one saved before in plain text, is read as it stands.
+    ''' ProtectedData is found by name: a reference to System.Security would let its
+    ''' Cryptography.Xml namespace hide System.Xml in files that import System.Security.Cryptography.
+    ''' </summary>
+    Private ReadOnly ProtectedData As Type = Type.GetType("System.Security.Cryptography.ProtectedData, System.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")
+    Private Const CurrentUserScope As Integer = 0
+    Public Function ProtectPwd(ByVal Pwd As String) As String
+        Return Convert.ToBase64String(ProtectedData.GetMethod("Protect").Invoke(Nothing, New Object() {Encoding.UTF8.GetBytes(Pwd), Nothing, CurrentUserScope}))
+    End Function
+    Public Function UnprotectPwd(ByVal Saved As String) As String
+        Try
+            Return Encoding.UTF8.GetString(ProtectedData.GetMethod("Unprotect").Invoke(Nothing, New Object() {Convert.FromBase64String(Saved), Nothing, CurrentUserScope}))
+        Catch
+            Return Saved
+        End Try
+    End Function
     Public Sub GotoDestForm()
         If SQLDumpViews Then
             StartConvertViewsSQLDump.Show()

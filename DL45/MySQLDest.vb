@@ -88,7 +88,7 @@ Friend Class MySQLDest
         SrvTBox.Text = My.Settings.MyTgtServer
         PortTBox.Text = My.Settings.MyTgtPort
         UserTBox.Text = My.Settings.MyTgtUserName
-        PassTbox.Text = My.Settings.MyTgtPwd
+        PassTbox.Text = UnprotectPwd(My.Settings.MyTgtPwd)
 
         SSLCombo.Text = "<None>"
         MyPanelCollapse()
@@ -157,7 +157,7 @@ Friend Class MySQLDest
             My.Settings.MyTgtServer = SrvTBox.Text
             My.Settings.MyTgtPort = PortTBox.Text
             My.Settings.MyTgtUserName = UserTBox.Text
-            My.Settings.MyTgtPwd = PassTbox.Text
+            My.Settings.MyTgtPwd = ProtectPwd(PassTbox.Text)
             My.Settings.Save()
             Me.Close()
             If ConvertViewsFlag Then

@@ -116,7 +116,7 @@ Friend Class MySQLSrc
         SrvTBox.Text = My.Settings.MySrcServer
         PortTBox.Text = My.Settings.MySrcPort
         UserTBox.Text = My.Settings.MySrcUserName
-        PassTbox.Text = My.Settings.MySrcPwd
+        PassTbox.Text = UnprotectPwd(My.Settings.MySrcPwd)
         MyPanelCollapse()
 
         If ConvertViewsFlag = True Then
@@ -309,7 +309,7 @@ ErrorHandler:
             My.Settings.MySrcServer = SrvTBox.Text
             My.Settings.MySrcPort = PortTBox.Text
             My.Settings.MySrcUserName = UserTBox.Text
-            My.Settings.MySrcPwd = PassTbox.Text
+            My.Settings.MySrcPwd = ProtectPwd(PassTbox.Text)
             My.Settings.Save()
         Catch ex As Exception
             MsgBox(ex.Message)

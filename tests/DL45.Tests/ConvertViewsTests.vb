@@ -343,6 +343,15 @@ Public Class ConvertViewsTests
                        F.Form9.OrclPwd.Text = "tiger"
                        F.Form9.ConnButt.PerformClick()
                        F.Form9.NXTButt.PerformClick()
+                       ' Both screens saved their password not as typed, and new ones read it back.
+                       Assert.NotEqual(MyPwd, DL45.My.MySettings.Default.MySrcPwd)
+                       Assert.NotEqual("tiger", DL45.My.MySettings.Default.OraTgtPwd)
+                       Using S As New MySQLSrc, O As New Form9
+                           S.Show()
+                           O.Show()
+                           Assert.Equal(MyPwd, S.PassTbox.Text)
+                           Assert.Equal("tiger", O.OrclPwd.Text)
+                       End Using
                        F.StartConvertViews.StartButton.PerformClick()
                        Assert.Contains("View v_emp Created Successfully", F.StartConvertViews.LogTxt.Text)
                        Ora.OpenConnection(OraConn, "ODAC", "ORACLE")
