@@ -335,7 +335,9 @@ L0:
                     Param1 = IDLC.CreateParameter
                     Param1.ParameterName = EncChr & Replace(SDR.GetName(RowPos), " ", "_")
 
-                    If SDR.GetFieldType(RowPos).FullName = "System.Date" Then
+                    If IsDBNull(SDR.GetValue(RowPos)) Then
+                        Param1.Value = DBNull.Value
+                    ElseIf SDR.GetFieldType(RowPos).FullName = "System.Date" Then
                         If DDB_Renamed = "MySQL" Or DDB_Renamed = "MSSQL" Then
                             Param1.Value = Format(SDR.GetValue(RowPos), "yyyy-MM-dd")
                         Else
@@ -351,8 +353,6 @@ L0:
                             Param1.Value = Format(SDR.GetValue(RowPos), "dd-MM-yyyy HH:mm:ss")
                         End If
                     Else
-                        ' In row 1 a null value passes through as DBNull from GetValue. Later rows
-                        ' set DBNull explicitly.
                         Param1.Value = SDR.GetValue(RowPos)
                     End If
                     IDLC.Parameters.Add(Param1)
