@@ -536,7 +536,11 @@ L0:
         DLCObj = New DLClass
         DLCObj.OpenConnection(DConn, DConnType, DDB_Renamed)
         Try
-            PKRdr = DLCObj.GetReader("select CONSTRAINT_NAME from INFORMATION_SCHEMA.TABLE_CONSTRAINTS where TABLE_NAME='" & Replace(TabName, "'", "''") & "' AND TABLE_SCHEMA='" & Replace(OwnName, "'", "''") & "' AND CONSTRAINT_TYPE='PRIMARY KEY'")
+            ' Both lists are read into tables first, as a connection without multiple active result
+            ' sets refuses a second reader or a command while a reader is open.
+            Dim PKs As New DataTable
+            PKs.Load(DLCObj.GetReader("select CONSTRAINT_NAME from INFORMATION_SCHEMA.TABLE_CONSTRAINTS where TABLE_NAME='" & Replace(TabName, "'", "''") & "' AND TABLE_SCHEMA='" & Replace(OwnName, "'", "''") & "' AND CONSTRAINT_TYPE='PRIMARY KEY'"))
+            PKRdr = PKs.CreateDataReader()
             ' The first Read happens before the loop, so PKRdr(0) is valid on entry. The loop ends
             ' when the next Read returns False.
             PKRdr.Read()
@@ -552,7 +556,9 @@ L0:
                     ' constraint.
                     SqlStmt &= "   RF.UNIQUE_CONSTRAINT_NAME='" & Replace(CStr(PKRdr(0)), "'", "''") & "'"
 
-                    FKRdr = DLCObj.GetReader(SqlStmt)
+                    Dim FKs As New DataTable
+                    FKs.Load(DLCObj.GetReader(SqlStmt))
+                    FKRdr = FKs.CreateDataReader()
 
                     If FKRdr.HasRows Then
                         'do this. there may be several
