@@ -374,7 +374,7 @@ Module MSSQL_To_MySQLView
             ElseIf DayString.ToUpper = "DAY" Then
                 DayString = "'%d'"
             ElseIf DayString.ToUpper = "WEEK" Then
-                DayString = "'%w'"
+                DayString = "'%U'"
             ElseIf DayString.ToUpper = "WEEKDAY" Then
                 DayString = "'%W'"
             End If
@@ -448,7 +448,7 @@ Module MSSQL_To_MySQLView
             ElseIf DayString.ToUpper = "DAY" Then
                 DayString = "'%d'"
             ElseIf DayString.ToUpper = "WEEK" Then
-                DayString = "'%w'"
+                DayString = "'%U'"
             ElseIf DayString.ToUpper = "WEEKDAY" Then
                 DayString = "'%W'"
             End If
@@ -537,6 +537,7 @@ Module MSSQL_To_MySQLView
         Dim FuncPosEnd As Integer = 0
         Dim StrQuateFound As Boolean = False
         Dim ConcatFound As Boolean = False
+        Dim ParenDepth As Integer = 0
 
         ' Rewrites a select-list item joined with + into CONCAT, e.g. , 'A' + Name AS X becomes
         ' ,CONCAT( 'A' , Name ) AS X. The item must follow a comma and end with an AS alias.
@@ -568,7 +569,9 @@ Module MSSQL_To_MySQLView
                 Next
 
                 StrQuateFound = False
+                ParenDepth = 0
 
+                ' An AS inside parentheses, such as the one in CAST(x AS Char), is no alias.
                 For i = CurPos To Len(Txt)
 
                     If Mid(Txt, i, 1) = "'" Then
@@ -578,8 +581,12 @@ Module MSSQL_To_MySQLView
                         Else
                             StrQuateFound = True
                         End If
+                    ElseIf Mid(Txt, i, 1) = "(" And Not StrQuateFound Then
+                        ParenDepth = ParenDepth + 1
+                    ElseIf Mid(Txt, i, 1) = ")" And Not StrQuateFound Then
+                        ParenDepth = ParenDepth - 1
                     ElseIf Mid(Txt.ToUpper, i, 2) = "AS" And (Mid(Txt.ToUpper, i - 1, 1) = " " Or Mid(Txt.ToUpper, i - 1, 1) = ")" Or Mid(Txt.ToUpper, i - 1, 1) = "'") And Mid(Txt.ToUpper, i + 2, 1) = " " Then
-                        If Not StrQuateFound Then
+                        If Not StrQuateFound And ParenDepth <= 0 Then
                             FroPos = i
                             Exit For
                         End If
@@ -599,10 +606,10 @@ Module MSSQL_To_MySQLView
                 ' Every + in the item becomes an argument separator.
                 Col = Replace(Col, "+", ",")
 
-                ' With a parenthesis present, CONCAT is written in front of the first one, so
+                ' When the item begins with a parenthesis, CONCAT is written in front of it, so
                 ' those parentheses must enclose the whole concatenation; e.g. ('A' + Name)
                 ' becomes CONCAT('A' , Name).
-                If InStr(Col, "(") > 0 Then
+                If Left(Trim(Mid(Col, 2)), 1) = "(" Then
                     Col = Replace(Col, "(", "CONCAT(", , 1)
                 Else
                     ' FroPos always exceeds the length of Col, so the middle Mid takes the rest of

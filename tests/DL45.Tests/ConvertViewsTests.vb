@@ -118,6 +118,12 @@ Public Class ConvertViewsTests
         ' TOP n goes alone when PERCENT is only part of a later column name.
         Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e"))
+        ' A literal joined to a function call or a converted value is wrapped in CONCAT whole; a
+        ' CAST to int after another CAST is rewritten; the week part gives the week of the year.
+        Assert.Equal("CREATE VIEW v AS SELECT e.id,CONCAT( 'Mr ' , UPPER(e.last) ) AS n,CONCAT( 'No ' , CAST(e.id AS Char) ) AS c FROM emp e",
+                     MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT e.id, 'Mr ' + UPPER(e.last) AS n, 'No ' + CONVERT(varchar,e.id) AS c FROM emp e"))
+        Assert.Equal("CREATE VIEW v AS SELECT CAST(e.a AS varchar(10)) AS a, CAST(e.b as decimal) AS b, DATE_FORMAT(e.hired,'%U') AS w, DATE_FORMAT(e.hired,'%U') AS p FROM emp e",
+                     MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT CAST(e.a AS varchar(10)) AS a, CAST(e.b AS int) AS b, DATENAME(week,e.hired) AS w, DATEPART(week,e.hired) AS p FROM emp e"))
         ' STUFF ... FOR XML PATH has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names"))
