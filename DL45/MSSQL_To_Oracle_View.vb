@@ -47,20 +47,24 @@ Module MSSQL_To_Oracle_View
         End If
 
         '02/06/2016
-        Out = Replace(Out, " CASE ", " DECODE(", , , CompareMethod.Text)
-        Out = Replace(Out, ",CASE ", ",DECODE(", , , CompareMethod.Text)
-        Out = Replace(Out, "(CASE ", "(DECODE(", , , CompareMethod.Text)
-        Out = Replace(Out, vbCrLf & "CASE ", vbCrLf & "DECODE(", , , CompareMethod.Text)
-        Out = Replace(Out, vbCr & "CASE ", vbCr & "DECODE(", , , CompareMethod.Text)
-        Out = Replace(Out, vbLf & "CASE ", vbLf & "DECODE(", , , CompareMethod.Text)
-        Out = Replace(Out, " WHEN ", ",", , , CompareMethod.Text)
-        Out = Replace(Out, " THEN ", ",", , , CompareMethod.Text)
-        Out = Replace(Out, " ELSE ", ",", , , CompareMethod.Text)
-        Out = Replace(Out, " END ", ") ", , , CompareMethod.Text)
-        Out = Replace(Out, " END,", "),", , , CompareMethod.Text)
-        Out = Replace(Out, " END" & vbCrLf, ")" & vbCrLf, , , CompareMethod.Text)
-        Out = Replace(Out, " END" & vbCr, ")" & vbCr, , , CompareMethod.Text)
-        Out = Replace(Out, " END" & vbLf, ")" & vbLf, , , CompareMethod.Text)
+        ' A simple CASE becomes DECODE. A searched CASE (CASE WHEN) has no DECODE form, so when the
+        ' view holds one every CASE stays as written, which Oracle takes as well.
+        If Not Text.RegularExpressions.Regex.IsMatch(Out, "\bCASE\s+WHEN\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            Out = Replace(Out, " CASE ", " DECODE(", , , CompareMethod.Text)
+            Out = Replace(Out, ",CASE ", ",DECODE(", , , CompareMethod.Text)
+            Out = Replace(Out, "(CASE ", "(DECODE(", , , CompareMethod.Text)
+            Out = Replace(Out, vbCrLf & "CASE ", vbCrLf & "DECODE(", , , CompareMethod.Text)
+            Out = Replace(Out, vbCr & "CASE ", vbCr & "DECODE(", , , CompareMethod.Text)
+            Out = Replace(Out, vbLf & "CASE ", vbLf & "DECODE(", , , CompareMethod.Text)
+            Out = Replace(Out, " WHEN ", ",", , , CompareMethod.Text)
+            Out = Replace(Out, " THEN ", ",", , , CompareMethod.Text)
+            Out = Replace(Out, " ELSE ", ",", , , CompareMethod.Text)
+            Out = Replace(Out, " END ", ") ", , , CompareMethod.Text)
+            Out = Replace(Out, " END,", "),", , , CompareMethod.Text)
+            Out = Replace(Out, " END" & vbCrLf, ")" & vbCrLf, , , CompareMethod.Text)
+            Out = Replace(Out, " END" & vbCr, ")" & vbCr, , , CompareMethod.Text)
+            Out = Replace(Out, " END" & vbLf, ")" & vbLf, , , CompareMethod.Text)
+        End If
 
         ' Each helper rescans the whole text, so every step sees what the steps before it
         ' produced.

@@ -147,6 +147,9 @@ Public Class ConvertViewsTests
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT DATEADD(hour,2,e.hired) AS a FROM emp e"))
         Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'"))
+        ' A searched CASE has no DECODE form: it stays as written.
+        Assert.Equal("CREATE VIEW v AS SELECT e.id, CASE WHEN e.x > 1 THEN 'a' ELSE 'b' END AS k FROM emp e",
+                     MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT e.id, CASE WHEN e.x > 1 THEN 'a' ELSE 'b' END AS k FROM emp e"))
         ' STUFF ... FOR XML PATH has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names"))
