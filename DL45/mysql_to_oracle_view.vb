@@ -84,7 +84,7 @@ Module mysql_to_oracle_view
         'TO_CHAR(hiredate,'dd')     DAY
         'TO_CHAR(hiredate,'ddd')    DAYOFYEAR
         'TO_CHAR(hiredate,'Day')    DAYNAME
-        'TO_CHAR(hiredate,'hh')     HOUR
+        'TO_CHAR(hiredate,'HH24')   HOUR
         'TO_CHAR(hiredate,'mi')     MINUTE
         'TO_CHAR(hiredate,'ss')     SECOND
 
@@ -101,7 +101,7 @@ Module mysql_to_oracle_view
         '%Y     yyyy
         '%H     HH24
         '%h     hh
-        '%I     HH24
+        '%I     hh
         '%i     mi
         '%s     ss
         sConvertedTxt = DateFormat2ToChar(sConvertedTxt)
@@ -171,7 +171,7 @@ Module mysql_to_oracle_view
             ElseIf FunName.ToUpper() = "DAYNAME" Then
                 sDateFormat = "'Day'"
             ElseIf FunName.ToUpper() = "HOUR" Then
-                sDateFormat = "'hh'"
+                sDateFormat = "'HH24'"
             ElseIf FunName.ToUpper() = "MINUTE" Then
                 sDateFormat = "'mi'"
             ElseIf FunName.ToUpper() = "SECOND" Then
@@ -697,7 +697,7 @@ Module mysql_to_oracle_view
 
         FunTxt = Replace(FunTxt, "%H", "HH24", , , CompareMethod.Binary)
         FunTxt = Replace(FunTxt, "%h", "hh", , , CompareMethod.Binary)
-        FunTxt = Replace(FunTxt, "%I", "HH24", , , CompareMethod.Binary)
+        FunTxt = Replace(FunTxt, "%I", "hh", , , CompareMethod.Binary)
         FunTxt = Replace(FunTxt, "%i", "mi", , , CompareMethod.Binary)
         FunTxt = Replace(FunTxt, "%s", "ss", , , CompareMethod.Binary)
 
@@ -832,13 +832,17 @@ Module mysql_to_oracle_view
         sEndPart = ""
 
 
-        nPosStart = InStr(Txt.ToUpper(), "LIMIT")
+        ' LIMIT counts only as a word of its own, so a name such as credit_limit or "limit" is
+        ' no clause.
+        Dim oLimit As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(Txt, "(?<![\w""])LIMIT(?![\w""])", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        nPosStart = IIf(oLimit.Success, oLimit.Index + 1, 0)
 
         If nPosStart > 0 Then
             ' Only the last LIMIT in the text is removed; earlier ones, as in subqueries, are
             ' kept. The search ignores case.
-            While InStr(nPosStart + 1, Txt.ToUpper(), "LIMIT") > 0
-                nPosStart = InStr(nPosStart + 1, Txt.ToUpper(), "LIMIT")
+            While oLimit.NextMatch().Success
+                oLimit = oLimit.NextMatch()
+                nPosStart = oLimit.Index + 1
             End While
 
             Dim sStartPart As String
