@@ -59,7 +59,7 @@ Module mysql_to_mssql_view
 
         ' Intervals are rewritten before DATE_FORMAT is handled. A date argument such as "d +
         ' INTERVAL 1 DAY" is then already a DateAdd call when DATE_FORMAT splits on its first
-        ' comma.
+        ' comma outside brackets.
         NewFKTxt = Interval2DateAdd(NewFKTxt)
         NewFKTxt = DateFormat2DateName(NewFKTxt)
         NewFKTxt = STR_To_Date2CAST(NewFKTxt)
@@ -341,8 +341,8 @@ Module mysql_to_mssql_view
     End Function
 
     ''' <summary>
-    ''' Maps a single format specifier to DATENAME. Any other format becomes CONVERT(VarChar(19),
-    ''' expr), which drops the format.
+    ''' Maps a single format specifier to DATENAME, or %m to CONVERT(VarChar(2), expr, 101). Any
+    ''' other format becomes CONVERT(VarChar(19), expr), which drops the format.
     ''' </summary>
     Private Function DateFormat2DateName(ByVal Txt As String) As String
         Dim _OldPos As Integer = 0
@@ -371,6 +371,11 @@ Module mysql_to_mssql_view
             Dim PosInDF As Integer = 0
 
             PosInDF = InStr(ElemName, ",")
+            ' The split comes at the first comma outside brackets, so a date argument such as
+            ' DateAdd(day,1,d) stays whole.
+            While PosInDF > 0 AndAlso Len(Replace(Left(ElemName, PosInDF), "(", "")) <> Len(Replace(Left(ElemName, PosInDF), ")", ""))
+                PosInDF = InStr(PosInDF + 1, ElemName, ",")
+            End While
             If PosInDF > 0 Then
                 Part1 = Mid(ElemName, 1, PosInDF - 1)
                 PPart = Mid(ElemName, PosInDF + 1, Len(ElemName))
@@ -382,8 +387,10 @@ Module mysql_to_mssql_view
                 PPart = "yyyy"
             ElseIf PPart = "'%y'" Then
                 PPart = "yy"
-            ElseIf PPart.ToUpper = "'%M'" Then
+            ElseIf PPart = "'%M'" Then
                 PPart = "MONTH"
+            ElseIf PPart = "'%m'" Then
+                PPart = "mm"
             ElseIf PPart = "'%d'" Then
                 PPart = "dd"
             ElseIf PPart = "'%e'" Then
@@ -396,7 +403,10 @@ Module mysql_to_mssql_view
                 PPart = "MultipleSymbols"
             End If
 
-            If PPart <> "MultipleSymbols" Then
+            If PPart = "mm" Then
+                ' DATENAME would give the name; style 101 (mm/dd/yyyy) starts with the month number.
+                ElemName = "CONVERT(VarChar(2)," & Part1 & ",101)"
+            ElseIf PPart <> "MultipleSymbols" Then
                 ElemName = "DATENAME(" & PPart & "," & Part1 & ")"
             Else
                 ElemName = "CONVERT(VarChar(19)," & Part1 & ")"
@@ -506,8 +516,13 @@ Module mysql_to_mssql_view
 
             If Left(ElemName, 1) = "(" Then ElemName = Mid(ElemName, 2, Len(ElemName))
 
-            If InStr(ElemName, ",") > 0 Then
-                Part1 = Mid(ElemName, 1, InStr(ElemName, ",") - 1)
+            Dim PosInSD As Integer = InStr(ElemName, ",")
+            ' The first comma outside brackets ends the string argument, as in CONCAT(y,'-01').
+            While PosInSD > 0 AndAlso Len(Replace(Left(ElemName, PosInSD), "(", "")) <> Len(Replace(Left(ElemName, PosInSD), ")", ""))
+                PosInSD = InStr(PosInSD + 1, ElemName, ",")
+            End While
+            If PosInSD > 0 Then
+                Part1 = Mid(ElemName, 1, PosInSD - 1)
             End If
 
             ElemName = "CAST(" & Part1 & " AS DateTime)"

@@ -85,6 +85,10 @@ Public Class ConvertViewsTests
         ' GROUP_CONCAT has no rewrite: it comes back as written, for the user to edit.
         Assert.Equal("CREATE VIEW ""v"" AS select group_concat(""e"".""last"" separator ',') AS ""n"" from ""emp"" ""e""",
                      mysql_to_mssql_view.MysqlToMSSQLView("CREATE VIEW `v` AS select group_concat(`e`.`last` separator ',') AS `n` from `emp` `e`"))
+        ' %m gives the month number, %M its name; a DATE_FORMAT or STR_TO_DATE argument with commas
+        ' of its own stays whole; a name ending in "limit" is no LIMIT clause.
+        Assert.Equal("CREATE VIEW ""v"" AS select CONVERT(VarChar(2),""e"".""hired"",101) AS ""m"",DATENAME(MONTH,""e"".""hired"") AS ""mn"",DATENAME(yyyy,DateAdd(day,1,""e"".""hired"")) AS ""y"",CAST( ""e"".""y""+'-01-01' AS DateTime) AS ""d"",""e"".""credit_limit"" from ""emp"" ""e""",
+                     mysql_to_mssql_view.MysqlToMSSQLView("CREATE VIEW `v` AS select date_format(`e`.`hired`,'%m') AS `m`,date_format(`e`.`hired`,'%M') AS `mn`,date_format(`e`.`hired` + interval 1 day,'%Y') AS `y`,str_to_date(concat(`e`.`y`,'-01-01'),'%Y-%m-%d') AS `d`,`e`.`credit_limit` from `emp` `e`"))
     End Sub
 
     ' MySQL → Oracle (mysql_to_oracle_view).
