@@ -370,7 +370,7 @@ Module MSSQL_To_MySQLView
             If DayString.ToUpper = "YEAR" Then
                 DayString = "'%Y'"
             ElseIf DayString.ToUpper = "MONTH" Then
-                DayString = "'%m'"
+                DayString = "'%M'"
             ElseIf DayString.ToUpper = "DAY" Then
                 DayString = "'%d'"
             ElseIf DayString.ToUpper = "WEEK" Then

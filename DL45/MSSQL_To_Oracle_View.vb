@@ -478,9 +478,9 @@ Module MSSQL_To_Oracle_View
             If Intervalas.ToUpper = "YEAR" Then
                 Intervalas = "'yyyy'"
             ElseIf Intervalas.ToUpper = "MONTH" Then
-                Intervalas = "'mm'"
+                Intervalas = "'fmMonth'"
             ElseIf Intervalas.ToUpper = "DAY" Then
-                Intervalas = "'ddd'"
+                Intervalas = "'dd'"
             ElseIf Intervalas.ToUpper = "WEEK" Then
                 Intervalas = "'ww'"
             ElseIf Intervalas.ToUpper = "WEEKDAY" Then

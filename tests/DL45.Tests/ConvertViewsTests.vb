@@ -126,11 +126,12 @@ Public Class ConvertViewsTests
         Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e"))
         ' A literal joined to a function call or a converted value is wrapped in CONCAT whole; a
-        ' CAST to int after another CAST is rewritten; the week part gives the week of the year.
+        ' CAST to int after another CAST is rewritten; the week part gives the week of the year, and
+        ' DATENAME's month the month's name.
         Assert.Equal("CREATE VIEW v AS SELECT e.id,CONCAT( 'Mr ' , UPPER(e.last) ) AS n,CONCAT( 'No ' , CAST(e.id AS Char) ) AS c FROM emp e",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT e.id, 'Mr ' + UPPER(e.last) AS n, 'No ' + CONVERT(varchar,e.id) AS c FROM emp e"))
-        Assert.Equal("CREATE VIEW v AS SELECT CAST(e.a AS varchar(10)) AS a, CAST(e.b as decimal) AS b, DATE_FORMAT(e.hired,'%U') AS w, DATE_FORMAT(e.hired,'%U') AS p FROM emp e",
-                     MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT CAST(e.a AS varchar(10)) AS a, CAST(e.b AS int) AS b, DATENAME(week,e.hired) AS w, DATEPART(week,e.hired) AS p FROM emp e"))
+        Assert.Equal("CREATE VIEW v AS SELECT CAST(e.a AS varchar(10)) AS a, CAST(e.b as decimal) AS b, DATE_FORMAT(e.hired,'%U') AS w, DATE_FORMAT(e.hired,'%U') AS p, DATE_FORMAT(e.hired,'%M') AS mn FROM emp e",
+                     MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT CAST(e.a AS varchar(10)) AS a, CAST(e.b AS int) AS b, DATENAME(week,e.hired) AS w, DATEPART(week,e.hired) AS p, DATENAME(month,e.hired) AS mn FROM emp e"))
         ' STUFF ... FOR XML PATH has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT STUFF((SELECT ',' + last FROM emp FOR XML PATH('')), 1, 1, '') AS names"))
@@ -154,6 +155,9 @@ Public Class ConvertViewsTests
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT DATEADD(hour,2,e.hired) AS a FROM emp e"))
         Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'"))
+        ' DATENAME gives the month's name and the day of the month.
+        Assert.Equal("CREATE VIEW v AS SELECT TO_CHAR(e.hired,'fmMonth') AS m, TO_CHAR(e.hired,'dd') AS d FROM emp e",
+                     MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT DATENAME(month,e.hired) AS m, DATENAME(day,e.hired) AS d FROM emp e"))
         ' A searched CASE has no DECODE form: it stays as written.
         Assert.Equal("CREATE VIEW v AS SELECT e.id, CASE WHEN e.x > 1 THEN 'a' ELSE 'b' END AS k FROM emp e",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT e.id, CASE WHEN e.x > 1 THEN 'a' ELSE 'b' END AS k FROM emp e"))
