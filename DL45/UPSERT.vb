@@ -342,17 +342,18 @@ Module UPSERT
             Col2Val = ""
             Col3Val = ""
             Col4Val = ""
+            Dim KeyVals As New List(Of String)
 
             Select Case SrcCnt.GetFieldType(SrcCnt.GetOrdinal(STabs(Pos).SCName1)).FullName
                 Case "System.Char[]", "System.String"
                     If Not IsDBNull(SrcCnt.Item((STabs(Pos).SCName1).ToString)) Then
-                        Col1Val = "'" & Replace(SrcCnt.Item(STabs(Pos).SCName1), "'", "''") & "'"
+                        Col1Val = KeyParam(KeyVals, SrcCnt.Item(STabs(Pos).SCName1))
                     Else
                         Col1Val = "''"
                     End If
                 Case "System.Byte[]"
                     Col1Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName1))
-                    Col1Val = "'" & Replace(Col1Val, "'", "''") & "'"
+                    Col1Val = KeyParam(KeyVals, Col1Val)
                 Case "System.DateTime", "System.Date", "System.TimeStamp"
                     If DDB_Renamed = "ACCESS" Then
                         Col1Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName1)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName1), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -374,13 +375,13 @@ Module UPSERT
                 Select Case SrcCnt.GetFieldType(SrcCnt.GetOrdinal(STabs(Pos).SCName2)).FullName
                     Case "System.Char[]", "System.String"
                         If Not IsDBNull(SrcCnt.Item((STabs(Pos).SCName2).ToString)) Then
-                            Col2Val = "'" & Replace(SrcCnt.Item(STabs(Pos).SCName2), "'", "''") & "'"
+                            Col2Val = KeyParam(KeyVals, SrcCnt.Item(STabs(Pos).SCName2))
                         Else
                             Col2Val = "''"
                         End If
                     Case "System.Byte[]"
                         Col2Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName2))
-                        Col2Val = "'" & Replace(Col2Val, "'", "''") & "'"
+                        Col2Val = KeyParam(KeyVals, Col2Val)
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
                         If DDB_Renamed = "ACCESS" Then
                             Col2Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName2)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName2), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -401,13 +402,13 @@ Module UPSERT
                 Select Case SrcCnt.GetFieldType(SrcCnt.GetOrdinal(STabs(Pos).SCName3)).FullName
                     Case "System.Char[]", "System.String"
                         If Not IsDBNull(SrcCnt.Item((STabs(Pos).SCName3).ToString)) Then
-                            Col3Val = "'" & Replace(SrcCnt.Item(STabs(Pos).SCName3), "'", "''") & "'"
+                            Col3Val = KeyParam(KeyVals, SrcCnt.Item(STabs(Pos).SCName3))
                         Else
                             Col3Val = "''"
                         End If
                     Case "System.Byte[]"
                         Col3Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName3))
-                        Col3Val = "'" & Replace(Col3Val, "'", "''") & "'"
+                        Col3Val = KeyParam(KeyVals, Col3Val)
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
                         If DDB_Renamed = "ACCESS" Then
                             Col3Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName3)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName3), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -428,13 +429,13 @@ Module UPSERT
                 Select Case SrcCnt.GetFieldType(SrcCnt.GetOrdinal(STabs(Pos).SCName4)).FullName
                     Case "System.Char[]", "System.String"
                         If Not IsDBNull(SrcCnt.Item((STabs(Pos).SCName4).ToString)) Then
-                            Col4Val = "'" & Replace(SrcCnt.Item(STabs(Pos).SCName4), "'", "''") & "'"
+                            Col4Val = KeyParam(KeyVals, SrcCnt.Item(STabs(Pos).SCName4))
                         Else
                             Col4Val = "''"
                         End If
                     Case "System.Byte[]"
                         Col4Val = System.Text.Encoding.ASCII.GetString(SrcCnt.Item(STabs(Pos).SCName4))
-                        Col4Val = "'" & Replace(Col4Val, "'", "''") & "'"
+                        Col4Val = KeyParam(KeyVals, Col4Val)
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
                         If DDB_Renamed = "ACCESS" Then
                             Col4Val = IIf(IsDBNull(SrcCnt.Item(STabs(Pos).SCName4)), "NULL", "#" & Format(SrcCnt.Item(STabs(Pos).SCName4), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -635,7 +636,7 @@ Module UPSERT
                     End If
                 Next
             End If
-            RecExists = DBCnt.GetReader(DBValCnt)
+            RecExists = KeyCmd(DBCnt.GetCommand(DBValCnt), KeyVals).ExecuteReader()
             RecExists.Read()
             If RecExists.Item(0) = 0 Then
                 If STabs(Pos).LoadOpt = "UPSERT" And STabs(Pos).JustUpdate = "Y" Then
@@ -666,7 +667,10 @@ Module UPSERT
                             Exit While
                         End If
                     End If
-                    DChkCmd.ExecuteNonQuery()
+                    KeyCmd(DChkCmd, KeyVals).ExecuteNonQuery()
+                    For FldName = 1 To KeyVals.Count
+                        DChkCmd.Parameters.RemoveAt(DChkCmd.Parameters.Count - 1)
+                    Next
                     If DDB_Renamed = "MSSQL" And EnableMSSQLIdIns = "Y" Then  ' all params removed
                         DChkCmd.Parameters.Clear()
                         For FldName = 0 To UBound(PMVal)
@@ -970,16 +974,17 @@ L40:
             Col2Val = ""
             Col3Val = ""
             Col4Val = ""
+            Dim KeyVals As New List(Of String)
             Select Case DBCount.GetFieldType(DBCount.GetOrdinal(STabs(Pos).DCName1)).FullName
                 Case "System.Char[]", "System.String"
                     If Not IsDBNull(DBCount.Item(STabs(Pos).DCName1)) Then
-                        Col1Val = "'" & Replace(DBCount.Item(STabs(Pos).DCName1), "'", "''") & "'"
+                        Col1Val = KeyParam(KeyVals, DBCount.Item(STabs(Pos).DCName1))
                     Else
                         Col1Val = "''"
                     End If
                 Case "System.Byte[]"
                     Col1Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName1))
-                    Col1Val = "'" & Replace(Col1Val, "'", "''") & "'"
+                    Col1Val = KeyParam(KeyVals, Col1Val)
                 Case "System.DateTime", "System.Date", "System.TimeStamp"
                     If DDB_Renamed = "ACCESS" Then
                         Col1Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName1)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName1), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -999,13 +1004,13 @@ L40:
                 Select Case DBCount.GetFieldType(DBCount.GetOrdinal(STabs(Pos).DCName2)).FullName
                     Case "System.Char[]", "System.String"
                         If Not IsDBNull(DBCount.Item(STabs(Pos).DCName2)) Then
-                            Col2Val = "'" & Replace(DBCount.Item(STabs(Pos).DCName2), "'", "''") & "'"
+                            Col2Val = KeyParam(KeyVals, DBCount.Item(STabs(Pos).DCName2))
                         Else
                             Col2Val = "''"
                         End If
                     Case "System.Byte[]"
                         Col2Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName2))
-                        Col2Val = "'" & Replace(Col2Val, "'", "''") & "'"
+                        Col2Val = KeyParam(KeyVals, Col2Val)
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
                         If DDB_Renamed = "ACCESS" Then
                             Col2Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName2)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName2), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -1026,13 +1031,13 @@ L40:
                 Select Case DBCount.GetFieldType(DBCount.GetOrdinal(STabs(Pos).DCName3)).FullName
                     Case "System.Char[]", "System.String"
                         If Not IsDBNull(DBCount.Item(STabs(Pos).DCName3)) Then
-                            Col3Val = "'" & Replace(DBCount.Item(STabs(Pos).DCName3), "'", "''") & "'"
+                            Col3Val = KeyParam(KeyVals, DBCount.Item(STabs(Pos).DCName3))
                         Else
                             Col3Val = "''"
                         End If
                     Case "System.Byte[]"
                         Col3Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName3))
-                        Col3Val = "'" & Replace(Col3Val, "'", "''") & "'"
+                        Col3Val = KeyParam(KeyVals, Col3Val)
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
                         If DDB_Renamed = "ACCESS" Then
                             Col3Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName3)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName3), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -1053,13 +1058,13 @@ L40:
                 Select Case DBCount.GetFieldType(DBCount.GetOrdinal(STabs(Pos).DCName4)).FullName
                     Case "System.Char[]", "System.String"
                         If Not IsDBNull(DBCount.Item(STabs(Pos).DCName4)) Then
-                            Col4Val = "'" & Replace(DBCount.Item(STabs(Pos).DCName4), "'", "''") & "'"
+                            Col4Val = KeyParam(KeyVals, DBCount.Item(STabs(Pos).DCName4))
                         Else
                             Col4Val = "''"
                         End If
                     Case "System.Byte[]"
                         Col4Val = System.Text.Encoding.ASCII.GetString(DBCount.Item(STabs(Pos).DCName4))
-                        Col4Val = "'" & Replace(Col4Val, "'", "''") & "'"
+                        Col4Val = KeyParam(KeyVals, Col4Val)
                     Case "System.DateTime", "System.Date", "System.TimeStamp", "System.Time"
                         If DDB_Renamed = "ACCESS" Then
                             Col4Val = IIf(IsDBNull(DBCount.Item(STabs(Pos).DCName4)), "NULL", "#" & Format(DBCount.Item(STabs(Pos).DCName4), "yyyy-MM-dd HH:mm:ss") & "#")    ' else it will be string
@@ -1176,7 +1181,7 @@ L40:
                 End If
             End If
             Dim DeleteSQL As String = ""  ' this will have all conditions
-            RecExists = SrcCnRs.GetReader(CountSQL)
+            RecExists = KeyCmd(SrcCnRs.GetCommand(CountSQL), KeyVals).ExecuteReader()
             RecExists.Read()
             RowsProcessed = RowsProcessed + 1
             Col1CName = STabs(Pos).DCName1
@@ -1278,7 +1283,7 @@ L40:
                     End If
                 End If
                 ' Now run delete sql on Dest Table
-                Dim DeleteCmd As DbCommand = DBCnt.GetCommand(DeleteSQL)
+                Dim DeleteCmd As DbCommand = KeyCmd(DBCnt.GetCommand(DeleteSQL), KeyVals)
                 DeleteCmd.ExecuteNonQuery()
                 DeleteCount = DeleteCount + 1
             End If
@@ -1332,6 +1337,25 @@ L40:
             Resume Next
         End If
     End Sub
+    ''' <summary>
+    ''' A row's text key values go as parameters: KeyParam keeps the value and gives its marker, and
+    ''' KeyCmd binds the kept values to a command in the markers' order.
+    ''' </summary>
+    Private Function KeyParam(Vals As List(Of String), Val As String) As String
+        Vals.Add(Val)
+        Return "?"
+    End Function
+    Private Function KeyCmd(Cmd As IDbCommand, Vals As List(Of String)) As IDbCommand
+        Dim P As IDbDataParameter
+        For Each Val As String In Vals
+            ' ODP.NET takes :name markers, not ?, and binds them in order
+            If TypeOf Cmd Is OracleCommand Then Cmd.CommandText = Replace(Cmd.CommandText, "?", ":k" & Cmd.Parameters.Count, 1, 1)
+            P = Cmd.CreateParameter()
+            P.Value = Val
+            Cmd.Parameters.Add(P)
+        Next
+        Return Cmd
+    End Function
     Public Function removeIdCol(txt As String, col1 As String) As String
         Dim i1, i2 As Integer
         i1 = InStr(txt.ToUpper, "[" & UCase(col1) & "]=")

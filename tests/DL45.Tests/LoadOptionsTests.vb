@@ -240,8 +240,9 @@ Public Class LoadOptionsTests
     End Sub
 
     ' UPSERT into existing tables, deleting target rows missing from the source: a NULL BLOB after
-    ' a non-NULL one stays NULL, and orders, whose target key order_no is paired with the source's
-    ' ono (as Form5 sets it), loses its row 99.
+    ' a non-NULL one stays NULL, orders, whose target key order_no is paired with the source's
+    ' ono (as Form5 sets it), loses its row 99, and folders, keyed on a Windows path, updates its
+    ' C:\data\ row and loses D:\old\.
     <Fact>
     Public Sub UpsertKeepsNullBlobAndDeletesWithTheTargetKeyName()
         Dim S As String = "dlt_fix3_upsert_src", T As String = "dlt_fix3_upsert_tgt"
@@ -249,14 +250,16 @@ Public Class LoadOptionsTests
         Env.InstallRepo()
         Env.MyExec("", "DROP DATABASE IF EXISTS " & S, "DROP DATABASE IF EXISTS " & T)
         Env.MyExec(S, "CREATE TABLE photos (id int PRIMARY KEY, pic blob)", "INSERT INTO photos VALUES (1,'abc'),(2,NULL)",
-                   "CREATE TABLE orders (ono int PRIMARY KEY, item varchar(20))", "INSERT INTO orders VALUES (10,'pen'),(11,'ink')")
+                   "CREATE TABLE orders (ono int PRIMARY KEY, item varchar(20))", "INSERT INTO orders VALUES (10,'pen'),(11,'ink')",
+                   "CREATE TABLE folders (path varchar(20) PRIMARY KEY, files int)", "INSERT INTO folders VALUES ('C:\\data\\',5)")
         Env.MyExec(T, "CREATE TABLE photos (id int PRIMARY KEY, pic blob)",
-                   "CREATE TABLE orders (order_no int PRIMARY KEY, item varchar(20))", "INSERT INTO orders VALUES (10,'old'),(99,'gone')")
+                   "CREATE TABLE orders (order_no int PRIMARY KEY, item varchar(20))", "INSERT INTO orders VALUES (10,'old'),(99,'gone')",
+                   "CREATE TABLE folders (path varchar(20) PRIMARY KEY, files int)", "INSERT INTO folders VALUES ('C:\\data\\',1),('D:\\old\\',2)")
         Wizard.WithSettings(
             Sub()
                 UI.Run(Sub()
                            Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
-                           Wizard.MySQLSource(S, "photos", "orders")
+                           Wizard.MySQLSource(S, "photos", "orders", "folders")
                            Wizard.MySQLTarget(T)
                            STabs(Array.FindIndex(STabs, Function(X) X.TableName = "orders")).DCName1 = "order_no"
                            Wizard.F.Form4.NXTButt.PerformClick()
@@ -265,6 +268,7 @@ Public Class LoadOptionsTests
             End Sub, "LoadOpt", "UPSERT", "DelRows", "Y", "JustUpdate", "N")
         Assert.Equal("1:abc,2:NULL", Env.MyScalar(T, "select group_concat(concat(id,':',ifnull(cast(pic as char),'NULL')) order by id) from photos"))
         Assert.Equal("10:pen,11:ink", Env.MyScalar(T, "select group_concat(concat(order_no,':',item) order by order_no) from orders"))
+        Assert.Equal("C:\data\:5", Env.MyScalar(T, "select group_concat(concat(path,':',files) order by path) from folders"))
         Env.MyExec("", "DROP DATABASE " & S, "DROP DATABASE " & T)
     End Sub
 End Class
