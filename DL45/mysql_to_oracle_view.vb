@@ -766,11 +766,14 @@ Module mysql_to_oracle_view
             nComma = InStr(sDecode, ",")
             ' part 1 equals characters before the first ,
             If nComma > 0 Then
-                ' The arguments are split on the first two commas only. The unit and the first
-                ' timestamp must hold no comma, and everything after the second comma, commas
-                ' included, is the second timestamp.
+                ' The unit ends at the first comma and the first timestamp at the next comma
+                ' outside brackets, so one such as ADD_MONTHS(d,1) stays whole. Everything after
+                ' that comma, commas included, is the second timestamp.
                 sPeriodType = Mid(sDecode, 1, nComma - 1)
                 nComma2 = InStr(nComma + 1, sDecode, ",")
+                While nComma2 > 0 AndAlso Len(Replace(Mid(sDecode, nComma, nComma2 - nComma), "(", "")) <> Len(Replace(Mid(sDecode, nComma, nComma2 - nComma), ")", ""))
+                    nComma2 = InStr(nComma2 + 1, sDecode, ",")
+                End While
                 sDateTime1 = Mid(sDecode, nComma + 1, nComma2 - nComma - 1)
                 ' if pos >0 then found 2nd comma    
                 If nComma2 > 0 Then

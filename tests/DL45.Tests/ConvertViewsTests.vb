@@ -106,9 +106,10 @@ Public Class ConvertViewsTests
         ' GROUP_CONCAT has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS select group_concat(e.last separator ',') AS n from emp e",
                      mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select group_concat(`e`.`last` separator ',') AS `n` from `emp` `e`"))
-        ' HOUR and %H give 0-23, %I gives 01-12; a name ending in "limit" is no LIMIT clause.
-        Assert.Equal("CREATE VIEW v AS select TO_CHAR(e.hired,'HH24') AS h,TO_CHAR(e.hired,'hh:mi HH24') AS f,e.credit_limit from emp e",
-                     mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select hour(`e`.`hired`) AS `h`,date_format(`e`.`hired`,'%I:%i %H') AS `f`,`e`.`credit_limit` from `emp` `e`"))
+        ' HOUR and %H give 0-23, %I gives 01-12; a name ending in "limit" is no LIMIT clause; a
+        ' TIMESTAMPDIFF timestamp with commas of its own stays whole.
+        Assert.Equal("CREATE VIEW v AS select TO_CHAR(e.hired,'HH24') AS h,TO_CHAR(e.hired,'hh:mi HH24') AS f,e.credit_limit,TRUNC(MONTHS_BETWEEN(SYSDATE,ADD_MONTHS(e.hired,1))) AS a from emp e",
+                     mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select hour(`e`.`hired`) AS `h`,date_format(`e`.`hired`,'%I:%i %H') AS `f`,`e`.`credit_limit`,timestampdiff(MONTH,`e`.`hired` + interval 1 month,now()) AS `a` from `emp` `e`"))
     End Sub
 
     ' MS SQL → MySQL (MSSQL_To_MySQLView), on view texts as object_definition gives them.
