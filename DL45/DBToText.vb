@@ -614,6 +614,8 @@ err:
         Dim rdr As Data.Common.DbDataReader
 
         For z1 = 0 To UBound(STabs)
+            ' GetFieldSize matches this on the column's TName, the file name before its first dot.
+            TabName = Split(STabs(z1).TableName, ".")(0)
             MaxErrors = STabs(z1).ErrAllowed
             CancelTable = False
             Q1 = "SELECT "
@@ -877,12 +879,12 @@ err:
                         End If
                     Loop While rdr.Read()
 
-                    FileClose(i)
                     SetLogTxt("T", vbCrLf & RowsRead & " Rows Loaded") 'Rows fetched
                     SetLogTxt("L", "")
 
                 End If
             End If
+            FileClose(i)
 
             If CancelSession Or CancelTable Then '2309 not re-opened
                 Exit For

@@ -106,6 +106,71 @@ Public Class TextAndScriptTests
         Assert.Contains("Skipping table", Log)
     End Sub
 
+    ' Text files into fixed-width text files, their columns typed Text in Form5: each value padded
+    ' to its own column's width (the header's), and a file with no rows gets its header line and
+    ' is closed, so the same run again can write it. The Jet text provider can't be had here, so
+    ' after the source screen the Oracle stand-in's SQLite file serves the same files' rows.
+    <Fact>
+    Public Sub TextFilesToFixedWidthTextFiles()
+        Env.AfterLicence()
+        Env.InstallRepo()
+        Dim Src As String = NewFolder("dlt_t2t_src"), Dir As String = NewFolder("dlt_t2t_dst")
+        IO.File.WriteAllText(IO.Path.Combine(Src, "people.txt"), "CODE,NAME" & vbCrLf & "A1,Ann" & vbCrLf & "B22,Bob" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(Src, "nobody.txt"), "CODE,NAME" & vbCrLf)
+        Dim Ora As New DLClass
+        Ora.OpenConnection("Data Source=dlttexttotext", "ODAC", "ORACLE")
+        For Each S As String In {"DROP TABLE IF EXISTS [people.txt]", "DROP TABLE IF EXISTS [nobody.txt]",
+                                 "CREATE TABLE [people.txt] (CODE CHAR(4), NAME CHAR(8))", "INSERT INTO [people.txt] VALUES ('A1', 'Ann'), ('B22', 'Bob')",
+                                 "CREATE TABLE [nobody.txt] (CODE CHAR(4), NAME CHAR(8))"}
+            Ora.GetCommand(S).ExecuteNonQuery()
+        Next
+        Ora.CloseConnection()
+        Dim Logs As New List(Of String)
+        Dim ToFixed As Action(Of String) =
+            Sub(Ext)
+                SConn = "Data Source=dlttexttotext"
+                SConnType = "ODAC"
+                P.Forms.Form12c.FileFormatOpt(1).Checked = True
+                P.Forms.Form12c.ColNames.Checked = True
+                P.Forms.Form12c.DefExt.Text = Ext
+                P.Forms.Form12c.FName.Text = Dir
+                P.Forms.Form12c.NXTBUTT.PerformClick()
+                For Row As Integer = 0 To UBound(STabs)
+                    WizardTests.ClickGridCell(P.Forms.Form4.DG, 1, Row)
+                Next
+                P.Forms.Form4.NXTButt.PerformClick()
+                Logs.Add(Wizard.Run(""))
+                P.Forms.Form14.FinishButt.PerformClick()
+            End Sub
+        UI.Run(Sub()
+                   For Pass As Integer = 1 To 2
+                       Wizard.Kinds(6, 6)
+                       With P.Forms.Form11
+                           .FolderName.Text = Src
+                           .FileExtCombo.SelectedIndex = 0
+                           .FilesList.SelectedIndex = 0
+                           .FilesList.SetItemChecked(0, True)
+                           .FilesList.SetItemChecked(1, True)
+                           .NXTBUTT.PerformClick()
+                       End With
+                       ToFixed("txt")
+                   Next
+               End Sub,
+               OnDialog:=Function(F)
+                             Dim Map As Form5 = TryCast(F, Form5)
+                             If Map Is Nothing Then Return DialogResult.None
+                             For Each Row As DataGridViewRow In Map.DG.Rows
+                                 Row.Cells("TgtType").Value = "Text"
+                             Next
+                             Map.OKButt.PerformClick()
+                             Return DialogResult.None
+                         End Function)
+        Assert.Equal({"CODENAME    ", "A1  Ann     ", "B22 Bob     "}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "people.txt")))
+        Assert.Equal({"CODENAME    "}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "nobody.txt")))
+        Assert.All(Logs, Sub(L) Assert.Contains("2 Rows Loaded", L))
+        Assert.All(Logs, Sub(L) Assert.DoesNotContain("File already open", L))
+    End Sub
+
     ' Form12c and SQLTargetFrm keep the wizard where it is while a folder, a delimiter, a file
     ' name or the database to create is missing, or the delimiter is a double quote.
     <Fact>

@@ -46,7 +46,7 @@ Public Class WizardTests
         Forms.Form6.ConnButt.PerformClick()
     End Sub
 
-    Private Shared Sub ClickGridCell(ByVal Grid As DataGridView, ByVal Col As Integer, ByVal Row As Integer)
+    Friend Shared Sub ClickGridCell(ByVal Grid As DataGridView, ByVal Col As Integer, ByVal Row As Integer)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New DataGridViewCellEventArgs(Col, Row)})
     End Sub
 
