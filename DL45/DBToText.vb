@@ -41,6 +41,8 @@ Module DBToText
 
         For z1 = 0 To UBound(STabs)
             TabName = STabs(z1).TableName ' Pass to log file class name
+            ' A polled file's columns carry its name before the first dot, as GetFieldSize needs.
+            If SDB = "TEXTPOLL" Then TabName = Split(TabName, ".")(0)
             MaxErrors = STabs(z1).ErrAllowed
             CancelTable = False
             Q1 = "SELECT "

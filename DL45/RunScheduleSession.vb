@@ -594,9 +594,9 @@ errhand:
         If SDB = "TEXTPOLL" Then
 
             ' Starts at 1 because STabs(0) is the table from dltabs, whose columns were loaded
-            ' above.
+            ' above. Like those, the columns carry the file name before its first dot.
             For I = 1 To UBound(STabs)
-                LoadColInfo_For_TEXTPOLL(SesCode, STabs(I).TabId, STabs(I).TableName)
+                LoadColInfo_For_TEXTPOLL(SesCode, STabs(I).TabId, Split(STabs(I).TableName, ".")(0))
             Next
 
         End If

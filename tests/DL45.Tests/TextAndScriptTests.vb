@@ -106,10 +106,11 @@ Public Class TextAndScriptTests
         Assert.Contains("Skipping table", Log)
     End Sub
 
-    ' Text files into fixed-width text files, their columns typed Text in Form5: each value padded
-    ' to its own column's width (the header's), and a file with no rows gets its header line and
-    ' is closed, so the same run again can write it. The Jet text provider can't be had here, so
-    ' after the source screen the Oracle stand-in's SQLite file serves the same files' rows.
+    ' Text files, and a polled text file, into fixed-width text files, their columns typed Text in
+    ' Form5: each value padded to its own column's width (the header's), and a file with no rows
+    ' gets its header line and is closed, so the same run again can write it. The Jet text
+    ' provider can't be had here, so after the source screen the Oracle stand-in's SQLite file
+    ' serves the same files' rows.
     <Fact>
     Public Sub TextFilesToFixedWidthTextFiles()
         Env.AfterLicence()
@@ -155,6 +156,15 @@ Public Class TextAndScriptTests
                        End With
                        ToFixed("txt")
                    Next
+                   Wizard.Kinds(7, 6)
+                   With P.Forms.Form11Poll
+                       .TxtFile.Text = Src & "\people.txt"
+                       .TextPreview.Text = "x"
+                       .TQ.SelectedIndex = 1
+                       .TQ.SelectedIndex = 0
+                       .NXTBUTT.PerformClick()
+                   End With
+                   ToFixed("lst")
                End Sub,
                OnDialog:=Function(F)
                              Dim Map As Form5 = TryCast(F, Form5)
@@ -165,7 +175,9 @@ Public Class TextAndScriptTests
                              Map.OKButt.PerformClick()
                              Return DialogResult.None
                          End Function)
-        Assert.Equal({"CODENAME    ", "A1  Ann     ", "B22 Bob     "}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "people.txt")))
+        For Each Name As String In {"people.txt", "people.lst"}
+            Assert.Equal({"CODENAME    ", "A1  Ann     ", "B22 Bob     "}, IO.File.ReadAllLines(IO.Path.Combine(Dir, Name)))
+        Next
         Assert.Equal({"CODENAME    "}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "nobody.txt")))
         Assert.All(Logs, Sub(L) Assert.Contains("2 Rows Loaded", L))
         Assert.All(Logs, Sub(L) Assert.DoesNotContain("File already open", L))
