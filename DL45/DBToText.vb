@@ -447,8 +447,8 @@ L100:
     End Sub
     ''' <summary>
     ''' Builds a fixed-width header cell for a numeric column. The name is left-aligned and cut to
-    ''' the type's width: INTEGER/SMALLINT 7, DOUBLE/LONG 17, CURRENCY/MONEY 21. Any other type
-    ''' gives an empty string.
+    ''' the type's width: INTEGER/SMALLINT/MEDIUMINT/LONGINT 7, DOUBLE/LONG 17, CURRENCY/MONEY 21.
+    ''' Any other type gives an empty string.
     ''' </summary>
     Private Function GetNumberStrForColName(ByVal FVal As Object, ByVal FType As String, ByVal IsColName As Boolean) As String
         Dim Val1 As String
@@ -461,7 +461,7 @@ L100:
         Else
             If Not IsDBNull(FVal) Then Valx = Trim(Str(FVal))
         End If
-        If UCase(FType) = "INTEGER" Or FType = "SMALLINT" Then
+        If UCase(FType) = "INTEGER" Or UCase(FType) = "SMALLINT" Or UCase(FType) = "MEDIUMINT" Or UCase(FType) = "LONGINT" Then
             If IsDBNull(FVal) Then
                 Val1 = MySpace(7)
             Else

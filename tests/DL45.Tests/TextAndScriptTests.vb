@@ -60,7 +60,8 @@ Public Class TextAndScriptTests
 
     ' An Oracle source (the stand-in) into fixed-width files with the default extension: each
     ' value padded to its column's width, no delimiter or qualifier; a table with a long (BLOB)
-    ' column can't be written fixed and is skipped after its header.
+    ' column can't be written fixed and is skipped after its header; columns typed MEDIUMINT and
+    ' LONGINT in Form5 get header cells as wide as their numbers.
     <Fact>
     Public Sub OracleTablesToFixedWidthTextFiles()
         Env.AfterLicence()
@@ -68,7 +69,8 @@ Public Class TextAndScriptTests
         Dim OraConn As String = "Data Source=dlttextora:1521/ORCL;User Id=SCOTT;Password=tiger"
         Dim Ora As New DLClass
         Ora.OpenConnection(OraConn, "ODAC", "ORACLE")
-        For Each S As String In {"DROP TABLE IF EXISTS DEPT", "DROP TABLE IF EXISTS PHOTO",
+        For Each S As String In {"DROP TABLE IF EXISTS DEPT", "DROP TABLE IF EXISTS PHOTO", "DROP TABLE IF EXISTS STOCK",
+                                 "CREATE TABLE STOCK (QTY NUMBER(6), BIG NUMBER(12), ITEM VARCHAR2(5))", "INSERT INTO STOCK VALUES (5, 123456, 'pen')",
                                  "CREATE TABLE DEPT (DEPTNO NUMBER(4), DNAME VARCHAR2(10), LOC VARCHAR2(8))",
                                  "INSERT INTO DEPT VALUES (10, 'SALES', 'PARIS'), (20, 'RESEARCH', NULL), (30, 'OPS', 'LIMA')",
                                  "CREATE TABLE PHOTO (ID NUMBER(4), PIC BLOB)", "INSERT INTO PHOTO VALUES (1, x'0102')"}
@@ -87,6 +89,7 @@ Public Class TextAndScriptTests
                        .ConnButt.PerformClick()
                        .OraSrcTables.SelectedItems.Add("DEPT")
                        .OraSrcTables.SelectedItems.Add("PHOTO")
+                       .OraSrcTables.SelectedItems.Add("STOCK")
                        .NXTButt.PerformClick()
                    End With
                    P.Forms.Form12c.FileFormatOpt(1).Checked = True
@@ -94,14 +97,24 @@ Public Class TextAndScriptTests
                    P.Forms.Form12c.DefExt.Text = ""
                    P.Forms.Form12c.FName.Text = Dir
                    P.Forms.Form12c.NXTBUTT.PerformClick()
+                   WizardTests.ClickGridCell(P.Forms.Form4.DG, 1, 2)
                    P.Forms.Form4.NXTButt.PerformClick()
                    Log = Wizard.Run("")
-               End Sub)
+               End Sub,
+               OnDialog:=Function(F)
+                             Dim Map As Form5 = TryCast(F, Form5)
+                             If Map Is Nothing Then Return DialogResult.None
+                             Map.DG.Rows(0).Cells("TgtType").Value = "MEDIUMINT"
+                             Map.DG.Rows(1).Cells("TgtType").Value = "LONGINT"
+                             Map.OKButt.PerformClick()
+                             Return DialogResult.None
+                         End Function)
         Dim Dept() As String = IO.File.ReadAllLines(IO.Path.Combine(Dir, "DEPT.txt"))
         Assert.Equal(4, Dept.Length)
         Assert.Matches("^DEPTNO +DNAME     LOC     $", Dept(0))
         Assert.Equal({"     10SALES     PARIS   ", "     20RESEARCH          ", "     30OPS       LIMA    "}, Dept.Skip(1))
         Assert.Equal(1, IO.File.ReadAllLines(IO.Path.Combine(Dir, "PHOTO.txt")).Length)
+        Assert.Equal({"QTY    BIG    ITEM ", "      5 123456pen  "}, IO.File.ReadAllLines(IO.Path.Combine(Dir, "STOCK.txt")))
         Assert.Contains("Cannot Create Fixed Length File", Log)
         Assert.Contains("Skipping table", Log)
     End Sub
