@@ -108,7 +108,7 @@ Friend Class Form2
     Private Sub LOADBUTT_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles LOADBUTT.Click
 
         Dim i As Short
-        Dim ConAc As System.Data.OleDb.OleDbConnection
+        Dim ConAc As System.Data.Common.DbConnection
         Dim rs As System.Data.DataTable = Nothing
         Dim dTable As System.Data.DataTable = Nothing
         Dim Restrictions(3) As String
@@ -142,7 +142,12 @@ Friend Class Form2
         frmWait.Show()
         frmWait.Refresh()
 
-        ConAc = New System.Data.OleDb.OleDbConnection
+        ' The driver and DSN methods give an ODBC connection string, which only ODBC can open.
+        If Me.Option2.Checked Or Me.Option3.Checked Then
+            ConAc = New System.Data.Odbc.OdbcConnection
+        Else
+            ConAc = New System.Data.OleDb.OleDbConnection
+        End If
         ConAc.ConnectionString = SConn
         Try
             ConAc.Open()
@@ -159,7 +164,8 @@ Friend Class Form2
             End If
 
             For i = 0 To CShort(rs.Rows.Count - 1)
-                ' Column 3 of the OLE DB "Tables" schema is TABLE_TYPE and column 2 is TABLE_NAME.
+                ' Column 3 of the OLE DB and ODBC "Tables" schemas is TABLE_TYPE and column 2 is
+                ' TABLE_NAME.
                 ' Only user tables and views are kept.
                 If UCase(rs.Rows(i)(3).ToString) <> "SYSTEM TABLE" And UCase(rs.Rows(i)(3).ToString) <> "ACCESS TABLE" Then
                     mdbtables.Items.Add(rs.Rows(i)(2).ToString)
@@ -239,8 +245,12 @@ Friend Class Form2
                 j = j + 1
             End If
         Next
-        ' The connection type is set to "OLEDB" whichever method was chosen.
-        SConnType = "OLEDB"
+        ' The connection type follows the method, as the table list was read.
+        If Me.Option2.Checked Or Me.Option3.Checked Then
+            SConnType = "ODBC"
+        Else
+            SConnType = "OLEDB"
+        End If
         ' Hide does not raise FormClosing, so no cancel prompt appears here.
         Me.Hide()
         GotoDestForm()

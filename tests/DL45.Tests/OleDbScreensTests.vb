@@ -42,12 +42,21 @@ Public Class OleDbScreensTests
         DL45.My.MySettings.Default.MSQSrcConnMethod = "ODBC"
         DL45.My.MySettings.Default.MSQTgtConnMethod = "ODBC"
 
-        ' Sources: Access, FoxPro, MS SQL, text files, text polling, Excel.
-        Assert.Equal({"Please enter the MDB File or click button to browse", "Please select atleast one table"},
-                     Check(1, 6, Function() P.Forms.Form2, Sub()
-                                                                 P.Forms.Form2.LOADBUTT.PerformClick()
-                                                                 P.Forms.Form2.NXT.PerformClick()
-                                                             End Sub))
+        ' Sources: Access, FoxPro, MS SQL, text files, text polling, Excel. Access by DSN or by
+        ' ODBC driver connects through ODBC, which finds no Access DSN or driver here.
+        Dim AccessMsgs() As String = Check(1, 6, Function() P.Forms.Form2, Sub()
+                                                                               P.Forms.Form2.LOADBUTT.PerformClick()
+                                                                               P.Forms.Form2.NXT.PerformClick()
+                                                                               P.Forms.Form2.Option3.Checked = True
+                                                                               P.Forms.Form2.LOADBUTT.PerformClick()
+                                                                               P.Forms.Form2.Mdbfilename.Text = IO.Path.Combine(Dir, "none.mdb")
+                                                                               P.Forms.Form2.Option2.Checked = True
+                                                                               P.Forms.Form2.LOADBUTT.PerformClick()
+                                                                           End Sub)
+        Assert.Equal(4, AccessMsgs.Length)
+        Assert.Equal({"Please enter the MDB File or click button to browse", "Please select atleast one table"}, AccessMsgs.Take(2))
+        Assert.StartsWith("Error in connecting to Access Database" & vbCrLf & "ERROR [IM002]", AccessMsgs(2))
+        Assert.StartsWith("Error in connecting to Access Database" & vbCrLf & "ERROR [", AccessMsgs(3))
         Assert.Equal({"Please Select Atleast one table"},
                      Check(2, 6, Function() P.Forms.Form10, Sub() P.Forms.Form10.NXTBUTT.PerformClick()))
         Dim MSSQLSrcMsgs() As String = Check(4, 6, Function() P.Forms.MSSQLSrc, Sub()
