@@ -130,6 +130,8 @@ Friend Class Form4SQL
                 Form11.Show()
             ElseIf SDB = "TEXTPOLL" Then
                 Form11Poll.Show()
+            ElseIf SDB = "EXCEL" Then
+                ExcelSrc.Show()
             End If
             ' The close is deferred with BeginInvoke so it runs after Load has returned.
             Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))

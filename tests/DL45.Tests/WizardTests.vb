@@ -258,6 +258,30 @@ Public Class WizardTests
         Assert.Empty(UI.Messages)
     End Sub
 
+    ' Form4SQL for an Excel source whose columns can't be read shows the error, closes and sends
+    ' the user back to ExcelSrc. (No OLE DB here: a connection to a missing MySQL database stands
+    ' in for the workbook that fails to open.)
+    <Fact>
+    Public Sub Form4SQLSendsAnUnreadableExcelSourceBackToExcelSrc()
+        Dim Shown As Boolean, Closed As Boolean
+        UI.Run(Sub()
+                   Env.AfterLicence()
+                   SDB = "EXCEL" : SConnType = "MYSQLNET" : SConn = Env.MyConnStr("dlt_nosuchdb")
+                   DDB_Renamed = "MySQL" : SQLDump = True
+                   ReDim STabs(0)
+                   STabs(0).TableName = "Sheet1$"
+                   STabSql = 0
+                   Dim Columns As Form4SQL = Forms.Form4SQL
+                   Columns.Show()
+                   UI.Pump()
+                   Shown = Forms.ExcelSrc.Visible
+                   Closed = Columns.IsDisposed
+               End Sub)
+        Assert.True(Shown, "ExcelSrc")
+        Assert.True(Closed, "Form4SQL")
+        Assert.Contains("dlt_nosuchdb", Assert.Single(UI.Messages))
+    End Sub
+
     ' Form5SQL, opened from Form4SQL's grid, leaves a cleared column out of the table's script
     ' columns; the others stay selected. A click on the column's header opens nothing.
     <Fact>
