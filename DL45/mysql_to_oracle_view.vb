@@ -51,23 +51,27 @@ Module mysql_to_oracle_view
         ' and a space follows it; the compare ignores case. Worked example: " CASE x WHEN 1 THEN
         ' 'a' ELSE 'b' END " becomes " DECODE(x,1,'a','b') ", which follows DECODE's order of
         ' expression, search, result and default.
-        sSQLInp = Replace(sSQLInp, " CASE ", " DECODE(", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, ",CASE ", ",DECODE(", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, "(CASE ", "(DECODE(", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, vbCrLf & "CASE ", vbCrLf & "DECODE(", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, vbCr & "CASE ", vbCr & "DECODE(", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, vbLf & "CASE ", vbLf & "DECODE(", , , CompareMethod.Text)
-        ' WHEN, THEN and ELSE are turned into commas everywhere in the text, not only inside a
-        ' CASE, and each needs a space on both sides.
-        sSQLInp = Replace(sSQLInp, " WHEN ", ",", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, " THEN ", ",", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, " ELSE ", ",", , , CompareMethod.Text)
-        ' END closes the DECODE only when a space, comma or line break follows it.
-        sSQLInp = Replace(sSQLInp, " END ", ") ", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, " END,", "),", , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, " END" & vbCrLf, ")" & vbCrLf, , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, " END" & vbCr, ")" & vbCr, , , CompareMethod.Text)
-        sSQLInp = Replace(sSQLInp, " END" & vbLf, ")" & vbLf, , , CompareMethod.Text)
+        ' A searched CASE (CASE WHEN) has no DECODE form, so when the view holds one every CASE
+        ' stays as written, which Oracle takes as well.
+        If Not Text.RegularExpressions.Regex.IsMatch(sSQLInp, "\bCASE\s+WHEN\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            sSQLInp = Replace(sSQLInp, " CASE ", " DECODE(", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, ",CASE ", ",DECODE(", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, "(CASE ", "(DECODE(", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, vbCrLf & "CASE ", vbCrLf & "DECODE(", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, vbCr & "CASE ", vbCr & "DECODE(", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, vbLf & "CASE ", vbLf & "DECODE(", , , CompareMethod.Text)
+            ' WHEN, THEN and ELSE are turned into commas everywhere in the text, not only inside a
+            ' CASE, and each needs a space on both sides.
+            sSQLInp = Replace(sSQLInp, " WHEN ", ",", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, " THEN ", ",", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, " ELSE ", ",", , , CompareMethod.Text)
+            ' END closes the DECODE only when a space, comma or line break follows it.
+            sSQLInp = Replace(sSQLInp, " END ", ") ", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, " END,", "),", , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, " END" & vbCrLf, ")" & vbCrLf, , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, " END" & vbCr, ")" & vbCr, , , CompareMethod.Text)
+            sSQLInp = Replace(sSQLInp, " END" & vbLf, ")" & vbLf, , , CompareMethod.Text)
+        End If
 
 
         sConvertedTxt = sSQLInp

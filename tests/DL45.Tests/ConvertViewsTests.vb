@@ -103,6 +103,9 @@ Public Class ConvertViewsTests
         ' first in MONTHS_BETWEEN) and INTERVAL arithmetic are rewritten; LIMIT goes.
         Assert.Equal("CREATE VIEW v AS select NVL(e.bonus,0) AS b,SYSDATE AS t,DECODE(e.dept_id,1,'one','other') AS k,TO_CHAR(e.hired,'yyyy-MM-DD') AS h,TRUNC(MONTHS_BETWEEN(SYSDATE,e.hired)) AS age,ADD_MONTHS(e.hired,-2*12) AS m from emp e where e.hired > SYSDATE-1 order by e.id ",
                      mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select ifnull(`e`.`bonus`,0) AS `b`,now() AS `t`,case `e`.`dept_id` when 1 then 'one' else 'other' end AS `k`,date_format(`e`.`hired`,'%Y-%m-%d') AS `h`,timestampdiff(MONTH,`e`.`hired`,now()) AS `age`,`e`.`hired` - interval 2 year AS `m` from `emp` `e` where `e`.`hired` > now() - interval 1 day order by `e`.`id` limit 10"))
+        ' A searched CASE has no DECODE form: it stays as written.
+        Assert.Equal("CREATE VIEW v AS select (case when (e.x > 1) then 'a' else 'b' end) AS k from emp e",
+                     mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select (case when (`e`.`x` > 1) then 'a' else 'b' end) AS `k` from `emp` `e`"))
         ' GROUP_CONCAT has no rewrite: it comes back as written.
         Assert.Equal("CREATE VIEW v AS select group_concat(e.last separator ',') AS n from emp e",
                      mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select group_concat(`e`.`last` separator ',') AS `n` from `emp` `e`"))
