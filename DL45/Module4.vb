@@ -109,7 +109,9 @@ Module Module4
                 ' The trailing "<|>" plus the newline from WriteLine form the row terminator
                 ' declared in the command.
                 LineStr = Join(parms, "<|>") & "<|>"
-                sw.WriteLine(LineStr)
+                ' A row with a field that failed to convert is not written, as its field would
+                ' still hold the previous row's value.
+                If Inserted Then sw.WriteLine(LineStr)
                 ' DoEvents lets the form repaint and lets the cancel flags be set while the loop
                 ' runs.
                 If RowsInserted Mod 100 = 0 Then System.Windows.Forms.Application.DoEvents()
@@ -182,7 +184,7 @@ L1:
         End If
 
         ' Resumes after the failing statement, so the loop goes on with the rest of the row.
-        ' Inserted is False, so that row is not counted.
+        ' Inserted is False, so that row is not written or counted.
         Resume Next
     End Function
     ''' <summary>
@@ -301,7 +303,7 @@ L0:
                 ' Written with Write and a bare vbLf so each line starts with the "<<|>>" prefix
                 ' and ends exactly in the "%%\n" terminator the loader is given.
                 LineStr = "<<|>>" & Join(parms, "<|>") & "%%" & vbLf
-                sw.Write(LineStr)
+                If Inserted Then sw.Write(LineStr)
                 If RowsInserted Mod 100 = 0 Then System.Windows.Forms.Application.DoEvents()
                 ' Batching works as in the SQL Server path. With a batch size of 500 the first
                 ' load holds 501 rows and each later load holds 500.

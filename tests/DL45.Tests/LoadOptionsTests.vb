@@ -141,6 +141,21 @@ Public Class LoadOptionsTests
                 Assert.Contains("a foreign key constraint fails", Log)
                 Assert.Equal("5", Rows("select count(*) from customers"))
                 Assert.Equal("0", Rows("select count(*) from orderlines"))
+
+                ' With zero dates not allowed on the source screen, a row whose date can't be read
+                ' is logged and not loaded.
+                Env.MyExec(Src, "SET SESSION sql_mode=''", "INSERT INTO big VALUES (2501, 'zero', 1, '0000-00-00')")
+                Env.MyExec(Tgt, "DELETE FROM big")
+                UI.Run(Sub()
+                           Wizard.Kinds(Wizard.MySQLKind, Wizard.MySQLKind)
+                           Wizard.F.MySQLSrc.AllowZeroDTChk.Checked = False
+                           Wizard.MySQLSource(Src, "big")
+                           Wizard.MySQLTarget(Tgt, BulkLoad:=True)
+                           Wizard.F.Form4.NXTButt.PerformClick()
+                           Log = Wizard.Run()
+                       End Sub)
+                Assert.Contains("Error Loading Row:2500", Log)
+                Assert.Equal("2500", Rows("select count(*) from big"))
             End Sub, "LoadOpt", "APPEND", "MySQL_Bulk", "Y", "DLRowBatchSize", 1000)
         Finish()
     End Sub
