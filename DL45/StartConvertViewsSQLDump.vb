@@ -373,7 +373,8 @@ Public Class StartConvertViewsSQLDump
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Both panes step by the same 0.1 so they stay at one zoom. ZoomFactor accepts only values
-        ' between 1/64 and 64.
+        ' between 1/64 and 64, so the step is not taken below that.
+        If TgtTxtBox.ZoomFactor - 0.1 <= 1 / 64 Then Exit Sub
         TgtTxtBox.ZoomFactor = TgtTxtBox.ZoomFactor - 0.1
         SrcTxtBox.ZoomFactor = SrcTxtBox.ZoomFactor - 0.1
     End Sub
