@@ -217,9 +217,12 @@ Module MSSQL_To_MySQLView
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        CommaPos = InStr(Txt, ",")
+        ' The arguments are split at commas outside brackets and quotes, so (decimal(10,2),Price)
+        ' yields Price, and a style argument after it is dropped.
+        CommaPos = OuterCommaPos(Txt)
         If CommaPos > 0 Then
             ColName = Mid(Txt, CommaPos + 1, Len(Txt))
+            If OuterCommaPos(ColName) > 0 Then ColName = Left(ColName, OuterCommaPos(ColName) - 1)
             GetMSSQLColInConvertFunction = ColName
         End If
 
@@ -229,8 +232,8 @@ Module MSSQL_To_MySQLView
         Dim TypeName As String = ""
         Dim CommaPos As Integer = 0
 
-        ' Returns the text before the first comma, so (int,Price) yields int; with no comma the
-        ' result is empty.
+        ' Returns the text before the first comma outside brackets, so (int,Price) yields int and
+        ' (decimal(10,2),Price) decimal(10,2); with no comma the result is empty.
         GetMSSQLTypeInConvertFunction = TypeName
 
         If Mid(Txt, 1, 1) = "(" Then
@@ -241,7 +244,7 @@ Module MSSQL_To_MySQLView
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        CommaPos = InStr(Txt, ",")
+        CommaPos = OuterCommaPos(Txt)
 
         If CommaPos > 0 Then
             TypeName = Mid(Txt, 1, CommaPos - 1)
@@ -249,6 +252,24 @@ Module MSSQL_To_MySQLView
             GetMSSQLTypeInConvertFunction = TypeName
         End If
 
+    End Function
+    ' Position of the first comma outside brackets and quoted text, or 0 when there is none.
+    Function OuterCommaPos(ByVal Txt As String) As Integer
+        Dim Depth As Integer = 0
+        Dim InQuotes As Boolean = False
+        For i As Integer = 1 To Len(Txt)
+            Select Case Mid(Txt, i, 1)
+                Case "'"
+                    InQuotes = Not InQuotes
+                Case "("
+                    If Not InQuotes Then Depth = Depth + 1
+                Case ")"
+                    If Not InQuotes Then Depth = Depth - 1
+                Case ","
+                    If Not InQuotes And Depth = 0 Then Return i
+            End Select
+        Next
+        Return 0
     End Function
 
     'Конвертирует функции DATEADD
@@ -505,9 +526,9 @@ Module MSSQL_To_MySQLView
             ' A non-numeric count such as (10) or a variable leaves the text unchanged.
             If IsNumeric(tmpstr) Then
 
-                If InStr(keywordEndPos, Txt.ToUpper, "PERCENT") = keywordEndPos + 1 Then
+                If Text.RegularExpressions.Regex.IsMatch(Mid(Txt, keywordEndPos + 1), "^PERCENT\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     ' Seven is the length of PERCENT, which must directly follow the space after
-                    ' the number.
+                    ' the number as a word of its own, not the start of a name such as PercentDone.
                     keywordEndPos = keywordEndPos + 7
                 End If
 

@@ -280,10 +280,10 @@ Module MSSQL_To_Oracle_View
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        Pos = InStr(Txt, ",")
+        Pos = MSSQL_To_MySQLView.OuterCommaPos(Txt)
         If Pos > 0 Then
-            ' Everything after the first comma is returned, so a third argument stays with the
-            ' column. Text with no comma gives "".
+            ' Everything after the first comma outside brackets is returned, so a third argument
+            ' stays with the column. Text with no comma gives "".
             out = Mid(Txt, Pos + 1, Len(Txt))
         End If
 
@@ -301,7 +301,7 @@ Module MSSQL_To_Oracle_View
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        Pos = InStr(Txt, ",")
+        Pos = MSSQL_To_MySQLView.OuterCommaPos(Txt)
         If Pos > 0 Then
             out = Mid(Txt, 1, Pos - 1)
         End If
@@ -597,9 +597,9 @@ Module MSSQL_To_Oracle_View
                 End If
             Next
             If IsNumeric(TopValue) Then
-                ' When PERCENT is found, seven more characters are skipped so the word is cut
-                ' along with the number.
-                If InStr(Pos1, Txt.ToUpper, "PERCENT") = Pos1 + 1 Then
+                ' When the word PERCENT follows, seven more characters are skipped so the word is
+                ' cut along with the number; a name such as PercentDone stays.
+                If Text.RegularExpressions.Regex.IsMatch(Mid(Txt, Pos1 + 1), "^PERCENT\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     Pos1 = Pos1 + 7
                 End If
                 ' Mid(Txt, 1, Pos + 6) keeps "SELECT " and drops everything up to Pos1. For

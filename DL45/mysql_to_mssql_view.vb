@@ -49,13 +49,14 @@ Module mysql_to_mssql_view
         ' kept as CONVERT and not turned into a CAST.
         NewFKTxt = Convert2Cast(NewFKTxt)
 
-        ' DATENAME returns text, so these parts come back as strings.
-        NewFKTxt = Replace(NewFKTxt, "DAY(", "DATENAME(d,", 1, -1, CompareMethod.Text)
+        ' DATENAME returns text, so these parts come back as strings. DAY and SECOND must start a
+        ' word, so WEEKDAY, LAST_DAY and MICROSECOND keep their names.
+        NewFKTxt = Text.RegularExpressions.Regex.Replace(NewFKTxt, "\bDAY\(", "DATENAME(d,", Text.RegularExpressions.RegexOptions.IgnoreCase)
         NewFKTxt = Replace(NewFKTxt, "DAYOFYEAR(", "DATENAME(dy,", 1, -1, CompareMethod.Text)
         NewFKTxt = Replace(NewFKTxt, "DAYNAME(", "DATENAME(dw,", 1, -1, CompareMethod.Text)
         NewFKTxt = Replace(NewFKTxt, "HOUR(", "DATENAME(hh,", 1, -1, CompareMethod.Text)
         NewFKTxt = Replace(NewFKTxt, "MINUTE(", "DATENAME(mi,", 1, -1, CompareMethod.Text)
-        NewFKTxt = Replace(NewFKTxt, "SECOND(", "DATENAME(ss,", 1, -1, CompareMethod.Text)
+        NewFKTxt = Text.RegularExpressions.Regex.Replace(NewFKTxt, "\bSECOND\(", "DATENAME(ss,", Text.RegularExpressions.RegexOptions.IgnoreCase)
 
         ' Intervals are rewritten before DATE_FORMAT is handled. A date argument such as "d +
         ' INTERVAL 1 DAY" is then already a DateAdd call when DATE_FORMAT splits on its first

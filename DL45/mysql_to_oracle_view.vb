@@ -148,17 +148,19 @@ Module mysql_to_oracle_view
         sFirstPart = ""
         sSecondPart = ""
 
-        nPos = InStr(Txt.ToUpper(), FunName & "(")
-        ' GetFunctionTxt always takes the first match in the whole text, not the one at nPos. The
-        ' two agree only because every earlier match has already become TO_CHAR(...), which no
-        ' longer holds the name followed by a bracket.
+        ' The name must start a word, so DAY( inside LAST_DAY( or WEEKDAY(, and SECOND( inside
+        ' MICROSECOND(, are not taken for it.
+        Dim oFunRx As New Text.RegularExpressions.Regex("\b" & FunName & "\(", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim oFun As Text.RegularExpressions.Match = oFunRx.Match(Txt)
+        nPos = IIf(oFun.Success, oFun.Index + 1, 0)
         While nPos > 0
 
             If nPos > 0 Then
                 ' if found then get position of end bracket
                 nPos2 = nPos
-                ' get the sql function text
-                sFunTxt = GetFunctionTxt(Txt, FunName & "(", nEndPos)
+                ' get the sql function text, from the match at nPos on
+                sFunTxt = GetFunctionTxt(Mid(Txt, nPos), FunName & "(", nEndPos)
+                nEndPos = nEndPos + nPos - 1
             End If
 
             If Left(sFunTxt, 1) = "(" Then
@@ -203,7 +205,8 @@ Module mysql_to_oracle_view
             '  get the current sql text
             ' we loop around and repeat until no more MySQL Date functions are found
 
-            nPos = InStr(nPos + 1, Txt.ToUpper(), FunName & "(")
+            oFun = oFunRx.Match(Txt, nPos)
+            nPos = IIf(oFun.Success, oFun.Index + 1, 0)
 
         End While
         Return Txt
@@ -755,7 +758,10 @@ Module mysql_to_oracle_view
                 ' if found then get position of end bracket
                 nPos2 = nPos
                 ' get the sql function text
-                sDecode = GetDeCode(Txt, "TIMESTAMPDIFF", nEnd)
+                ' get the sql function text, from the match at nPos on, as a call kept below
+                ' still holds the name
+                sDecode = GetDeCode(Mid(Txt, nPos), "TIMESTAMPDIFF", nEnd)
+                nEnd = nEnd + nPos - 1
             End If
             ' Outer brackets, when present, are stripped so the comma split below sees only the
             ' arguments.
@@ -773,7 +779,7 @@ Module mysql_to_oracle_view
                 ' The unit ends at the first comma and the first timestamp at the next comma
                 ' outside brackets, so one such as ADD_MONTHS(d,1) stays whole. Everything after
                 ' that comma, commas included, is the second timestamp.
-                sPeriodType = Mid(sDecode, 1, nComma - 1)
+                sPeriodType = Trim(Mid(sDecode, 1, nComma - 1))
                 nComma2 = InStr(nComma + 1, sDecode, ",")
                 While nComma2 > 0 AndAlso Len(Replace(Mid(sDecode, nComma, nComma2 - nComma), "(", "")) <> Len(Replace(Mid(sDecode, nComma, nComma2 - nComma), ")", ""))
                     nComma2 = InStr(nComma2 + 1, sDecode, ",")
@@ -785,9 +791,10 @@ Module mysql_to_oracle_view
                 End If
             End If
 
-            ' The unit is compared whole, so blanks around it stop any match. Worked example: a
+            ' The unit is compared whole, blanks around it trimmed. Worked example: a
             ' MONTHS_BETWEEN of 30.5 gives 30.5/12 = 2.54, truncated to 2. For DAY,
-            ' TIMESTAMPDIFF(DAY,a,b) becomes TRUNC(b-a).
+            ' TIMESTAMPDIFF(DAY,a,b) becomes TRUNC(b-a); HOUR, MINUTE and SECOND scale the days.
+            ' A unit with no branch keeps its call as written.
             If sPeriodType.ToUpper() = "YEAR" Then
                 sDecode = "TRUNC(MONTHS_BETWEEN(" & sDateTime2 & "," & sDateTime1 & ")/12)"
             ElseIf sPeriodType.ToUpper() = "MONTH" Then
@@ -798,6 +805,14 @@ Module mysql_to_oracle_view
                 sDecode = "TRUNC((" & sDateTime2 & "-" & sDateTime1 & ")/7)"
             ElseIf sPeriodType.ToUpper() = "WEEKDAY" Then
                 sDecode = "TRUNC((" & sDateTime2 & "-" & sDateTime1 & ")/7)"
+            ElseIf sPeriodType.ToUpper() = "HOUR" Then
+                sDecode = "TRUNC((" & sDateTime2 & "-" & sDateTime1 & ")*24)"
+            ElseIf sPeriodType.ToUpper() = "MINUTE" Then
+                sDecode = "TRUNC((" & sDateTime2 & "-" & sDateTime1 & ")*1440)"
+            ElseIf sPeriodType.ToUpper() = "SECOND" Then
+                sDecode = "TRUNC((" & sDateTime2 & "-" & sDateTime1 & ")*86400)"
+            Else
+                sDecode = Mid(Txt, nPos2, nEnd - nPos2 + 1)
             End If
 
             Dim nFirstPos As Integer

@@ -89,6 +89,9 @@ Public Class ConvertViewsTests
         ' of its own stays whole; a name ending in "limit" is no LIMIT clause.
         Assert.Equal("CREATE VIEW ""v"" AS select CONVERT(VarChar(2),""e"".""hired"",101) AS ""m"",DATENAME(MONTH,""e"".""hired"") AS ""mn"",DATENAME(yyyy,DateAdd(day,1,""e"".""hired"")) AS ""y"",CAST( ""e"".""y""+'-01-01' AS DateTime) AS ""d"",""e"".""credit_limit"" from ""emp"" ""e""",
                      mysql_to_mssql_view.MysqlToMSSQLView("CREATE VIEW `v` AS select date_format(`e`.`hired`,'%m') AS `m`,date_format(`e`.`hired`,'%M') AS `mn`,date_format(`e`.`hired` + interval 1 day,'%Y') AS `y`,str_to_date(concat(`e`.`y`,'-01-01'),'%Y-%m-%d') AS `d`,`e`.`credit_limit` from `emp` `e`"))
+        ' DAY and SECOND are not found inside WEEKDAY and MICROSECOND.
+        Assert.Equal("CREATE VIEW ""v"" AS select weekday(""e"".""hired"") AS ""w"",DATENAME(d,""e"".""hired"") AS ""d"",microsecond(""e"".""t"") AS ""u"" from ""emp"" ""e""",
+                     mysql_to_mssql_view.MysqlToMSSQLView("CREATE VIEW `v` AS select weekday(`e`.`hired`) AS `w`,day(`e`.`hired`) AS `d`,microsecond(`e`.`t`) AS `u` from `emp` `e`"))
     End Sub
 
     ' MySQL → Oracle (mysql_to_oracle_view).
@@ -113,6 +116,10 @@ Public Class ConvertViewsTests
         ' TIMESTAMPDIFF timestamp with commas of its own stays whole.
         Assert.Equal("CREATE VIEW v AS select TO_CHAR(e.hired,'HH24') AS h,TO_CHAR(e.hired,'hh:mi HH24') AS f,e.credit_limit,TRUNC(MONTHS_BETWEEN(SYSDATE,ADD_MONTHS(e.hired,1))) AS a from emp e",
                      mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select hour(`e`.`hired`) AS `h`,date_format(`e`.`hired`,'%I:%i %H') AS `f`,`e`.`credit_limit`,timestampdiff(MONTH,`e`.`hired` + interval 1 month,now()) AS `a` from `emp` `e`"))
+        ' DAY is not found inside LAST_DAY; TIMESTAMPDIFF in hours and (blanks around the unit)
+        ' minutes scales the days, and a unit with no Oracle form keeps its call.
+        Assert.Equal("CREATE VIEW v AS select last_day(e.hired) AS l,TO_CHAR(e.hired,'dd') AS d,TRUNC((SYSDATE-e.hired)*24) AS h,TRUNC((SYSDATE-e.hired)*1440) AS m,timestampdiff(QUARTER,e.hired,SYSDATE) AS q,TRUNC(SYSDATE-e.hired) AS n from emp e",
+                     mysql_to_oracle_view.MysqlToOracleView("CREATE VIEW `v` AS select last_day(`e`.`hired`) AS `l`,day(`e`.`hired`) AS `d`,timestampdiff(HOUR,`e`.`hired`,now()) AS `h`,timestampdiff( MINUTE ,`e`.`hired`,now()) AS `m`,timestampdiff(QUARTER,`e`.`hired`,now()) AS `q`,timestampdiff(DAY,`e`.`hired`,now()) AS `n` from `emp` `e`"))
     End Sub
 
     ' MS SQL → MySQL (MSSQL_To_MySQLView), on view texts as object_definition gives them.
@@ -129,6 +136,10 @@ Public Class ConvertViewsTests
         ' TOP n goes alone when PERCENT is only part of a later column name.
         Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e",
                      MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e"))
+        ' TOP n goes alone before a name that starts with PERCENT; CONVERT splits at the comma
+        ' after the type's own brackets, and a style argument goes.
+        Assert.Equal("CREATE VIEW v AS SELECT PercentDone, CAST(e.salary AS decimal(10,2)) AS s, CAST(e.hired AS varchar(10)) AS h FROM emp e",
+                     MSSQL_To_MySQLView.MSSQLToMySQLView("CREATE VIEW v AS SELECT TOP 10 PercentDone, CONVERT(decimal(10,2),e.salary) AS s, CONVERT(varchar(10),e.hired,120) AS h FROM emp e"))
         ' A literal joined to a function call or a converted value is wrapped in CONCAT whole; a
         ' CAST to int after another CAST is rewritten; the week part gives the week of the year, and
         ' DATENAME's month the month's name.
@@ -159,6 +170,8 @@ Public Class ConvertViewsTests
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT DATEADD(hour,2,e.hired) AS a FROM emp e"))
         Assert.Equal("CREATE VIEW v AS SELECT e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT TOP 10 e.id, e.pct_PERCENT FROM emp e WHERE e.note = 'CONVERT IT' AND e.x = 'THE END'"))
+        Assert.Equal("CREATE VIEW v AS SELECT PercentDone, TO_NUMBER(e.salary) AS s FROM emp e",
+                     MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT TOP 10 PercentDone, CONVERT(decimal(10,2),e.salary) AS s FROM emp e"))
         ' DATENAME gives the month's name and the day of the month.
         Assert.Equal("CREATE VIEW v AS SELECT TO_CHAR(e.hired,'fmMonth') AS m, TO_CHAR(e.hired,'dd') AS d FROM emp e",
                      MSSQL_To_Oracle_View.MSSQLToORAView("CREATE VIEW v AS SELECT DATENAME(month,e.hired) AS m, DATENAME(day,e.hired) AS d FROM emp e"))
