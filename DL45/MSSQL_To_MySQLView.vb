@@ -219,10 +219,11 @@ Module MSSQL_To_MySQLView
 
         ' The arguments are split at commas outside brackets and quotes, so (decimal(10,2),Price)
         ' yields Price, and a style argument after it is dropped.
-        CommaPos = OuterCommaPos(Txt)
+        CommaPos = Ora_to_MySQL_View.OuterCommaPos(Txt)
         If CommaPos > 0 Then
             ColName = Mid(Txt, CommaPos + 1, Len(Txt))
-            If OuterCommaPos(ColName) > 0 Then ColName = Left(ColName, OuterCommaPos(ColName) - 1)
+            CommaPos = Ora_to_MySQL_View.OuterCommaPos(ColName)
+            If CommaPos > 0 Then ColName = Left(ColName, CommaPos - 1)
             GetMSSQLColInConvertFunction = ColName
         End If
 
@@ -244,7 +245,7 @@ Module MSSQL_To_MySQLView
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        CommaPos = OuterCommaPos(Txt)
+        CommaPos = Ora_to_MySQL_View.OuterCommaPos(Txt)
 
         If CommaPos > 0 Then
             TypeName = Mid(Txt, 1, CommaPos - 1)
@@ -252,24 +253,6 @@ Module MSSQL_To_MySQLView
             GetMSSQLTypeInConvertFunction = TypeName
         End If
 
-    End Function
-    ' Position of the first comma outside brackets and quoted text, or 0 when there is none.
-    Function OuterCommaPos(ByVal Txt As String) As Integer
-        Dim Depth As Integer = 0
-        Dim InQuotes As Boolean = False
-        For i As Integer = 1 To Len(Txt)
-            Select Case Mid(Txt, i, 1)
-                Case "'"
-                    InQuotes = Not InQuotes
-                Case "("
-                    If Not InQuotes Then Depth = Depth + 1
-                Case ")"
-                    If Not InQuotes Then Depth = Depth - 1
-                Case ","
-                    If Not InQuotes And Depth = 0 Then Return i
-            End Select
-        Next
-        Return 0
     End Function
 
     'Конвертирует функции DATEADD

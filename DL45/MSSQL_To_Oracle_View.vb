@@ -280,7 +280,7 @@ Module MSSQL_To_Oracle_View
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        Pos = MSSQL_To_MySQLView.OuterCommaPos(Txt)
+        Pos = Ora_to_MySQL_View.OuterCommaPos(Txt)
         If Pos > 0 Then
             ' Everything after the first comma outside brackets is returned, so a third argument
             ' stays with the column. Text with no comma gives "".
@@ -301,7 +301,7 @@ Module MSSQL_To_Oracle_View
             Txt = Mid(Txt, 1, Len(Txt) - 1)
         End If
 
-        Pos = MSSQL_To_MySQLView.OuterCommaPos(Txt)
+        Pos = Ora_to_MySQL_View.OuterCommaPos(Txt)
         If Pos > 0 Then
             out = Mid(Txt, 1, Pos - 1)
         End If

@@ -186,6 +186,25 @@ Module Ora_to_MySQL_View
 
     End Function
 
+    ' Position of the first comma outside brackets and quoted text, or 0 when there is none.
+    Function OuterCommaPos(ByVal Txt As String) As Integer
+        Dim Depth As Integer = 0
+        Dim InQuotes As Boolean = False
+        For i As Integer = 1 To Len(Txt)
+            Select Case Mid(Txt, i, 1)
+                Case "'"
+                    InQuotes = Not InQuotes
+                Case "("
+                    If Not InQuotes Then Depth = Depth + 1
+                Case ")"
+                    If Not InQuotes Then Depth = Depth - 1
+                Case ","
+                    If Not InQuotes And Depth = 0 Then Return i
+            End Select
+        Next
+        Return 0
+    End Function
+
     ' -----------------------------------------------------------------------------------------------------
     '                                            GetDeCode(string, KeyWord, Position)
     ' Function  returns substring which is picked up from string ( between brace after

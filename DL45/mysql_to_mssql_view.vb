@@ -371,12 +371,9 @@ Module mysql_to_mssql_view
 
             Dim PosInDF As Integer = 0
 
-            PosInDF = InStr(ElemName, ",")
             ' The split comes at the first comma outside brackets, so a date argument such as
             ' DateAdd(day,1,d) stays whole.
-            While PosInDF > 0 AndAlso Len(Replace(Left(ElemName, PosInDF), "(", "")) <> Len(Replace(Left(ElemName, PosInDF), ")", ""))
-                PosInDF = InStr(PosInDF + 1, ElemName, ",")
-            End While
+            PosInDF = Ora_to_MySQL_View.OuterCommaPos(ElemName)
             If PosInDF > 0 Then
                 Part1 = Mid(ElemName, 1, PosInDF - 1)
                 PPart = Mid(ElemName, PosInDF + 1, Len(ElemName))
@@ -517,11 +514,8 @@ Module mysql_to_mssql_view
 
             If Left(ElemName, 1) = "(" Then ElemName = Mid(ElemName, 2, Len(ElemName))
 
-            Dim PosInSD As Integer = InStr(ElemName, ",")
             ' The first comma outside brackets ends the string argument, as in CONCAT(y,'-01').
-            While PosInSD > 0 AndAlso Len(Replace(Left(ElemName, PosInSD), "(", "")) <> Len(Replace(Left(ElemName, PosInSD), ")", ""))
-                PosInSD = InStr(PosInSD + 1, ElemName, ",")
-            End While
+            Dim PosInSD As Integer = Ora_to_MySQL_View.OuterCommaPos(ElemName)
             If PosInSD > 0 Then
                 Part1 = Mid(ElemName, 1, PosInSD - 1)
             End If

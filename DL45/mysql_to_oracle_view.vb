@@ -780,10 +780,8 @@ Module mysql_to_oracle_view
                 ' outside brackets, so one such as ADD_MONTHS(d,1) stays whole. Everything after
                 ' that comma, commas included, is the second timestamp.
                 sPeriodType = Trim(Mid(sDecode, 1, nComma - 1))
-                nComma2 = InStr(nComma + 1, sDecode, ",")
-                While nComma2 > 0 AndAlso Len(Replace(Mid(sDecode, nComma, nComma2 - nComma), "(", "")) <> Len(Replace(Mid(sDecode, nComma, nComma2 - nComma), ")", ""))
-                    nComma2 = InStr(nComma2 + 1, sDecode, ",")
-                End While
+                nComma2 = Ora_to_MySQL_View.OuterCommaPos(Mid(sDecode, nComma + 1))
+                If nComma2 > 0 Then nComma2 = nComma + nComma2
                 sDateTime1 = Mid(sDecode, nComma + 1, nComma2 - nComma - 1)
                 ' if pos >0 then found 2nd comma    
                 If nComma2 > 0 Then
